@@ -1,0 +1,73 @@
+Partial Class Procedura_guidata
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RichTextBox63 As System.Windows.Forms.RichTextBox
+    Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Friend WithEvents RichTextBox64 As System.Windows.Forms.RichTextBox
+    Friend WithEvents NumericUpDown11 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ComboBox25 As System.Windows.Forms.ComboBox
+    Friend WithEvents RichTextBox65 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RichTextBox66 As System.Windows.Forms.RichTextBox
+    Friend WithEvents TextBox13 As System.Windows.Forms.TextBox
+    Friend WithEvents RichTextBox67 As System.Windows.Forms.RichTextBox
+    Friend WithEvents NumericUpDown12 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents RichTextBox68 As System.Windows.Forms.RichTextBox
+    Friend WithEvents ComboBox26 As System.Windows.Forms.ComboBox
+    Friend WithEvents RichTextBox69 As System.Windows.Forms.RichTextBox
+    Friend WithEvents NumericUpDown13 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents RichTextBox70 As System.Windows.Forms.RichTextBox
+    Friend WithEvents NumericUpDown14 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents RichTextBox71 As System.Windows.Forms.RichTextBox
+    Friend WithEvents ComboBox27 As System.Windows.Forms.ComboBox
+    Friend WithEvents RichTextBox72 As System.Windows.Forms.RichTextBox
+    Friend WithEvents ComboBox28 As System.Windows.Forms.ComboBox
+    Friend WithEvents RichTextBox73 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RichTextBox74 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RichTextBox25 As System.Windows.Forms.RichTextBox
+    Friend WithEvents btnIndietro As System.Windows.Forms.Button
+    Friend WithEvents btnAvanti As System.Windows.Forms.Button
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EsciToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InformazioniToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents txtStato As System.Windows.Forms.TextBox
+    Friend WithEvents LinguaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ButtonHome As System.Windows.Forms.Button
+    Friend WithEvents ControllaAggiornamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+
+    Friend WithEvents Label49 As Label
+    Friend WithEvents Label113 As Label
+    Friend WithEvents pBarReading As ProgressBar
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label127 As Label
+    Friend WithEvents Label126 As Label
+    Friend WithEvents Label132 As Label
+    Friend WithEvents pBarMult As ProgressBar
+    Friend WithEvents Label131 As Label
+    Friend WithEvents Label130 As Label
+    Friend WithEvents Label129 As Label
+    Friend WithEvents btn_sendClone As Button
+
+    Friend WithEvents numAddrSendMult As NumericUpDown
+    Friend WithEvents Label128 As Label
+    Friend WithEvents btnSendMultipleStrum As Button
+    Friend WithEvents Label101 As Label
+    Friend WithEvents Label37 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents pBar3 As ProgressBar
+    Friend WithEvents btnSendStrum As Button
+    Friend WithEvents btnChangeCfg As Button
+    Friend WithEvents Label100 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents pBar2 As ProgressBar
+    Friend WithEvents btnLoadStrum As Button
+End Class

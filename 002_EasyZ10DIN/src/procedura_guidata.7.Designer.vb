@@ -1,0 +1,51 @@
+Partial Class Procedura_guidata
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN9 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN8 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN7 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN6 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN4 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN5 As System.Windows.Forms.PictureBox
+    Friend WithEvents TextBoxValoreMisura2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitaMisura2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxTipoMisura2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxIngressoMis2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents Led_IN10 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBoxTotalizers910 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents ExitToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents ButtonSetTot9 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot4 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot3 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot2 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot1 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot10 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot8 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot7 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot6 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSetTot5 As System.Windows.Forms.Button
+    Friend WithEvents SetTot10 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot9 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot8 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot7 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot6 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SetTot1 As System.Windows.Forms.NumericUpDown
+End Class
