@@ -412,7 +412,7 @@ Partial Public Class Procedura_guidata
             btnAvanti.Enabled = False
         ElseIf stato = 12 Then
             stato = 11
-            btnIndietro.Enabled = False
+            btnIndietro.Enabled = True
             btnAvanti.Enabled = False
         ElseIf stato = 13 Then
             ' Leaving page 13 stops Timer4 and returns to page 9.
@@ -506,7 +506,6 @@ Partial Public Class Procedura_guidata
             btnIndietro.Enabled = True
             btnAvanti.Enabled = False
             nuovaTab()
-            showStato()
             Return
         End If
         ' Advance order: address, then the next ra_values entry, then the next port; after the

@@ -247,11 +247,11 @@ Partial Public Class Procedura_guidata
     End Sub
 
     Private Sub Btn_InviaCfg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_InviaCfg.Click
-        ' In offline mode, if ricercaOffline returns False the wizard goes to step 3 instead of
+        ' In offline mode, if ricercaOffline returns False the wizard goes to step 4 instead of
         ' sending. It resets parity and baud to their defaults and starts refreshing the port
         ' list.
         If (offline AndAlso Not ricercaOffline()) Then
-            stato = 3
+            stato = 4
             nuovaTab()
             btnIndietro.Enabled = True
             btnAvanti.Enabled = True

@@ -106,9 +106,8 @@ Public Class ModbusTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        ser.Serial_Close()
-        modulo.Close()
-        If Not socat.HasExited Then socat.Kill()
+        socat.Kill()
+        socat.WaitForExit()
         IO.Directory.Delete(cartella, True)
     End Sub
 End Class

@@ -1,0 +1,121 @@
+Imports System.Reflection
+Imports EasyZ10DIN
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helper: the wizard as the program starts it, with the shipped INI copied into a temporary
+''' folder (Mono keeps the first $HOME it sees, so the form's public inifile is pointed there before
+''' Show runs Load), the dialog answerer, and the clicks a user makes to connect.
+''' </summary>
+Friend Class Guida
+    Implements IDisposable
+
+    Public ReadOnly f As Procedura_guidata
+    Public ReadOnly dlg As New Dialoghi()
+    Public ReadOnly cartella As String = IO.Path.Combine(IO.Path.GetTempPath(), "din-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly ini As String = IO.Path.Combine(cartella, "Easy_Z_10_DIN.ini")
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(cartella)
+        IO.File.Copy(IO.Path.Combine(LineaModulo.Radice(), "002_EasyZ10DIN", "src", "Easy_Z_10_DIN.ini"), ini)
+        ' Under the test runner the executable is xunit.console.exe: default.z10din is the copy
+        ' that the build puts beside the program in the test folder.
+        Procedura_guidata.default_ini = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "default.z10din")
+        f = New Procedura_guidata()
+        f.inifile = ini
+        f.Show()
+        Dialoghi.Attendi(Function() f.Visible, 5000)
+    End Sub
+
+    ''' <summary>The page the wizard shows.</summary>
+    Public Function Pagina() As TabPage
+        Return f.TabControl1.TabPages(0)
+    End Function
+
+    Public Function Campo(ByVal nome As String) As Object
+        Return GetType(Procedura_guidata).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+    End Function
+
+    ''' <summary>Waits until the wizard shows page p.</summary>
+    Public Function Su(ByVal p As TabPage, Optional ByVal ms As Integer = 15000) As Boolean
+        Return Dialoghi.Attendi(Function() Pagina() Is p, ms)
+    End Function
+
+    ''' <summary>Welcome, intro, manual connection with port, 38400 baud, no parity, address addr.</summary>
+    Public Sub ConnettiManuale(ByVal porta As String, Optional ByVal addr As Integer = 1)
+        f.btnAvanti.PerformClick()
+        f.btnAvanti.PerformClick()
+        f.btnRicercaMan.PerformClick()
+        f.cmbModbusCom.SelectedItem = porta
+        f.cmbModbusBaud.SelectedIndex = 6
+        f.cmbModbusParity.SelectedIndex = 0
+        f.numModbusAddr.Value = addr
+        f.btnAvanti.PerformClick()
+    End Sub
+
+    ''' <summary>Menu of a connected module -> new configuration from default.z10din -> summary page.</summary>
+    Public Sub NuovaFinoAlRiepilogo()
+        f.btnNuovaCfg.PerformClick()
+        f.btnAvanti.PerformClick()
+        f.btnAvanti.PerformClick()
+        f.btnAvanti.PerformClick()
+    End Sub
+
+    ''' <summary>Reads registers of the module on its own port (the wizard has closed its own).</summary>
+    Public Shared Function LeggiModulo(ByVal porta As String, ByVal start As Integer, ByVal n As Integer) As Integer()
+        Return SulModulo(porta, Function(m) m.Read_Holding_Registers(start, n))
+    End Function
+
+    ''' <summary>Sets a register of the module, as its own state (firmware, identity) would be.</summary>
+    Public Shared Sub ScriviModulo(ByVal porta As String, ByVal reg As Integer, ByVal valore As Integer)
+        Assert.NotEmpty(SulModulo(porta, Function(m) m.Write_Single_Register(reg, valore)))
+    End Sub
+
+    Private Shared Function SulModulo(Of T)(ByVal porta As String, ByVal richiesta As Func(Of Controlli.clsModbus, T)) As T
+        Dim mCom As New Controlli.clsSeriale
+        Dim mRtu As New Controlli.clsModbus
+        mCom.Serial_Open(porta, 38400, Parity.None, 8, StopBits.One, 300, Handshake.None)
+        mRtu.Modbus_setSerial(mCom)
+        mRtu.Timeout = 800
+        mRtu.nRetry = 3
+        Try
+            Return richiesta(mRtu)
+        Finally
+            mCom.Serial_Close()
+        End Try
+    End Function
+
+    ''' <summary>Answers the next file dialog with the given path.</summary>
+    Public Sub RispondiFile(ByVal percorso As String)
+        dlg.Altro = Sub(d As Form)
+                        Dim nome As ComboBox = Tutti(d).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
+                        Dim ok As Button = Tutti(d).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
+                        If nome Is Nothing OrElse ok Is Nothing Then Return
+                        dlg.Altro = Nothing
+                        nome.Text = percorso
+                        ok.PerformClick()
+                    End Sub
+    End Sub
+
+    Private Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Tutti(x)))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        f.Timer2.Stop()
+        f.Timer3.Stop()
+        f.Timer4.Stop()
+        dlg.Risposte.Clear()
+        If f.Visible Then
+            f.Close()
+            Dialoghi.Attendi(Function() Not f.Visible, 5000)
+        End If
+        dlg.Dispose()
+        f.Dispose()
+        Try
+            IO.Directory.Delete(cartella, True)
+        Catch
+        End Try
+    End Sub
+End Class
