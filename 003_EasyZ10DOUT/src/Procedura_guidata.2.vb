@@ -225,7 +225,8 @@ Partial Public Class Procedura_guidata
             For i As Integer = 0 To com.Length - 1
                 If checkConnected(com(i), 2400, 0, 1) Then
                     txtStato.Text = My.Resources.StNonConnesso
-                    Return False
+                    cmbModbusCom.SelectedIndex = i
+                    Return True
                 End If
             Next
         End If

@@ -88,7 +88,7 @@ Partial Public Class Procedura_guidata
             mRtu.Timeout = 1000
 
             ReDim regs(-1)
-            Dim reply() As Integer
+            Dim reply() As Byte
             ReDim tempayte(-1)
             ReDim regs(0)
             regs(0) = 0

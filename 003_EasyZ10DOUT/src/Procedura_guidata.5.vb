@@ -49,6 +49,7 @@ Partial Public Class Procedura_guidata
                 btnAvanti.Enabled = False
                 btnIndietro.Enabled = False
                 nuovaTab()
+                Return
             End If
 
             If mCom.Serial_isOpen() Then mCom.Serial_Close()
@@ -645,7 +646,7 @@ Partial Public Class Procedura_guidata
         pBarMult.Visible = False
         If Not inviato Then
             'Torno in ricerca automatica
-            stato = 2
+            stato = 1
 
             'Torno in ottimizzando
             txtStato.Text = My.Resources.StNonConnesso

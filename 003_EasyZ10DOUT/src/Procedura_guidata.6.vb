@@ -38,9 +38,9 @@ Partial Public Class Procedura_guidata
     ''' Clears the short-circuit diagnostics by writing 0 to holding register 3, then turns off all
     ''' ten short-circuit lights. Timer4 is paused for the whole sequence.
     ''' </summary>
-    Private Sub Button_ResetDiagnostica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_ResetDiagnostica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ResetDiagnostica.Click
         Dim risultato As Boolean = True
-        Dim reg() As Integer, crc(0) As Byte
+        Dim reg() As Byte, crc(0) As Byte
 
         Timer4.Stop()
 
@@ -83,6 +83,8 @@ Partial Public Class Procedura_guidata
 
         If regs.Length = 0 Then
             rcvModbusError(Nothing)
+            Timer4.Start()
+            Return
         End If
 
         ' Example: uscita 3 gives mask 1 << 3 = &H8. A register value of &H5 becomes &HD, which
@@ -154,35 +156,35 @@ Partial Public Class Procedura_guidata
     ''' Each button passes its output number minus one, matching the zero-based bit index used by
     ''' ToggleUscita.
     ''' </summary>
-    Private Sub Button_onoff_01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_01.Click
         ToggleUscita(0)
     End Sub
 
-    Private Sub Button_onoff_02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_02.Click
         ToggleUscita(1)
     End Sub
-    Private Sub Button_onoff_03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_03.Click
         ToggleUscita(2)
     End Sub
-    Private Sub Button_onoff_04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_04.Click
         ToggleUscita(3)
     End Sub
-    Private Sub Button_onoff_05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_05.Click
         ToggleUscita(4)
     End Sub
-    Private Sub Button_onoff_06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_06.Click
         ToggleUscita(5)
     End Sub
-    Private Sub Button_onoff_07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_07.Click
         ToggleUscita(6)
     End Sub
-    Private Sub Button_onoff_08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_08.Click
         ToggleUscita(7)
     End Sub
-    Private Sub Button_onoff_09_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_09_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_09.Click
         ToggleUscita(8)
     End Sub
-    Private Sub Button_onoff_10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_onoff_10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_onoff_10.Click
         ToggleUscita(9)
     End Sub
 
