@@ -35,6 +35,10 @@ if [ ! -f "$target" ] && [ -f "$src/$ini" ]; then
         { print }
         END { fine() }' "$src/$ini" | tr -d '\r' > "$target"
 fi
+# The linearisation tables EasyLP's sensors name (FILE paths are relative to the INI's folder).
+if [ -d "$src/Tabelle" ] && [ ! -d "$(dirname "$target")/Tabelle" ]; then
+    cp -r "$src/Tabelle" "$(dirname "$target")/"
+fi
 
 # The line: a pseudo-terminal linked as /dev/ttyUSB0, the module stand-in on its other end.
 if [ -e /dev/ttyUSB0 ]; then echo "/dev/ttyUSB0 is in use" >&2; exit 1; fi

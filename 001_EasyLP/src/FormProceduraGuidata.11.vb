@@ -630,7 +630,7 @@ Partial Public Class FormProceduraGuidata
             cjcFile = clsINI.INI_LEGGI(inifile, Inpt_type.SelectedItem, keyPuntiCJC, "")
             cjcFile = Path.Combine(Path.GetDirectoryName(inifile), cjcFile)
             loadPuntiCJC(cjcFile, cjc_xx, cjc_yy)
-            If cmbCJCK121.SelectedIndex = 0 Then
+            If cmbCJC.SelectedIndex = 0 Then
                 cjc_en = False
             Else
                 cjc_en = True

@@ -29,7 +29,7 @@ Partial Public Class FormProceduraGuidata
 
         Dim m As Integer = 0
         Dim n As Integer = &H185
-        Dim dati(-1) As Integer
+        Dim dati(-1) As Byte
         While m <= 7
             Dim v(3) As Integer
             For i As Integer = 0 To 3
@@ -226,9 +226,8 @@ Partial Public Class FormProceduraGuidata
                     'fix per evitare calcolo con offset=0
                     If CSng(txtOffsetK121.Text) = 0 Then
                         ' Writing back to the box changes what the user sees and what later saves
-                        ' pick up. CSng then parses it with the current culture's decimal
-                        ' separator.
-                        txtOffsetK121.Text = "0,001"
+                        ' pick up.
+                        txtOffsetK121.Text = String.Format("{0}", 0.001)
                     End If
                     If cmbTempUnitK121.SelectedIndex = 0 Then
                         'se unità di misura è gradi C
@@ -484,7 +483,7 @@ Partial Public Class FormProceduraGuidata
             setStato11_new((rcv1(2) And &H800) \ &H800, (rcv1(2) And &H400) \ &H400, (rcv1(2) And &H80) \ &H80, (rcv1(2) And &H40) \ &H40, rcv1b(0), rcv1(3))
 
             'stato 10
-            setStato10(rcv2(0) Mod 256, 0, toInt(rcv1(0)) / 10, toInt(rcv1(1)) / 10, getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100)
+            setStato10(rcv2(0) Mod 256, 0, toInt(rcv1(0)) / 10, toInt(rcv1(1)) / 10, getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100, False)
             'fine operazioni
             pBar1.Value = 100
 
@@ -558,9 +557,9 @@ Partial Public Class FormProceduraGuidata
             If Inpt_typeK121.SelectedIndex = 12 Or Inpt_typeK121.SelectedIndex = 26 Then
                 ' Sensor indexes 12 and 26 keep the scale as received. All others divide the
                 ' tenths by 10.
-                setStato19(rcv2(0) Mod 256, 0, toInt(rcv1(0)), toInt(rcv1(1)), getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100)
+                setStato19(rcv2(0) Mod 256, 0, toInt(rcv1(0)), toInt(rcv1(1)), getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100, True)
             Else
-                setStato19(rcv2(0) Mod 256, 0, toInt(rcv1(0)) / 10, toInt(rcv1(1)) / 10, getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100)
+                setStato19(rcv2(0) Mod 256, 0, toInt(rcv1(0)) / 10, toInt(rcv1(1)) / 10, getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100, True)
             End If
 
             'stato 20

@@ -13,12 +13,8 @@ Partial Public Class FormProceduraGuidata
     ''' it is assigned it is Nothing, not an empty string.
     ''' </summary>
     Public inifile As String
-    ''' <summary>
-    ''' mCom and mRtu are Nothing until they are assigned, so any member access on either one before
-    ''' that throws NullReferenceException.
-    ''' </summary>
-    Private mCom As clsSeriale
-    Private mRtu As clsModbus
+    Private mCom As New clsSeriale
+    Private mRtu As New clsModbus
     ''' <summary>
     ''' Arrays declared without bounds stay Nothing until a ReDim or an assignment. Reading Length
     ''' or an element before then throws, and this applies to tabs, ricautComs, sensorsValue,

@@ -40,7 +40,7 @@ Public Class frmCustomCJC
         _scalaMaxX = 90
         _scalaMinY = -150
         _scalaMaxY = 150
-        _unitx = "�C"
+        _unitx = "°C"
         _unity = "mV"
         titolo = Me.Text
         ' formattazione grafico

@@ -1,0 +1,351 @@
+Imports System.IO
+Imports R = EasyLP.My.Resources.Resources
+
+''' <summary>The jobs on a module: search, read, send, offset calibration, live test, DIP switches.</summary>
+Public Class LavoriConModulo
+
+    <Theory>
+    <InlineData("T121")>
+    <InlineData("T120")>
+    <InlineData("K120")>
+    <InlineData("K121")>
+    Public Sub RicercaAutomaticaRiconosceIlModello(ByVal modello As String)
+        Using l As LineaModulo = Linea(modello), d As New Dialoghi
+            Dim sn As Integer() = Leggi(l.Porta, 35, 2)
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                Assert.Equal(l.Porta, frm.cmbModbusCom.SelectedItem)
+                Assert.Equal({R.ResourceManager.GetString("Connesso" & modello)}, d.Testi.ToArray())
+                Assert.StartsWith(R.ResourceManager.GetString("StConnesso" & modello) & String.Format(" SN : {0:X4}{1:X4}", sn(0), sn(1)), frm.txtStato.Text)
+                Assert.True(frm.btnTestCfg.Enabled)
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RicercaSenzaModulo()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                frm.btnAvanti.PerformClick()
+                frm.btnRicercaAut.PerformClick()
+                Assert.Equal(2, frm.stato)
+                Assert.Equal({R.NonTrovato}, d.Testi.ToArray())
+                Assert.Equal(R.StNonConnesso, frm.txtStato.Text)
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("T121")>
+    <InlineData("T120")>
+    <InlineData("K120")>
+    <InlineData("K121")>
+    Public Sub LeggeLaConfigurazioneDalModulo(ByVal modello As String)
+        Using l As LineaModulo = Linea(modello), d As New Dialoghi
+            Dim id As Integer() = Leggi(l.Porta, 0, 1)
+            Dim sn As Integer() = Leggi(l.Porta, 35, 2)
+            Dim cfg As Integer() = If(modello.EndsWith("120"), Leggi(l.Porta, 37, 6), Leggi(l.Porta, 256, 6))
+            Dim sensore As Integer = If(modello.EndsWith("120"), (cfg(2) And &H800) \ &H800, Leggi(l.Porta, 273, 1)(0) Mod 256)
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnModCfg.PerformClick()
+                frm.btnLoadS311A.PerformClick()
+                Assert.Equal(9, frm.stato)
+                Assert.Equal(CStr(id(0) Mod 256), frm.txtVersione.Text)
+                Assert.Equal(String.Format("{0:X4}{1:X4}", sn(0), sn(1)), frm.txtNumSerie.Text)
+                Assert.Equal(R.noTAG, frm.txtTAG.Text)
+                Dim c As Control() = Campi(frm, modello)
+                If modello.EndsWith("120") Then
+                    Assert.Equal(sensore, DirectCast(c(0), ComboBox).SelectedIndex)
+                Else
+                    Assert.Equal(NomeSensore(frm, sensore), DirectCast(c(0), ComboBox).SelectedItem)
+                End If
+                Assert.Equal({(cfg(0) / 10).ToString("0.0"), (cfg(1) / 10).ToString("0.0")}, {c(4).Text, c(5).Text})
+                Assert.Equal(DirectCast(c(7), ComboBox).Items((cfg(2) And &H400) \ &H400), DirectCast(c(7), ComboBox).SelectedItem)
+                Assert.Equal({R.ResourceManager.GetString("Connesso" & modello), R.ResourceManager.GetString("rcvOk" & If(modello = "T121", "", modello))}, d.Testi.ToArray())
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LetturaSenzaRisposta()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Using l As LineaModulo = Linea("T121")
+                    Connetti(frm)
+                End Using
+                frm.btnModCfg.PerformClick()
+                frm.btnLoadS311A.PerformClick()
+                Assert.Equal(6, frm.stato)
+                Assert.Equal(R.rcvErr, d.Testi.Last())
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FirmwareVecchioNonPrendeLaSceltaNuova()
+        Using l As LineaModulo = Linea("T121"), d As New Dialoghi
+            Scrivi(l.Porta, 1, {1700})
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnNuovaCfg.PerformClick()
+                frm.ComboBoxVersioneFW.SelectedIndex = 1
+                Assert.Equal(0, frm.ComboBoxVersioneFW.SelectedIndex)
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("T121", "t121", 256)>
+    <InlineData("T120", "t120", 37)>
+    <InlineData("K120", "k120rtd", 37)>
+    <InlineData("K121", "k121", 256)>
+    Public Sub CaricaUnFileELoSpedisce(ByVal modello As String, ByVal estensione As String, ByVal primo As Integer)
+        Using l As LineaModulo = Linea(modello), d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Dim file As String = Path.Combine(Path.GetDirectoryName(frm.inifile), "da-spedire." & estensione)
+            IO.File.Copy(Path.Combine(Uscita, "default." & estensione), file)
+            EasyLP.clsINI.INI_SCRIVI(file, "GENERAL", "START SCALE", "-50.0")
+            EasyLP.clsINI.INI_SCRIVI(file, "GENERAL", "END SCALE", "150.0")
+            EasyLP.clsINI.INI_SCRIVI(file, "GENERAL", "SENSOR", If(primo = 37, "1", "8"))
+            Try
+                Connetti(frm)
+                frm.btnModCfg.PerformClick()
+                d.Altro = RispondiFile(file)
+                frm.btnLoadFile.PerformClick()
+                Assert.Equal(7, frm.stato)
+                frm.btnSendS311A.PerformClick()
+                Assert.Equal(R.ResourceManager.GetString("sendOk" & If(modello = "T121", "", modello)), d.Testi.Last())
+                Dim cfg As Integer() = Leggi(l.Porta, primo, 3)
+                Assert.Equal({65536 - 500, 1500}, {cfg(0), cfg(1)})
+                If primo = 37 Then
+                    Assert.Equal(&H800, cfg(2) And &H800)
+                Else
+                    Assert.Equal(3 * 256 + 8, Leggi(l.Porta, 273, 1)(0))
+                End If
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("T121")>
+    <InlineData("T120")>
+    <InlineData("K120")>
+    <InlineData("K121")>
+    Public Sub ScriveLaConfigurazioneERileggendolaTorna(ByVal modello As String)
+        Using l As LineaModulo = Linea(modello), d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnNuovaCfg.PerformClick()
+                d.Altro = Sub(f)
+                              Dim t As frmTAG = TryCast(f, frmTAG)
+                              If t Is Nothing Then Return
+                              t.txtTAG.Text = "TT-" & modello
+                              t.btnOK.PerformClick()
+                          End Sub
+                frm.btnEditTag.PerformClick()
+                EasyLP.clsINI.INI_SCRIVI(frm.inifile, "TAGS", frm.txtNumSerie.Text, "")
+                frm.btnAvanti.PerformClick()
+                Modifica(frm, modello)
+                Dim attesi As String() = Valori(frm, modello)
+                frm.btnAvanti.PerformClick()
+                frm.btnAvanti.PerformClick()
+                Assert.Equal(8, frm.stato)
+                d.Testi.Clear()
+                frm.Btn_InviaCfg.PerformClick()
+                Assert.Equal(R.ResourceManager.GetString("sendOk" & If(modello = "T121", "", modello)), d.Testi.First())
+                frm.btnTornaMenuCfg.PerformClick()
+                frm.btnModCfg.PerformClick()
+                frm.btnLoadS311A.PerformClick()
+                Assert.Equal(9, frm.stato)
+                Assert.Equal(attesi, Valori(frm, modello))
+                If Not modello.EndsWith("120") Then Assert.Equal("TT-" & modello, frm.txtTAG.Text.Trim())
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScritturaSenzaRisposta()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Using l As LineaModulo = Linea("K120")
+                    Connetti(frm)
+                End Using
+                frm.btnNuovaCfg.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.Btn_InviaCfg.PerformClick()
+                Assert.Equal(R.sendErrK120, d.Testi.Last())
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CorrezioneOffsetConFrmOffset()
+        Using l As LineaModulo = Linea("T121"), d As New Dialoghi
+            Scrivi(l.Porta, 41, {&H4000, 0})
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Dim letto As Decimal
+            Try
+                Connetti(frm)
+                frm.btnNuovaCfg.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.cmbNfili.SelectedIndex = 0
+                d.Altro = Sub(f)
+                              Dim o As frmOffset = TryCast(f, frmOffset)
+                              If o Is Nothing OrElse o.numOffset.Value = 0 Then Return
+                              letto = o.numOffset.Value
+                              o.btnOutScale.PerformClick()
+                          End Sub
+                frm.btnCorrezione.PerformClick()
+                Assert.InRange(letto, 1D, 2D)
+                Assert.Equal(letto.ToString("0.00"), frm.txtOffset.Text)
+                Assert.Equal({R.ConnessoT121, R.ccRTD}, d.Testi.ToArray())
+                Assert.Equal({0, 0}, Leggi(l.Porta, 41, 2))
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CorrezioneOffsetSenzaRisposta()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Using l As LineaModulo = Linea("T121")
+                    Connetti(frm)
+                End Using
+                frm.btnNuovaCfg.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.cmbNfili.SelectedIndex = 0
+                frm.txtOffset.Text = "0.50"
+                frm.btnCorrezione.PerformClick()
+                Assert.Equal("0.50", frm.txtOffset.Text)
+                Assert.Equal({R.ConnessoT121, R.ccRTD, R.errReadRRtd}, d.Testi.ToArray())
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("T121")>
+    <InlineData("T120")>
+    <InlineData("K120")>
+    <InlineData("K121")>
+    Public Sub ProvaDalVivoEUscitaManuale(ByVal modello As String)
+        Using l As LineaModulo = Linea(modello), d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnTestCfg.PerformClick()
+                Dim c As Control() = Prova(frm, modello)
+                Dim primo As String = ""
+                Assert.True(Dialoghi.Attendi(Function() c(0).Text <> "" AndAlso c(2).Text <> ""))
+                primo = c(0).Text
+                Assert.True(Dialoghi.Attendi(Function() c(0).Text <> primo))
+                Assert.Equal(R.outputAUT, c(3).Text)
+                DirectCast(c(4), Button).PerformClick()
+                Assert.True(Dialoghi.Attendi(Function() c(3).Text = R.outputMAN))
+                c(1).Text = "50"
+                Assert.True(Dialoghi.Attendi(Function() c(2).Text = "12.00"))
+                frm.btnIndietro.PerformClick()
+                Assert.Equal(5, frm.stato)
+                Dim reg As Integer() = Leggi(l.Porta, 24, 4)
+                Assert.Equal(12000, reg(0))
+                Assert.Equal(&H200, reg(3) And &H200)
+                Assert.Equal({R.ResourceManager.GetString("Connesso" & modello)}, d.Testi.ToArray())
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProvaDalVivoSenzaRisposta()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Using l As LineaModulo = Linea("K121")
+                    Connetti(frm)
+                End Using
+                frm.btnTestCfg.PerformClick()
+                Assert.True(Dialoghi.Attendi(Function() d.Testi.Contains(R.NonConnessoK121)))
+                frm.btnIndietro.PerformClick()
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DipSwitchDelK120ComeLiRiportaIlModulo()
+        Using l As LineaModulo = Linea("K120"), d As New Dialoghi
+            Scrivi(l.Porta, 28, {&H5A0F})
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnModCfg.PerformClick()
+                frm.btnLoadS311A.PerformClick()
+                Assert.Equal({&H5A, &HF}, {frm.dip1.value, frm.dip2.value})
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DueFiliConOffsetZeroSpedisceUnMillesimo()
+        Using l As LineaModulo = Linea("K121"), d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnNuovaCfg.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.cmbNfiliK121.SelectedIndex = 0
+                frm.btnAvanti.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.Btn_InviaCfg.PerformClick()
+                Assert.Equal(R.sendOkK121, d.Testi.Last())
+                Assert.Equal(0.001F, Virgola(Leggi(l.Porta, 260, 2), 0))
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>The live-test page of a model: measurement, output %, output mA, auto/manual label, its button.</summary>
+    Private Function Prova(ByVal f As FormProceduraGuidata, ByVal modello As String) As Control()
+        Select Case modello
+            Case "T121" : Return {f.txtValMis, f.txtOutPerc, f.txtOutmA, f.lblTestAutMan, f.btnAutMan}
+            Case "T120" : Return {f.txtMisuraTT120, f.txtUscitaPercTT120, f.txtUscitamATT120, f.lblAutManTT120, f.btnAutManTT120}
+            Case "K120" : Return {f.txtMisuraTK120, f.txtUscitaPercTK120, f.txtUscitamATK120, f.lblAutManTK120, f.btnAutManTK120}
+            Case Else : Return {f.txtValMisK121, f.txtOutPercK121, f.txtOutmAK121, f.lblTestAutManK121, f.btnAutManK121}
+        End Select
+    End Function
+End Class
