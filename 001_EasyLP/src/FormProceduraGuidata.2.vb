@@ -763,7 +763,7 @@ Partial Public Class FormProceduraGuidata
 
     End Sub
 
-    Private Sub btnRicercaMan_Click(sender As Object, e As EventArgs)
+    Private Sub btnRicercaMan_Click(sender As Object, e As EventArgs) Handles btnRicercaMan.Click
         stato = 4
 
         nuovaTab()

@@ -18,6 +18,7 @@ Partial Class FormProceduraGuidata
     Friend WithEvents Label13 As Label
     Friend WithEvents btnOffline As Button
     Friend WithEvents btnRicercaAut As Button
+    Friend WithEvents btnRicercaMan As Button
     Friend WithEvents Label107 As Label
     Friend WithEvents Label106 As Label
     Friend WithEvents btnStopRicAut As Button
@@ -89,6 +90,7 @@ Partial Class FormProceduraGuidata
         Me.TabPage3 = New EasyLP.DratefenTabPage()
         Me.Label13 = New System.Windows.Forms.Label()
         Me.btnRicercaAut = New System.Windows.Forms.Button()
+        Me.btnRicercaMan = New System.Windows.Forms.Button()
         Me.Label33 = New System.Windows.Forms.Label()
         Me.btnOffline = New System.Windows.Forms.Button()
         Me.Label102 = New System.Windows.Forms.Label()
@@ -539,6 +541,7 @@ Partial Class FormProceduraGuidata
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.SelectedIndex = 0
         Me.TabControl1.Size = New System.Drawing.Size(792, 500)
+        Me.TabControl1.TabStop = False
         '
         'TabPage1
         '
@@ -628,6 +631,7 @@ Partial Class FormProceduraGuidata
         '
         Me.TabPage3.Controls.Add(Me.Label13)
         Me.TabPage3.Controls.Add(Me.btnRicercaAut)
+        Me.TabPage3.Controls.Add(Me.btnRicercaMan)
         Me.TabPage3.Controls.Add(Me.Label33)
         Me.TabPage3.Controls.Add(Me.btnOffline)
         Me.TabPage3.Controls.Add(Me.Label102)
@@ -650,6 +654,13 @@ Partial Class FormProceduraGuidata
         Me.btnRicercaAut.Size = New System.Drawing.Size(220, 70)
         Me.btnRicercaAut.Text = "Automatic search"
         Me.btnRicercaAut.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
+        'btnRicercaMan
+        '
+        Me.btnRicercaMan.Location = New System.Drawing.Point(60, 230)
+        Me.btnRicercaMan.Name = "btnRicercaMan"
+        Me.btnRicercaMan.Size = New System.Drawing.Size(220, 40)
+        Me.btnRicercaMan.Text = "Manual search"
         '
         'Label33
         '

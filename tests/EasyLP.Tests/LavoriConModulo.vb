@@ -41,6 +41,26 @@ Public Class LavoriConModulo
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RicercaManualeSullaPortaScelta()
+        Using l As LineaModulo = Linea("T121"), d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                frm.btnAvanti.PerformClick()
+                ' A click gives the button the focus, then nuovaTab removes the page that holds it.
+                frm.btnRicercaMan.Focus()
+                frm.btnRicercaMan.PerformClick()
+                Assert.Equal(4, frm.stato)
+                frm.cmbModbusCom.SelectedItem = l.Porta
+                frm.btnAvanti.PerformClick()
+                Assert.Equal(5, frm.stato)
+                Assert.Equal({R.ConnessoT121}, d.Testi.ToArray())
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("T121")>
     <InlineData("T120")>

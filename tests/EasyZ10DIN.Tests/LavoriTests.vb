@@ -39,6 +39,18 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
+    Public Sub PulsanteConIlFuoco_LaPaginaCambia()
+        ' A click gives the button the focus, then nuovaTab removes the page that holds it.
+        Using g As New Guida()
+            g.f.btnAvanti.PerformClick()
+            g.f.btnAvanti.PerformClick()
+            g.f.btnOffline.Focus()
+            g.f.btnOffline.PerformClick()
+            Assert.Same(g.f.TabPage27, g.Pagina())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Offline_PoiInvioTrovaIlModulo()
         Using linea As New LineaModulo("DIN", 1, TTY), g As New Guida()
             g.f.btnAvanti.PerformClick()
