@@ -80,31 +80,11 @@ Friend Module Banco
 
     ''' <summary>Registers of the module at address 1, read with the program's settings.</summary>
     Public Function Leggi(ByVal porta As String, ByVal primo As Integer, ByVal quanti As Integer) As Integer()
-        Dim com As New Controlli.clsSeriale
-        Dim rtu As New Controlli.clsModbus
-        com.Serial_Open(porta, 9600, Parity.None, 8, StopBits.One, 500, Handshake.None)
-        rtu.Modbus_setSerial(com)
-        rtu.Timeout = 500
-        rtu.nRetry = 3
-        Try
-            Return rtu.Read_Holding_Registers(primo, quanti)
-        Finally
-            com.Serial_Close()
-        End Try
+        Return LineaModulo.SulModulo(porta, Function(rtu) rtu.Read_Holding_Registers(primo, quanti))
     End Function
 
     Public Sub Scrivi(ByVal porta As String, ByVal primo As Integer, ByVal valori As Integer())
-        Dim com As New Controlli.clsSeriale
-        Dim rtu As New Controlli.clsModbus
-        com.Serial_Open(porta, 9600, Parity.None, 8, StopBits.One, 500, Handshake.None)
-        rtu.Modbus_setSerial(com)
-        rtu.Timeout = 500
-        rtu.nRetry = 3
-        Try
-            Assert.NotEmpty(rtu.Write_Multiple_Register(primo, valori.Length, valori))
-        Finally
-            com.Serial_Close()
-        End Try
+        Assert.NotEmpty(LineaModulo.SulModulo(porta, Function(rtu) rtu.Write_Multiple_Register(primo, valori.Length, valori)))
     End Sub
 
     ''' <summary>Two registers, high word first, as the module keeps a float.</summary>

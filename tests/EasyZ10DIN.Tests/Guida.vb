@@ -64,43 +64,18 @@ Friend Class Guida
 
     ''' <summary>Reads registers of the module on its own port (the wizard has closed its own).</summary>
     Public Shared Function LeggiModulo(ByVal porta As String, ByVal start As Integer, ByVal n As Integer) As Integer()
-        Return SulModulo(porta, Function(m) m.Read_Holding_Registers(start, n))
+        Return LineaModulo.SulModulo(porta, Function(m) m.Read_Holding_Registers(start, n))
     End Function
 
     ''' <summary>Sets a register of the module, as its own state (firmware, identity) would be.</summary>
     Public Shared Sub ScriviModulo(ByVal porta As String, ByVal reg As Integer, ByVal valore As Integer)
-        Assert.NotEmpty(SulModulo(porta, Function(m) m.Write_Single_Register(reg, valore)))
+        Assert.NotEmpty(LineaModulo.SulModulo(porta, Function(m) m.Write_Single_Register(reg, valore)))
     End Sub
-
-    Private Shared Function SulModulo(Of T)(ByVal porta As String, ByVal richiesta As Func(Of Controlli.clsModbus, T)) As T
-        Dim mCom As New Controlli.clsSeriale
-        Dim mRtu As New Controlli.clsModbus
-        mCom.Serial_Open(porta, 38400, Parity.None, 8, StopBits.One, 300, Handshake.None)
-        mRtu.Modbus_setSerial(mCom)
-        mRtu.Timeout = 800
-        mRtu.nRetry = 3
-        Try
-            Return richiesta(mRtu)
-        Finally
-            mCom.Serial_Close()
-        End Try
-    End Function
 
     ''' <summary>Answers the next file dialog with the given path.</summary>
     Public Sub RispondiFile(ByVal percorso As String)
-        dlg.Altro = Sub(d As Form)
-                        Dim nome As ComboBox = Tutti(d).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
-                        Dim ok As Button = Tutti(d).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
-                        If nome Is Nothing OrElse ok Is Nothing Then Return
-                        dlg.Altro = Nothing
-                        nome.Text = percorso
-                        ok.PerformClick()
-                    End Sub
+        dlg.RispondiFile(percorso)
     End Sub
-
-    Private Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Tutti(x)))
-    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         f.Timer2.Stop()

@@ -56,43 +56,18 @@ Friend Class Banco
     End Sub
 
     Public Sub Scrivi(ByVal porta As String, ByVal reg As Integer, ByVal valore As Integer)
-        Modulo(porta, Function(m) m.Write_Single_Register(reg, valore))
+        LineaModulo.SulModulo(porta, Function(m) m.Write_Single_Register(reg, valore))
     End Sub
 
     ''' <summary>Reads registers of the module on its own port (the wizard has closed its own).</summary>
     Public Shared Function Leggi(ByVal porta As String, ByVal start As Integer, ByVal n As Integer) As Integer()
-        Return Modulo(porta, Function(m) m.Read_Holding_Registers(start, n))
-    End Function
-
-    Private Shared Function Modulo(Of T)(ByVal porta As String, ByVal azione As Func(Of Controlli.clsModbus, T)) As T
-        Dim mCom As New Controlli.clsSeriale
-        Dim mRtu As New Controlli.clsModbus
-        mCom.Serial_Open(porta, 38400, Parity.None, 8, StopBits.One, 300, Handshake.None)
-        mRtu.Modbus_setSerial(mCom)
-        mRtu.Timeout = 800
-        mRtu.nRetry = 3
-        Try
-            Return azione(mRtu)
-        Finally
-            mCom.Serial_Close()
-        End Try
+        Return LineaModulo.SulModulo(porta, Function(m) m.Read_Holding_Registers(start, n))
     End Function
 
     ''' <summary>Answers the next file dialog with the given path.</summary>
     Public Sub RispondiFile(ByVal percorso As String)
-        dlg.Altro = Sub(d As Form)
-                        Dim nome As ComboBox = Tutti(d).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
-                        Dim ok As Button = Tutti(d).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
-                        If nome Is Nothing OrElse ok Is Nothing Then Return
-                        dlg.Altro = Nothing
-                        nome.Text = percorso
-                        ok.PerformClick()
-                    End Sub
+        dlg.RispondiFile(percorso)
     End Sub
-
-    Private Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Tutti(x)))
-    End Function
 
     ''' <summary>The green of led_acceso, told from the grey of led_spento by the centre pixel.</summary>
     Public Shared Function Acceso(ByVal p As PictureBox) As Boolean

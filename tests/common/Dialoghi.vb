@@ -29,6 +29,22 @@ Public Class Dialoghi
         Next
     End Sub
 
+    ''' <summary>Answers the next file dialog (Mono's own form) with the given path.</summary>
+    Public Sub RispondiFile(ByVal percorso As String)
+        Altro = Sub(d As Form)
+                    Dim nome As ComboBox = Tutti(d).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
+                    Dim ok As Button = Tutti(d).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
+                    If nome Is Nothing OrElse ok Is Nothing Then Return
+                    Altro = Nothing
+                    nome.Text = percorso
+                    ok.PerformClick()
+                End Sub
+    End Sub
+
+    Private Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Tutti(x)))
+    End Function
+
     ''' <summary>Pumps the message loop until cond holds or ms pass; returns cond.</summary>
     Public Shared Function Attendi(ByVal cond As Func(Of Boolean), Optional ByVal ms As Integer = 10000) As Boolean
         Dim limite As Date = Date.Now.AddMilliseconds(ms)

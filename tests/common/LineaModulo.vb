@@ -44,6 +44,21 @@ Public Class LineaModulo
         Return d.FullName
     End Function
 
+    ''' <summary>Runs a request on the module through its own port, as a second master (the stand-in answers at any baud).</summary>
+    Public Shared Function SulModulo(Of T)(ByVal porta As String, ByVal richiesta As Func(Of Controlli.clsModbus, T)) As T
+        Dim mCom As New Controlli.clsSeriale
+        Dim mRtu As New Controlli.clsModbus
+        mCom.Serial_Open(porta, 38400, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, 300, IO.Ports.Handshake.None)
+        mRtu.Modbus_setSerial(mCom)
+        mRtu.Timeout = 800
+        mRtu.nRetry = 3
+        Try
+            Return richiesta(mRtu)
+        Finally
+            mCom.Serial_Close()
+        End Try
+    End Function
+
     Private Shared Function EsisteLink(ByVal percorso As String) As Boolean
         Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("test", "-L " & percorso) With {.UseShellExecute = False})
         p.WaitForExit()
