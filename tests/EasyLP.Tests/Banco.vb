@@ -63,19 +63,10 @@ Friend Module Banco
         Return Sub(f)
                    If fatto OrElse f.GetType().Name <> "DialogForm" Then Return
                    fatto = True
-                   Dim tutti As List(Of Control) = Figli(f)
+                   Dim tutti As List(Of Control) = Dialoghi.Tutti(f).ToList()
                    tutti.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = percorso
                    tutti.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
                End Sub
-    End Function
-
-    Public Function Figli(ByVal c As Control) As List(Of Control)
-        Dim l As New List(Of Control)
-        For Each x As Control In c.Controls
-            l.Add(x)
-            l.AddRange(Figli(x))
-        Next
-        Return l
     End Function
 
     ''' <summary>Registers of the module at address 1, read with the program's settings.</summary>

@@ -31,7 +31,7 @@ Public Class SensoreCustomTests
         ElseIf d.GetType().Name = "DialogForm" Then
             Dim percorso As String = file.Dequeue()
             If percorso Is Nothing Then
-                Figli(d).OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
+                Dialoghi.Tutti(d).OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
             Else
                 RispondiFile(percorso)(d)
             End If

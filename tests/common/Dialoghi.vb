@@ -41,7 +41,8 @@ Public Class Dialoghi
                 End Sub
     End Sub
 
-    Private Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
+    ''' <summary>Every control inside c, depth first.</summary>
+    Public Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Tutti(x)))
     End Function
 
