@@ -2,9 +2,9 @@
 # Start command: runs one program against the module stand-in on /dev/ttyUSB0.
 #   stubs/start.sh <EasyLP|EasyZ10DIN|EasyZ10DOUT> [model] [address]
 # model: T121 (default), T120, K120, K121 for EasyLP; DIN for EasyZ10DIN; DOUT for EasyZ10DOUT.
-# Builds when needed, installs the program's shipped INI into $HOME/Dratefen/... when absent (as an
-# installer would) with [GENERAL] UPDATE pointing at the stand-in feed, starts the line (socat +
-# ModuleSim) and runs the program under Mono; the line stops when the program exits.
+# Builds when needed, puts EasyLP's stand-in tools beside EasyLP.exe when absent, installs the
+# program's shipped INI into $HOME/Dratefen/... when absent (as an installer would) with [GENERAL]
+# UPDATE pointing at the stand-in feed, starts the line (socat + ModuleSim) and runs the program under Mono; the line stops when the program exits.
 set -e
 root=$(cd "$(dirname "$0")/.." && pwd)
 cd "$root"
@@ -38,6 +38,13 @@ fi
 # The linearisation tables EasyLP's sensors name (FILE paths are relative to the INI's folder).
 if [ -d "$src/Tabelle" ] && [ ! -d "$(dirname "$target")/Tabelle" ]; then
     cp -r "$src/Tabelle" "$(dirname "$target")/"
+fi
+
+# EasyLP's external curve tools: the stand-in beside EasyLP.exe under both names, when absent.
+if [ "$proj" = EasyLP ]; then
+    for tool in "Linearizzatore KT121.exe" "Linearizzatore K121-S311A.exe"; do
+        [ -f "$bin/$tool" ] || cp stubs/Linearizzatore/bin/Debug/net48/Linearizzatore.exe "$bin/$tool"
+    done
 fi
 
 # The line: a pseudo-terminal linked as /dev/ttyUSB0, the module stand-in on its other end.

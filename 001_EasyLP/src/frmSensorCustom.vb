@@ -255,8 +255,8 @@ Public Class frmSensorCustom
         ls.Filter = "txt (*.txt) |*.txt"
         If ls.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim f As String = ls.FileName
-            loadCfgDaFile(f)
             oked = False
+            loadCfgDaFile(f)
             checkOked()
             ' Called directly so a loaded file is fitted at once. This also runs while btnAggiorna
             ' is disabled for CJC.

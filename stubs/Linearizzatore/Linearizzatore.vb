@@ -1,6 +1,6 @@
 ' Stand-in for EasyLP's external tools "Linearizzatore KT121.exe" and "Linearizzatore K121-S311A.exe"
-' (EasyLP starts them from the custom-sensor form and waits until they exit). Built once and
-' placed beside EasyLP.exe under both names; it notes its run in Linearizzatore.log beside
+' (EasyLP starts them from the custom-sensor form and waits until they exit). stubs/start.sh puts it
+' beside EasyLP.exe under both names; it notes its run in Linearizzatore.log beside
 ' itself and exits.
 Module Linearizzatore
     Sub Main()

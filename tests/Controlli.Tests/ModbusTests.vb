@@ -11,10 +11,11 @@ Public Class ModbusTests
     Private ReadOnly modulo As SerialPort
     Private ReadOnly ser As New Controlli.clsSeriale
     Private ReadOnly rtu As New Controlli.clsModbus
+    Private ReadOnly linea As String = IO.Path.Combine(cartella, "a")
 
     Public Sub New()
         IO.Directory.CreateDirectory(cartella)
-        Dim a As String = IO.Path.Combine(cartella, "a"), b As String = IO.Path.Combine(cartella, "b")
+        Dim a As String = linea, b As String = IO.Path.Combine(cartella, "b")
         socat = Process.Start("socat", String.Format("pty,link={0},raw,echo=0 pty,link={1},raw,echo=0", a, b))
         Dim limite As Date = Date.Now.AddSeconds(5)
         While Not (IO.File.Exists(a) AndAlso IO.File.Exists(b)) AndAlso Date.Now < limite
@@ -103,6 +104,16 @@ Public Class ModbusTests
         Dim t = Gioca(8, Function(i) ConCRC(1, 6, 0, 21, 0, 1))
         Assert.NotEmpty(rtu.Write_Single_Register(21, 1))
         Assert.True(ser.Serial_isOpen())
+    End Sub
+
+    <Fact>
+    Public Sub ParitaPariEDispari_LaLineaSiApreDueVolteELegge()
+        For Each p As Parity In New Parity() {Parity.Even, Parity.Even, Parity.Odd, Parity.Odd}
+            ser.Serial_Close()
+            ser.Serial_Open(linea, 9600, p, 8, StopBits.One, 300, Handshake.None)
+            Dim t = Gioca(8, Function(i) ConCRC(1, 3, 2, 0, 7))
+            Assert.Equal(New Integer() {7}, rtu.Read_Holding_Registers(5, 1))
+        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -21,11 +21,11 @@ Public Class LavoriSenzaModulo
     End Sub
 
     <Theory>
-    <InlineData("T121", 10, "Pt100")>
-    <InlineData("T120", 13, "Pt100")>
-    <InlineData("K120", 16, "Pt100")>
-    <InlineData("K121", 19, "Pt100")>
-    Public Sub NuovaConfigurazioneDalFileDelModello(ByVal modello As String, ByVal pagina As Integer, ByVal sensore As String)
+    <InlineData("T121", 10)>
+    <InlineData("T120", 13)>
+    <InlineData("K120", 16)>
+    <InlineData("K121", 19)>
+    Public Sub NuovaConfigurazioneDalFileDelModello(ByVal modello As String, ByVal pagina As Integer)
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
@@ -35,7 +35,7 @@ Public Class LavoriSenzaModulo
                 frm.btnAvanti.PerformClick()
                 Assert.Equal(pagina, frm.stato)
                 Dim v As String() = Valori(frm, modello)
-                If modello.EndsWith("1") Then Assert.Equal(sensore, v(0))
+                If modello.EndsWith("1") Then Assert.Equal("Pt100", v(0))
                 Assert.Equal("°C", v(1))
                 Assert.Equal(R.nfili3, v(2))
                 Assert.Equal("0.0", v(4))

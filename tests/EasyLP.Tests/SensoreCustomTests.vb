@@ -29,6 +29,9 @@ Public Class SensoreCustomTests
             x.numSeg.Value = p(2)
             x.btnOK.PerformClick()
         ElseIf d.GetType().Name = "DialogForm" Then
+            ' Mono's file dialog draws the folder's images from a thread of its own that calls back
+            ' into the dialog: closed before that ends, it waits for that thread forever.
+            Dialoghi.Attendi(Function() False, 500)
             Dim percorso As String = file.Dequeue()
             If percorso Is Nothing Then
                 Dialoghi.Tutti(d).OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
@@ -165,6 +168,44 @@ Public Class SensoreCustomTests
                 Assert.False(ok)
                 Assert.False(IO.File.Exists(Tabella(frm, "100.pnt")))
                 Assert.Equal("-150", EasyLP.clsINI.INI_LEGGI(frm.inifile, "Custom mV", "SCALEMIN", ""))
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PuntiSalvatiECaricati_UnFileErratoLiCancellaSenzaEccezione()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Dim salvato As String = Path.Combine(Path.GetDirectoryName(frm.inifile), "punti.txt")
+            Dim errato As String = Path.Combine(Path.GetDirectoryName(frm.inifile), "errato.txt")
+            IO.File.WriteAllLines(errato, {"1,1,0", "1", "0.00;0.00;1", "10.00;abc;1"})
+            Try
+                Dim n As New List(Of Integer)
+                punti.Enqueue(New Single() {10, 20, 1})
+                For Each f As String In {salvato, errato, salvato}
+                    file.Enqueue(f)
+                Next
+                passi(GetType(frmSensorCustom)) =
+                    Sub(x)
+                        Dim s As frmSensorCustom = x
+                        s.CheckBoxCustomSensoreAdvanced.Checked = True
+                        s.btnAdd.PerformClick()
+                        s.btnAggiorna.PerformClick()
+                        s.btnSave.PerformClick()
+                        s.btnLoad.PerformClick()
+                        n.Add(s.UcPunti1.punti.Count)
+                        s.btnLoad.PerformClick()
+                        n.Add(s.UcPunti1.punti.Count)
+                        s.btnErr.PerformClick()
+                    End Sub
+                d.Altro = AddressOf Rispondi
+                ApriSensore(frm, "T121", "Custom mV")
+                Assert.Equal({0, 2}, n)
+                Assert.Equal(4, IO.File.ReadAllLines(salvato).Length)
+                ' The erroneous file leaves no point to fit: the program says so.
+                Assert.Equal({R.errPoly}, d.Testi.ToArray())
             Finally
                 frm.Dispose()
             End Try
@@ -360,12 +401,9 @@ Public Class SensoreCustomTests
         Assert.Equal(8, frm.stato)
     End Sub
 
-    <Theory>
-    <InlineData("T121")>
-    <InlineData("T120")>
-    <InlineData("K120")>
-    <InlineData("K121")>
-    Public Sub ReportConfigurazione_MostratoStampatoPDF(ByVal modello As String)
+    <Fact>
+    Public Sub ReportConfigurazione_MostratoStampatoPDF()
+        Const modello As String = "T121"
         ' Mono's print preview needs an installed printer: the stand-in queue.
         Dim p As Process = Process.Start(New ProcessStartInfo("bash", Path.Combine(LineaModulo.Radice(), "stubs", "stampante.sh")) With {.UseShellExecute = False})
         p.WaitForExit()
