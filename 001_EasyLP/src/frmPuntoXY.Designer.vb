@@ -16,6 +16,7 @@ Partial Class frmPuntoXY
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPuntoXY))
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -56,7 +57,7 @@ Partial Class frmPuntoXY
         Me.Label3.ForeColor = System.Drawing.Color.White
         Me.Label3.Location = New System.Drawing.Point(20, 90)
         Me.Label3.Name = "Label3"
-        Me.Label3.Text = "Segment"
+        resources.ApplyResources(Me.Label3, "Label3")
         '
         'numX
         '
@@ -109,7 +110,7 @@ Partial Class frmPuntoXY
         Me.btnOK.Location = New System.Drawing.Point(60, 124)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(70, 50)
-        Me.btnOK.Text = "OK"
+        resources.ApplyResources(Me.btnOK, "btnOK")
         Me.btnOK.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnOK.TabIndex = 3
         Me.btnOK.UseVisualStyleBackColor = True
@@ -123,7 +124,7 @@ Partial Class frmPuntoXY
         Me.btnAnnulla.Location = New System.Drawing.Point(150, 124)
         Me.btnAnnulla.Name = "btnAnnulla"
         Me.btnAnnulla.Size = New System.Drawing.Size(70, 50)
-        Me.btnAnnulla.Text = "Cancel"
+        resources.ApplyResources(Me.btnAnnulla, "btnAnnulla")
         Me.btnAnnulla.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnAnnulla.TabIndex = 4
         Me.btnAnnulla.UseVisualStyleBackColor = True

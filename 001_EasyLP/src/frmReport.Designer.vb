@@ -16,6 +16,7 @@ Partial Class frmReport
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReport))
         Me.pnlReport = New System.Windows.Forms.Panel()
         Me.picReport = New System.Windows.Forms.PictureBox()
         Me.btnPrint = New System.Windows.Forms.Button()
@@ -54,7 +55,7 @@ Partial Class frmReport
         Me.btnPrint.Location = New System.Drawing.Point(648, 582)
         Me.btnPrint.Name = "btnPrint"
         Me.btnPrint.Size = New System.Drawing.Size(70, 50)
-        Me.btnPrint.Text = "Print"
+        resources.ApplyResources(Me.btnPrint, "btnPrint")
         Me.btnPrint.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnPrint.TabIndex = 1
         Me.btnPrint.UseVisualStyleBackColor = True
@@ -82,7 +83,7 @@ Partial Class frmReport
         Me.btnChiudi.Location = New System.Drawing.Point(802, 582)
         Me.btnChiudi.Name = "btnChiudi"
         Me.btnChiudi.Size = New System.Drawing.Size(70, 50)
-        Me.btnChiudi.Text = "Close"
+        resources.ApplyResources(Me.btnChiudi, "btnChiudi")
         Me.btnChiudi.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnChiudi.TabIndex = 3
         Me.btnChiudi.UseVisualStyleBackColor = True
@@ -99,7 +100,7 @@ Partial Class frmReport
         Me.MinimizeBox = False
         Me.Name = "frmReport"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Report"
+        resources.ApplyResources(Me, "$this")
         Me.pnlReport.ResumeLayout(False)
         Me.pnlReport.PerformLayout()
         CType(Me.picReport, System.ComponentModel.ISupportInitialize).EndInit()

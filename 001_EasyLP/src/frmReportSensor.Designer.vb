@@ -16,6 +16,7 @@ Partial Class frmReportSensor
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReportSensor))
         Me.lblTitolo = New System.Windows.Forms.Label()
         Me.lblData = New System.Windows.Forms.Label()
         Me.picCurva = New System.Windows.Forms.PictureBox()
@@ -36,7 +37,7 @@ Partial Class frmReportSensor
         Me.lblTitolo.Location = New System.Drawing.Point(12, 12)
         Me.lblTitolo.Name = "lblTitolo"
         Me.lblTitolo.TabIndex = 0
-        Me.lblTitolo.Text = "Custom sensor report"
+        resources.ApplyResources(Me.lblTitolo, "lblTitolo")
         '
         'lblData
         '
@@ -90,7 +91,7 @@ Partial Class frmReportSensor
         Me.btnChiudi.Location = New System.Drawing.Point(730, 480)
         Me.btnChiudi.Name = "btnChiudi"
         Me.btnChiudi.Size = New System.Drawing.Size(70, 50)
-        Me.btnChiudi.Text = "Close"
+        resources.ApplyResources(Me.btnChiudi, "btnChiudi")
         Me.btnChiudi.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnChiudi.TabIndex = 3
         Me.btnChiudi.UseVisualStyleBackColor = True
@@ -111,7 +112,7 @@ Partial Class frmReportSensor
         Me.MinimizeBox = False
         Me.Name = "frmReportSensor"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Report"
+        resources.ApplyResources(Me, "$this")
         CType(Me.picCurva, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()

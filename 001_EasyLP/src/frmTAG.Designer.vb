@@ -16,6 +16,7 @@ Partial Class frmTAG
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmTAG))
         Me.Label1 = New System.Windows.Forms.Label()
         Me.lblNumSerie = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -32,7 +33,7 @@ Partial Class frmTAG
         Me.Label1.Location = New System.Drawing.Point(12, 15)
         Me.Label1.Name = "Label1"
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Serial number"
+        resources.ApplyResources(Me.Label1, "Label1")
         '
         'lblNumSerie
         '
@@ -72,7 +73,7 @@ Partial Class frmTAG
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(85, 30)
         Me.btnOK.TabIndex = 4
-        Me.btnOK.Text = "OK"
+        resources.ApplyResources(Me.btnOK, "btnOK")
         Me.btnOK.UseVisualStyleBackColor = True
         '
         'btnAnnulla
@@ -85,7 +86,7 @@ Partial Class frmTAG
         Me.btnAnnulla.Name = "btnAnnulla"
         Me.btnAnnulla.Size = New System.Drawing.Size(85, 30)
         Me.btnAnnulla.TabIndex = 5
-        Me.btnAnnulla.Text = "Cancel"
+        resources.ApplyResources(Me.btnAnnulla, "btnAnnulla")
         Me.btnAnnulla.UseVisualStyleBackColor = True
         '
         'frmTAG
