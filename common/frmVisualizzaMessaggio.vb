@@ -16,6 +16,7 @@ Public Class frmVisualizzaMessaggio
     Public lblMessaggio As New Label()
 
     Public Sub New(ByVal tipo As btn_bbox, ByVal testo As String, ByVal posizione As Point, ByVal dimensione As Size)
+        Dim resources As New System.ComponentModel.ComponentResourceManager(GetType(frmVisualizzaMessaggio))
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -29,14 +30,14 @@ Public Class frmVisualizzaMessaggio
         btnOK.DialogResult = DialogResult.OK
         btnNo.DialogResult = DialogResult.Cancel
         If tipo = btn_bbox.NoYes Then
-            btnOK.Text = "Yes"
-            btnNo.Text = "No"
+            btnOK.Text = resources.GetString("Yes")
+            btnNo.Text = resources.GetString("No")
             btnOK.SetBounds(228, 132, 86, 28)
             btnNo.SetBounds(322, 132, 86, 28)
             Me.Controls.Add(btnNo)
             Me.CancelButton = btnNo
         Else
-            btnOK.Text = "OK"
+            btnOK.Text = resources.GetString("OK")
             btnOK.SetBounds(322, 132, 86, 28)
             Me.CancelButton = btnOK
         End If
