@@ -40,7 +40,7 @@ Public Class clsModbus
         For i As Integer = 0 To n - 1
             crc = crc Xor b(i)
             For j As Integer = 1 To 8
-                crc = If((crc And 1) <> 0, (crc >> 1) Xor &HA001, crc >> 1)
+                crc = IIf((crc And 1) <> 0, (crc >> 1) Xor &HA001, crc >> 1)
             Next
         Next
         Return crc

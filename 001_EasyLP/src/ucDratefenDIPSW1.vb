@@ -23,7 +23,7 @@ Public Class ucDratefenDIPSW1
         MyBase.OnPaint(e)
         Dim w As Integer = Width \ 8
         For i As Integer = 0 To 7
-            e.Graphics.DrawImage(If((value And (1 << i)) <> 0, imgOn, imgOff), i * w + 2, 0, w - 4, Height - 16)
+            e.Graphics.DrawImage(CType(IIf((value And (1 << i)) <> 0, imgOn, imgOff), Image), i * w + 2, 0, w - 4, Height - 16)
             TextRenderer.DrawText(e.Graphics, CStr(i + 1), Font, New Rectangle(i * w, Height - 16, w, 16), ForeColor)
         Next
     End Sub

@@ -127,7 +127,7 @@ Module ModuleSim
         For i As Integer = 0 To n - 1
             crc = crc Xor b(i)
             For j As Integer = 1 To 8
-                crc = If((crc And 1) <> 0, (crc >> 1) Xor &HA001, crc >> 1)
+                crc = IIf((crc And 1) <> 0, (crc >> 1) Xor &HA001, crc >> 1)
             Next
         Next
         Return crc
@@ -160,7 +160,7 @@ Module ModuleSim
                 reg(22) = 800                       ' firmware release (> 745)
                 reg(24) = 1                         ' Modbus settings from the DIP switches
             Case "T121", "K121", "T120", "K120"
-                reg(0) = If(modello = "T121", &H3803, If(modello = "K121", &H3E03, If(modello = "T120", &H2703, &H2403)))
+                reg(0) = IIf(modello = "T121", &H3803, IIf(modello = "K121", &H3E03, IIf(modello = "T120", &H2703, &H2403)))
                 reg(1) = 1750                       ' firmware (T121: >= 1722 is the new firmware)
                 reg(35) = &H12                      ' serial number
                 reg(36) = &H3400 + Array.IndexOf(New String() {"T121", "T120", "K120", "K121"}, modello)
@@ -171,7 +171,7 @@ Module ModuleSim
                     reg(37) = 0 : reg(38) = 1000    ' scale 0.0 .. 100.0
                 Else
                     reg(256) = 0 : reg(257) = 1000  ' scale 0.0 .. 100.0
-                    reg(258) = If(modello = "T121", &H20, 0) ' configuration bits (20h: new firmware)
+                    reg(258) = IIf(modello = "T121", &H20, 0) ' configuration bits (20h: new firmware)
                     reg(262) = CrcConfigurazione()  ' CRC16 of 256-261
                     reg(263) = 3600 : reg(49) = 3600 ' mA on fail (read back at 31h)
                     reg(272) = &H101 : reg(273) = &H100 ' linearisation table: Pt100 (type 1, id 0)
@@ -232,7 +232,7 @@ Module ModuleSim
                     ' Supply swings between 18.0 and 25.0 V; bit 6 of the status reports it below
                     ' the threshold (low byte of register 15) while the supply diagnostic is on.
                     Dim fase As Integer = CInt(passo Mod 28)
-                    reg(8) = 180 + 5 * If(fase < 14, fase, 28 - fase)
+                    reg(8) = 180 + 5 * IIf(fase < 14, fase, 28 - fase)
                     If (reg(11) And 2) <> 0 AndAlso reg(8) < (reg(15) And &HFF) Then
                         reg(1) = reg(1) Or &H40
                     Else
@@ -242,11 +242,11 @@ Module ModuleSim
                     ' The measurement (22-23) sweeps the configured scale and 10% beyond it
                     ' (status 26: 100h below, 200h above), plus the configured offset; the output
                     ' (24, uA) follows it unless 27 bit 200h (manual output) holds the written one.
-                    Dim cfg As Integer = If(modello.EndsWith("120"), 37, 256)
+                    Dim cfg As Integer = IIf(modello.EndsWith("120"), 37, 256)
                     Dim min As Double = Segno(reg(cfg)) / 10, max As Double = Segno(reg(cfg + 1)) / 10
                     Dim frazione As Double = 0.5 + 0.6 * Math.Sin(passo * Math.PI / 80)
                     SetFloat(22, CSng(min + (max - min) * frazione + GetFloat(cfg + 4)))
-                    reg(26) = If(frazione < 0, &H100, 0) Or If(frazione > 1, &H200, 0)
+                    reg(26) = IIf(frazione < 0, &H100, 0) Or IIf(frazione > 1, &H200, 0)
                     If (reg(cfg + 2) And &H400) <> 0 Then frazione = 1 - frazione
                     If (reg(27) And &H200) = 0 Then reg(24) = CInt(4000 + 16000 * Math.Max(-0.0125, Math.Min(1.03, frazione)))
                     reg(47) = 25 * 256 + CInt(64 * Math.Sin(passo * Math.PI / 40))
@@ -262,7 +262,7 @@ Module ModuleSim
             Case "DIN"
                 ' A preset totalizer starts over without its overflow flag.
                 For i As Integer = Math.Max(primo, 2) To Math.Min(ultimo, 13)
-                    reg(14) = reg(14) And Not (1 << If(i <= 9, i - 2, 8 + (i - 10) \ 2))
+                    reg(14) = reg(14) And Not (1 << IIf(i <= 9, i - 2, 8 + (i - 10) \ 2))
                 Next
                 ' 21 = 1: the configuration written at 81-84 is applied and read back at 17-20.
                 If primo <= 21 AndAlso ultimo >= 21 AndAlso reg(21) = 1 Then
@@ -324,7 +324,7 @@ Module ModuleSim
 
     ''' <summary>A register read as a signed 16-bit number.</summary>
     Private Function Segno(ByVal v As Integer) As Integer
-        Return If(v > 32767, v - 65536, v)
+        Return IIf(v > 32767, v - 65536, v)
     End Function
 
     ''' <summary>Floats take two registers, high word first.</summary>

@@ -57,25 +57,34 @@ Friend Module Banco
         End Select
     End Sub
 
+    Private percorso As String, fatto As Boolean
+
     ''' <summary>Answers the next file dialog (Mono's own form) with percorso.</summary>
     Public Function RispondiFile(ByVal percorso As String) As Action(Of Form)
-        Dim fatto As Boolean = False
-        Return Sub(f)
-                   If fatto OrElse f.GetType().Name <> "DialogForm" Then Return
-                   fatto = True
-                   Dim tutti As List(Of Control) = Dialoghi.Tutti(f).ToList()
-                   tutti.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = percorso
-                   tutti.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-               End Sub
+        Banco.percorso = percorso
+        fatto = False
+        Return AddressOf RispondiAlDialogo
+    End Function
+
+    Private Sub RispondiAlDialogo(ByVal f As Form)
+        If fatto OrElse f.GetType().Name <> "DialogForm" Then Return
+        fatto = True
+        Dim tutti As List(Of Control) = Dialoghi.Tutti(f).ToList()
+        tutti.OfType(Of ComboBox)().First(AddressOf NomeFile).Text = percorso
+        tutti.OfType(Of Button)().First(AddressOf Dialoghi.SalvaOApri).PerformClick()
+    End Sub
+
+    Private Function NomeFile(ByVal c As ComboBox) As Boolean
+        Return c.DropDownStyle = ComboBoxStyle.DropDown
     End Function
 
     ''' <summary>Registers of the module at address 1, read with the program's settings.</summary>
     Public Function Leggi(ByVal porta As String, ByVal primo As Integer, ByVal quanti As Integer) As Integer()
-        Return LineaModulo.SulModulo(porta, Function(rtu) rtu.Read_Holding_Registers(primo, quanti))
+        Return LineaModulo.SulModulo(porta, "Read_Holding_Registers", primo, quanti)
     End Function
 
     Public Sub Scrivi(ByVal porta As String, ByVal primo As Integer, ByVal valori As Integer())
-        Assert.NotEmpty(LineaModulo.SulModulo(porta, Function(rtu) rtu.Write_Multiple_Register(primo, valori.Length, valori)))
+        Assert.NotEmpty(LineaModulo.SulModulo(porta, "Write_Multiple_Register", primo, valori.Length, valori))
     End Sub
 
     ''' <summary>Two registers, high word first, as the module keeps a float.</summary>
@@ -99,7 +108,11 @@ Friend Module Banco
 
     ''' <summary>What the pages show: the text of each control (the chosen item of a list).</summary>
     Public Function Valori(ByVal f As FormProceduraGuidata, ByVal modello As String) As String()
-        Return Campi(f, modello).Select(Function(c) If(TypeOf c Is ComboBox, CStr(DirectCast(c, ComboBox).SelectedItem), c.Text)).ToArray()
+        Dim v As New List(Of String)
+        For Each c As Control In Campi(f, modello)
+            If TypeOf c Is ComboBox Then v.Add(CStr(DirectCast(c, ComboBox).SelectedItem)) Else v.Add(c.Text)
+        Next
+        Return v.ToArray()
     End Function
 
     ''' <summary>Edits that differ from the default file: another sensor, wiring, offset, scale and output mode.</summary>
@@ -119,11 +132,15 @@ Friend Module Banco
 
     ''' <summary>The line with the model's stand-in (tty from EASYLP_TTY, else /dev/ttyUSB0).</summary>
     Public Function Linea(ByVal modello As String) As LineaModulo
-        Return New LineaModulo(modello, 1, CInt(If(Environment.GetEnvironmentVariable("EASYLP_TTY"), "0")))
+        Dim tty As String = Environment.GetEnvironmentVariable("EASYLP_TTY")
+        Return New LineaModulo(modello, 1, CInt(IIf(tty Is Nothing, "0", tty)))
     End Function
 
     ''' <summary>The sensor name the installed INI gives to an id.</summary>
     Public Function NomeSensore(ByVal f As FormProceduraGuidata, ByVal id As Integer) As String
-        Return EasyLP.clsINI.INI_LEGGI(f.inifile, "SENSORS-T121").First(Function(k) EasyLP.clsINI.INI_LEGGI(f.inifile, "SENSORS-T121", k, "") = CStr(id))
+        For Each k As String In EasyLP.clsINI.INI_LEGGI(f.inifile, "SENSORS-T121")
+            If EasyLP.clsINI.INI_LEGGI(f.inifile, "SENSORS-T121", k, "") = CStr(id) Then Return k
+        Next
+        Throw New InvalidOperationException("no sensor " & id)
     End Function
 End Module

@@ -4,6 +4,9 @@ Imports R = EasyLP.My.Resources.Resources
 ''' <summary>The jobs on a module: search, read, send, offset calibration, live test, DIP switches.</summary>
 Public Class LavoriConModulo
 
+    Private modello As String, letto As Decimal
+    Private d As Dialoghi, c As Control(), primo As String
+
     <Theory>
     <InlineData("T121")>
     <InlineData("T120")>
@@ -70,8 +73,9 @@ Public Class LavoriConModulo
         Using l As LineaModulo = Linea(modello), d As New Dialoghi
             Dim id As Integer() = Leggi(l.Porta, 0, 1)
             Dim sn As Integer() = Leggi(l.Porta, 35, 2)
-            Dim cfg As Integer() = If(modello.EndsWith("120"), Leggi(l.Porta, 37, 6), Leggi(l.Porta, 256, 6))
-            Dim sensore As Integer = If(modello.EndsWith("120"), (cfg(2) And &H800) \ &H800, Leggi(l.Porta, 273, 1)(0) Mod 256)
+            Dim cfg As Integer() = Leggi(l.Porta, IIf(modello.EndsWith("120"), 37, 256), 6)
+            Dim sensore As Integer
+            If modello.EndsWith("120") Then sensore = (cfg(2) And &H800) \ &H800 Else sensore = Leggi(l.Porta, 273, 1)(0) Mod 256
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
                 Connetti(frm)
@@ -89,7 +93,7 @@ Public Class LavoriConModulo
                 End If
                 Assert.Equal({(cfg(0) / 10).ToString("0.0"), (cfg(1) / 10).ToString("0.0")}, {c(4).Text, c(5).Text})
                 Assert.Equal(DirectCast(c(7), ComboBox).Items((cfg(2) And &H400) \ &H400), DirectCast(c(7), ComboBox).SelectedItem)
-                Assert.Equal({R.ResourceManager.GetString("Connesso" & modello), R.ResourceManager.GetString("rcvOk" & If(modello = "T121", "", modello))}, d.Testi.ToArray())
+                Assert.Equal({R.ResourceManager.GetString("Connesso" & modello), R.ResourceManager.GetString("rcvOk" & IIf(modello = "T121", "", modello))}, d.Testi.ToArray())
             Finally
                 frm.Dispose()
             End Try
@@ -142,7 +146,7 @@ Public Class LavoriConModulo
             IO.File.Copy(Path.Combine(Uscita, "default." & estensione), file)
             EasyLP.clsINI.INI_SCRIVI(file, "GENERAL", "START SCALE", "-50.0")
             EasyLP.clsINI.INI_SCRIVI(file, "GENERAL", "END SCALE", "150.0")
-            EasyLP.clsINI.INI_SCRIVI(file, "GENERAL", "SENSOR", If(primo = 37, "1", "8"))
+            EasyLP.clsINI.INI_SCRIVI(file, "GENERAL", "SENSOR", IIf(primo = 37, "1", "8"))
             Try
                 Connetti(frm)
                 frm.btnModCfg.PerformClick()
@@ -150,7 +154,7 @@ Public Class LavoriConModulo
                 frm.btnLoadFile.PerformClick()
                 Assert.Equal(7, frm.stato)
                 frm.btnSendS311A.PerformClick()
-                Assert.Equal(R.ResourceManager.GetString("sendOk" & If(modello = "T121", "", modello)), d.Testi.Last())
+                Assert.Equal(R.ResourceManager.GetString("sendOk" & IIf(modello = "T121", "", modello)), d.Testi.Last())
                 Dim cfg As Integer() = Leggi(l.Porta, primo, 3)
                 Assert.Equal({65536 - 500, 1500}, {cfg(0), cfg(1)})
                 If primo = 37 Then
@@ -175,12 +179,8 @@ Public Class LavoriConModulo
             Try
                 Connetti(frm)
                 frm.btnNuovaCfg.PerformClick()
-                d.Altro = Sub(f)
-                              Dim t As frmTAG = TryCast(f, frmTAG)
-                              If t Is Nothing Then Return
-                              t.txtTAG.Text = "TT-" & modello
-                              t.btnOK.PerformClick()
-                          End Sub
+                Me.modello = modello
+                d.Altro = AddressOf Tag
                 frm.btnEditTag.PerformClick()
                 EasyLP.clsINI.INI_SCRIVI(frm.inifile, "TAGS", frm.txtNumSerie.Text, "")
                 frm.btnAvanti.PerformClick()
@@ -191,7 +191,7 @@ Public Class LavoriConModulo
                 Assert.Equal(8, frm.stato)
                 d.Testi.Clear()
                 frm.Btn_InviaCfg.PerformClick()
-                Assert.Equal(R.ResourceManager.GetString("sendOk" & If(modello = "T121", "", modello)), d.Testi.First())
+                Assert.Equal(R.ResourceManager.GetString("sendOk" & IIf(modello = "T121", "", modello)), d.Testi.First())
                 frm.btnTornaMenuCfg.PerformClick()
                 frm.btnModCfg.PerformClick()
                 frm.btnLoadS311A.PerformClick()
@@ -202,6 +202,13 @@ Public Class LavoriConModulo
                 frm.Dispose()
             End Try
         End Using
+    End Sub
+
+    Private Sub Tag(ByVal f As Form)
+        Dim t As frmTAG = TryCast(f, frmTAG)
+        If t Is Nothing Then Return
+        t.txtTAG.Text = "TT-" & modello
+        t.btnOK.PerformClick()
     End Sub
 
     <Fact>
@@ -229,18 +236,12 @@ Public Class LavoriConModulo
         Using l As LineaModulo = Linea("T121"), d As New Dialoghi
             Scrivi(l.Porta, 41, {&H4000, 0})
             Dim frm As FormProceduraGuidata = NuovoForm()
-            Dim letto As Decimal
             Try
                 Connetti(frm)
                 frm.btnNuovaCfg.PerformClick()
                 frm.btnAvanti.PerformClick()
                 frm.cmbNfili.SelectedIndex = 0
-                d.Altro = Sub(f)
-                              Dim o As frmOffset = TryCast(f, frmOffset)
-                              If o Is Nothing OrElse o.numOffset.Value = 0 Then Return
-                              letto = o.numOffset.Value
-                              o.btnOutScale.PerformClick()
-                          End Sub
+                d.Altro = AddressOf Offset
                 frm.btnCorrezione.PerformClick()
                 Assert.InRange(letto, 1D, 2D)
                 Assert.Equal(letto.ToString("0.00"), frm.txtOffset.Text)
@@ -250,6 +251,13 @@ Public Class LavoriConModulo
                 frm.Dispose()
             End Try
         End Using
+    End Sub
+
+    Private Sub Offset(ByVal f As Form)
+        Dim o As frmOffset = TryCast(f, frmOffset)
+        If o Is Nothing OrElse o.numOffset.Value = 0 Then Return
+        letto = o.numOffset.Value
+        o.btnOutScale.PerformClick()
     End Sub
 
     <Fact>
@@ -284,16 +292,15 @@ Public Class LavoriConModulo
             Try
                 Connetti(frm)
                 frm.btnTestCfg.PerformClick()
-                Dim c As Control() = Prova(frm, modello)
-                Dim primo As String = ""
-                Assert.True(Dialoghi.Attendi(Function() c(0).Text <> "" AndAlso c(2).Text <> ""))
+                c = Prova(frm, modello)
+                Assert.True(Dialoghi.Attendi(AddressOf Letti))
                 primo = c(0).Text
-                Assert.True(Dialoghi.Attendi(Function() c(0).Text <> primo))
+                Assert.True(Dialoghi.Attendi(AddressOf MisuraCambiata))
                 Assert.Equal(R.outputAUT, c(3).Text)
                 DirectCast(c(4), Button).PerformClick()
-                Assert.True(Dialoghi.Attendi(Function() c(3).Text = R.outputMAN))
+                Assert.True(Dialoghi.Attendi(AddressOf Manuale))
                 c(1).Text = "50"
-                Assert.True(Dialoghi.Attendi(Function() c(2).Text = "12.00"))
+                Assert.True(Dialoghi.Attendi(AddressOf Uscita12mA))
                 frm.btnIndietro.PerformClick()
                 Assert.Equal(5, frm.stato)
                 Dim reg As Integer() = Leggi(l.Porta, 24, 4)
@@ -306,22 +313,43 @@ Public Class LavoriConModulo
         End Using
     End Sub
 
+    Private Function Letti() As Boolean
+        Return c(0).Text <> "" AndAlso c(2).Text <> ""
+    End Function
+
+    Private Function MisuraCambiata() As Boolean
+        Return c(0).Text <> primo
+    End Function
+
+    Private Function Manuale() As Boolean
+        Return c(3).Text = R.outputMAN
+    End Function
+
+    Private Function Uscita12mA() As Boolean
+        Return c(2).Text = "12.00"
+    End Function
+
     <Fact>
     Public Sub ProvaDalVivoSenzaRisposta()
         Using d As New Dialoghi
+            Me.d = d
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
                 Using l As LineaModulo = Linea("K121")
                     Connetti(frm)
                 End Using
                 frm.btnTestCfg.PerformClick()
-                Assert.True(Dialoghi.Attendi(Function() d.Testi.Contains(R.NonConnessoK121)))
+                Assert.True(Dialoghi.Attendi(AddressOf NonConnesso))
                 frm.btnIndietro.PerformClick()
             Finally
                 frm.Dispose()
             End Try
         End Using
     End Sub
+
+    Private Function NonConnesso() As Boolean
+        Return d.Testi.Contains(R.NonConnessoK121)
+    End Function
 
     <Fact>
     Public Sub DipSwitchDelK120ComeLiRiportaIlModulo()

@@ -122,12 +122,7 @@ Public Class LavoriSenzaModulo
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
-                d.Altro = Sub(f)
-                              Dim l As frmSelezioneLinguaggio = TryCast(f, frmSelezioneLinguaggio)
-                              If l Is Nothing Then Return
-                              l.cmbLingua.SelectedIndex = 1
-                              l.Controls.OfType(Of Button)().First().PerformClick()
-                          End Sub
+                d.Altro = AddressOf Italiano
                 frm.LinguaToolStripMenuItem.PerformClick()
                 Assert.Equal("it", EasyLP.clsINI.INI_LEGGI(frm.inifile, "GENERAL", "LANGUAGE", ""))
                 Assert.Equal(New String() {R.avvertimentoRestart}, d.Testi.ToArray())
@@ -135,6 +130,13 @@ Public Class LavoriSenzaModulo
                 frm.Dispose()
             End Try
         End Using
+    End Sub
+
+    Private Shared Sub Italiano(ByVal f As Form)
+        Dim l As frmSelezioneLinguaggio = TryCast(f, frmSelezioneLinguaggio)
+        If l Is Nothing Then Return
+        l.cmbLingua.SelectedIndex = 1
+        l.Controls.OfType(Of Button)().First().PerformClick()
     End Sub
 
     <Fact>
@@ -187,13 +189,7 @@ Public Class LavoriSenzaModulo
                 Dim c As Control() = Campi(frm, modello)
                 DirectCast(c(1), ComboBox).SelectedIndex = 1
                 Assert.Equal({"°F", "32.0", "212.0"}, {CStr(DirectCast(c(1), ComboBox).SelectedItem), c(4).Text, c(5).Text})
-                d.Altro = Sub(f)
-                              Dim s As frmScala = TryCast(f, frmScala)
-                              If s Is Nothing Then Return
-                              s.numInizioScala.Value = 50
-                              s.numFondoScala.Value = 150
-                              s.btnOutScale.PerformClick()
-                          End Sub
+                d.Altro = AddressOf Scala
                 Select Case modello
                     Case "T121" : frm.btnOutScale.PerformClick()
                     Case "T120" : frm.btnScalaT120.PerformClick()
@@ -206,6 +202,14 @@ Public Class LavoriSenzaModulo
                 frm.Dispose()
             End Try
         End Using
+    End Sub
+
+    Private Shared Sub Scala(ByVal f As Form)
+        Dim s As frmScala = TryCast(f, frmScala)
+        If s Is Nothing Then Return
+        s.numInizioScala.Value = 50
+        s.numFondoScala.Value = 150
+        s.btnOutScale.PerformClick()
     End Sub
 
     <Theory>
@@ -253,12 +257,7 @@ Public Class LavoriSenzaModulo
             Try
                 Offline(frm, "T121")
                 frm.btnNuovaCfg.PerformClick()
-                d.Altro = Sub(f)
-                              Dim t As frmTAG = TryCast(f, frmTAG)
-                              If t Is Nothing Then Return
-                              t.txtTAG.Text = "TT-101"
-                              t.btnOK.PerformClick()
-                          End Sub
+                d.Altro = AddressOf Tag
                 frm.btnEditTag.PerformClick()
                 Assert.Equal("TT-101", frm.txtTAG.Text)
                 Assert.Equal("TT-101", EasyLP.clsINI.INI_LEGGI(frm.inifile, "TAGS", frm.txtNumSerie.Text, ""))
@@ -266,6 +265,13 @@ Public Class LavoriSenzaModulo
                 frm.Dispose()
             End Try
         End Using
+    End Sub
+
+    Private Shared Sub Tag(ByVal f As Form)
+        Dim t As frmTAG = TryCast(f, frmTAG)
+        If t Is Nothing Then Return
+        t.txtTAG.Text = "TT-101"
+        t.btnOK.PerformClick()
     End Sub
 
     <Fact>

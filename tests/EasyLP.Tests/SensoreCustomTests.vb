@@ -17,6 +17,10 @@ Public Class SensoreCustomTests
     Private ReadOnly file As New Queue(Of String)
     Private ReadOnly visti As New List(Of String)
     Private ReadOnly fatti As New HashSet(Of Form)
+    ' What the steps of a test see.
+    Private ok, aggiornaPrimaDelCJC, reportPrimaDelFit, aperto, annullato As Boolean
+    Private n As List(Of Integer), nPunti As Integer, righe As List(Of String()), righeLog() As String
+    Private log, pdf, titolo As String, logo As List(Of Integer)
 
     Private Sub Rispondi(ByVal d As Form)
         If Not fatti.Add(d) Then Return
@@ -31,10 +35,10 @@ Public Class SensoreCustomTests
         ElseIf d.GetType().Name = "DialogForm" Then
             ' Mono's file dialog draws the folder's images from a thread of its own that calls back
             ' into the dialog: closed before that ends, it waits for that thread forever.
-            Dialoghi.Attendi(Function() False, 500)
+            Dialoghi.Attendi(AddressOf Dialoghi.Mai, 500)
             Dim percorso As String = file.Dequeue()
             If percorso Is Nothing Then
-                Dialoghi.Tutti(d).OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
+                Dialoghi.Tutti(d).OfType(Of Button)().First(AddressOf Annulla).PerformClick()
             Else
                 RispondiFile(percorso)(d)
             End If
@@ -43,13 +47,20 @@ Public Class SensoreCustomTests
         ElseIf passi.ContainsKey(d.GetType()) Then
             ' The steps run from the form's message queue: a timer does not tick again while its
             ' handler runs, and the steps open modal forms of their own.
-            d.BeginInvoke(New Action(Sub() passi(d.GetType())(d)))
+            d.BeginInvoke(passi(d.GetType()), d)
         End If
     End Sub
 
+    Private Shared Function Annulla(ByVal b As Button) As Boolean
+        Return b.Text = "Cancel"
+    End Function
+
     ''' <summary>A user's click on a point of the list.</summary>
     Private Shared Sub Clic(ByVal s As ucPunti, ByVal x As Single)
-        Dim p As ucPunto = s.punti.Cast(Of ucPunto)().First(Function(q) q.x = x)
+        Dim p As ucPunto = Nothing
+        For Each q As ucPunto In s.punti
+            If q.x = x Then p = q : Exit For
+        Next
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
 
@@ -96,19 +107,7 @@ Public Class SensoreCustomTests
                 For Each p As Single() In {New Single() {50, 60, 1}, New Single() {100, 90, 1}, New Single() {20, 0, 1}, New Single() {40, 45, 1}}
                     punti.Enqueue(p)
                 Next
-                passi(GetType(frmSensorCustom)) =
-                    Sub(x)
-                        Dim s As frmSensorCustom = x
-                        s.CheckBoxCustomSensoreAdvanced.Checked = True
-                        For i As Integer = 1 To 3
-                            s.btnAdd.PerformClick()
-                        Next
-                        Clic(s.UcPunti1, 20)
-                        s.btnDel.PerformClick()
-                        s.btnAdd.PerformClick()
-                        s.btnAggiorna.PerformClick()
-                        s.btnOK.PerformClick()
-                    End Sub
+                passi(GetType(frmSensorCustom)) = AddressOf TrePuntiUnoCorretto
                 d.Altro = AddressOf Rispondi
                 Connetti(frm)
                 frm.btnNuovaCfg.PerformClick()
@@ -148,20 +147,26 @@ Public Class SensoreCustomTests
         End Using
     End Sub
 
+    Private Shared Sub TrePuntiUnoCorretto(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.CheckBoxCustomSensoreAdvanced.Checked = True
+        For i As Integer = 1 To 3
+            s.btnAdd.PerformClick()
+        Next
+        Clic(s.UcPunti1, 20)
+        s.btnDel.PerformClick()
+        s.btnAdd.PerformClick()
+        s.btnAggiorna.PerformClick()
+        s.btnOK.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub SensoreCustom_PolinomioNonCalcolabile()
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
-                Dim ok As Boolean = True
-                passi(GetType(frmSensorCustom)) =
-                    Sub(x)
-                        Dim s As frmSensorCustom = x
-                        ' One point only: no polynomial.
-                        s.btnAggiorna.PerformClick()
-                        ok = s.btnOK.Enabled
-                        s.btnErr.PerformClick()
-                    End Sub
+                ok = True
+                passi(GetType(frmSensorCustom)) = AddressOf AggiornaConUnPunto
                 d.Altro = AddressOf Rispondi
                 ApriSensore(frm, "T121", "Custom mV")
                 Assert.Equal({R.errPoly}, d.Testi.ToArray())
@@ -174,6 +179,14 @@ Public Class SensoreCustomTests
         End Using
     End Sub
 
+    Private Sub AggiornaConUnPunto(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        ' One point only: no polynomial.
+        s.btnAggiorna.PerformClick()
+        ok = s.btnOK.Enabled
+        s.btnErr.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub PuntiSalvatiECaricati_UnFileErratoLiCancellaSenzaEccezione()
         Using d As New Dialoghi
@@ -182,24 +195,12 @@ Public Class SensoreCustomTests
             Dim errato As String = Path.Combine(Path.GetDirectoryName(frm.inifile), "errato.txt")
             IO.File.WriteAllLines(errato, {"1,1,0", "1", "0.00;0.00;1", "10.00;abc;1"})
             Try
-                Dim n As New List(Of Integer)
+                n = New List(Of Integer)
                 punti.Enqueue(New Single() {10, 20, 1})
                 For Each f As String In {salvato, errato, salvato}
                     file.Enqueue(f)
                 Next
-                passi(GetType(frmSensorCustom)) =
-                    Sub(x)
-                        Dim s As frmSensorCustom = x
-                        s.CheckBoxCustomSensoreAdvanced.Checked = True
-                        s.btnAdd.PerformClick()
-                        s.btnAggiorna.PerformClick()
-                        s.btnSave.PerformClick()
-                        s.btnLoad.PerformClick()
-                        n.Add(s.UcPunti1.punti.Count)
-                        s.btnLoad.PerformClick()
-                        n.Add(s.UcPunti1.punti.Count)
-                        s.btnErr.PerformClick()
-                    End Sub
+                passi(GetType(frmSensorCustom)) = AddressOf SalvaECarica
                 d.Altro = AddressOf Rispondi
                 ApriSensore(frm, "T121", "Custom mV")
                 Assert.Equal({0, 2}, n)
@@ -212,35 +213,31 @@ Public Class SensoreCustomTests
         End Using
     End Sub
 
+    Private Sub SalvaECarica(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.CheckBoxCustomSensoreAdvanced.Checked = True
+        s.btnAdd.PerformClick()
+        s.btnAggiorna.PerformClick()
+        s.btnSave.PerformClick()
+        s.btnLoad.PerformClick()
+        n.Add(s.UcPunti1.punti.Count)
+        s.btnLoad.PerformClick()
+        n.Add(s.UcPunti1.punti.Count)
+        s.btnErr.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub SensoreCustomK121_ConCurvaCJC()
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
-                Dim aggiornaPrimaDelCJC As Boolean = True
+                aggiornaPrimaDelCJC = True
                 ' The CJC point at 50 °C edited to 2.1 mV, then two sensor points.
                 For Each p As Single() In {New Single() {50, 2.1, 1}, New Single() {10, 250, 1}, New Single() {20, 480, 1}}
                     punti.Enqueue(p)
                 Next
-                passi(GetType(frmSensorCustom)) =
-                    Sub(x)
-                        Dim s As frmSensorCustom = x
-                        aggiornaPrimaDelCJC = s.btnAggiorna.Enabled
-                        s.btnCJC.PerformClick()
-                        s.CheckBoxCustomSensoreAdvanced.Checked = True
-                        s.btnAdd.PerformClick()
-                        s.btnAdd.PerformClick()
-                        s.btnAggiorna.PerformClick()
-                        s.btnOK.PerformClick()
-                    End Sub
-                passi(GetType(frmCustomCJC)) =
-                    Sub(x)
-                        Dim c As frmCustomCJC = x
-                        Clic(c.UcPunti1, 50)
-                        c.btnDel.PerformClick()
-                        c.btnAggiorna.PerformClick()
-                        c.btnOK.PerformClick()
-                    End Sub
+                passi(GetType(frmSensorCustom)) = AddressOf SensoreConCJC
+                passi(GetType(frmCustomCJC)) = AddressOf CorreggiCJC
                 d.Altro = AddressOf Rispondi
                 ApriSensore(frm, "K121", "Custom thermocouple", 1)
                 Assert.Equal({"frmSensorCustom", "frmCustomCJC", "frmPuntoXY", "frmPuntoXY", "frmPuntoXY"}, visti)
@@ -262,31 +259,39 @@ Public Class SensoreCustomTests
         End Using
     End Sub
 
+    Private Sub SensoreConCJC(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        aggiornaPrimaDelCJC = s.btnAggiorna.Enabled
+        s.btnCJC.PerformClick()
+        s.CheckBoxCustomSensoreAdvanced.Checked = True
+        s.btnAdd.PerformClick()
+        s.btnAdd.PerformClick()
+        s.btnAggiorna.PerformClick()
+        s.btnOK.PerformClick()
+    End Sub
+
+    Private Shared Sub CorreggiCJC(ByVal x As Form)
+        Dim c As frmCustomCJC = x
+        Clic(c.UcPunti1, 50)
+        c.btnDel.PerformClick()
+        c.btnAggiorna.PerformClick()
+        c.btnOK.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub SensoreCustom_PuntoFuoriSegmento()
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
-                Dim n As Integer
                 ' 10 opens segment 2; 5 lies between the points of segments 1 and 2 and may go to 2;
                 ' 7 lies between two points of segment 2 and may not go to segment 1.
                 For Each p As Single() In {New Single() {10, 1, 2}, New Single() {5, 1, 2}, New Single() {7, 1, 1}}
                     punti.Enqueue(p)
                 Next
-                passi(GetType(frmSensorCustom)) =
-                    Sub(x)
-                        Dim s As frmSensorCustom = x
-                        s.CheckBoxCustomSensoreAdvanced.Checked = True
-                        s.numSeg.Value = 2
-                        For i As Integer = 1 To 3
-                            s.btnAdd.PerformClick()
-                        Next
-                        n = s.UcPunti1.punti.Count
-                        s.btnErr.PerformClick()
-                    End Sub
+                passi(GetType(frmSensorCustom)) = AddressOf PuntiNelSegmento2
                 d.Altro = AddressOf Rispondi
                 ApriSensore(frm, "K121", "Custom mV")
-                Assert.Equal(3, n)
+                Assert.Equal(3, nPunti)
                 Assert.Equal({R.errSegmento}, d.Testi.ToArray())
             Finally
                 frm.Dispose()
@@ -294,38 +299,28 @@ Public Class SensoreCustomTests
         End Using
     End Sub
 
+    Private Sub PuntiNelSegmento2(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.CheckBoxCustomSensoreAdvanced.Checked = True
+        s.numSeg.Value = 2
+        For i As Integer = 1 To 3
+            s.btnAdd.PerformClick()
+        Next
+        nPunti = s.UcPunti1.punti.Count
+        s.btnErr.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ReportDelSensore_DaiDueForm()
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
-                Dim righe As New List(Of String())
-                Dim reportPrimaDelFit As Boolean = True
+                righe = New List(Of String())
+                reportPrimaDelFit = True
                 punti.Enqueue(New Single() {10, 250, 1})
-                passi(GetType(frmSensorCustom)) =
-                    Sub(x)
-                        Dim s As frmSensorCustom = x
-                        s.btnCJC.PerformClick()
-                        s.CheckBoxCustomSensoreAdvanced.Checked = True
-                        s.btnAdd.PerformClick()
-                        reportPrimaDelFit = s.btnReport.Enabled
-                        s.btnAggiorna.PerformClick()
-                        s.btnReport.PerformClick()
-                        s.btnErr.PerformClick()
-                    End Sub
-                passi(GetType(frmCustomCJC)) =
-                    Sub(x)
-                        Dim c As frmCustomCJC = x
-                        c.btnAggiorna.PerformClick()
-                        c.btnReport.PerformClick()
-                        c.btnOK.PerformClick()
-                    End Sub
-                passi(GetType(frmReportSensor)) =
-                    Sub(x)
-                        Dim r As frmReportSensor = x
-                        righe.Add({CStr(r.picCurva.Image IsNot Nothing), r.colX.Text, r.colY.Text, r.colSeg.Text, CStr(r.lvPunti.Items.Count), r.lvPunti.Items(r.lvPunti.Items.Count - 1).SubItems(1).Text})
-                        r.btnChiudi.PerformClick()
-                    End Sub
+                passi(GetType(frmSensorCustom)) = AddressOf ReportSensore
+                passi(GetType(frmCustomCJC)) = AddressOf ReportCJC
+                passi(GetType(frmReportSensor)) = AddressOf LeggiReport
                 d.Altro = AddressOf Rispondi
                 ' T121 this time: its own CJC choice enables the CJC curve.
                 ApriSensore(frm, "T121", "Custom thermocouple", 1)
@@ -337,6 +332,30 @@ Public Class SensoreCustomTests
                 frm.Dispose()
             End Try
         End Using
+    End Sub
+
+    Private Sub ReportSensore(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.btnCJC.PerformClick()
+        s.CheckBoxCustomSensoreAdvanced.Checked = True
+        s.btnAdd.PerformClick()
+        reportPrimaDelFit = s.btnReport.Enabled
+        s.btnAggiorna.PerformClick()
+        s.btnReport.PerformClick()
+        s.btnErr.PerformClick()
+    End Sub
+
+    Private Shared Sub ReportCJC(ByVal x As Form)
+        Dim c As frmCustomCJC = x
+        c.btnAggiorna.PerformClick()
+        c.btnReport.PerformClick()
+        c.btnOK.PerformClick()
+    End Sub
+
+    Private Sub LeggiReport(ByVal x As Form)
+        Dim r As frmReportSensor = x
+        righe.Add({CStr(r.picCurva.Image IsNot Nothing), r.colX.Text, r.colY.Text, r.colSeg.Text, CStr(r.lvPunti.Items.Count), r.lvPunti.Items(r.lvPunti.Items.Count - 1).SubItems(1).Text})
+        r.btnChiudi.PerformClick()
     End Sub
 
     ''' <summary>The stand-in tools beside the running .exe (the test runner here) under both names, or none; the log they write cleared.</summary>
@@ -358,37 +377,37 @@ Public Class SensoreCustomTests
     <InlineData(True)>
     <InlineData(False)>
     Public Sub StrumentiEsterni_PartonoESiAttende(ByVal presenti As Boolean)
-        Dim log As String = Strumenti(presenti)
+        log = Strumenti(presenti)
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
-                Dim righe() As String = {}
-                Dim aperto As Boolean
-                passi(GetType(frmSensorCustom)) =
-                    Sub(x)
-                        Dim s As frmSensorCustom = x
-                        s.ButtonToolCreaCurva.PerformClick()
-                        s.ButtonToolS311A.PerformClick()
-                        ' Each click returns once its tool has ended; a missing tool is no error.
-                        If IO.File.Exists(log) Then righe = IO.File.ReadAllLines(log)
-                        aperto = s.Visible
-                        s.btnErr.PerformClick()
-                    End Sub
+                righeLog = New String() {}
+                passi(GetType(frmSensorCustom)) = AddressOf AvviaStrumenti
                 d.Altro = AddressOf Rispondi
                 ApriSensore(frm, "T121", "Custom mV")
                 Assert.True(aperto)
                 Assert.Empty(d.Testi)
                 If presenti Then
-                    Assert.Equal(2, righe.Length)
-                    Assert.StartsWith("Linearizzatore KT121.exe ", righe(0))
-                    Assert.StartsWith("Linearizzatore K121-S311A.exe ", righe(1))
+                    Assert.Equal(2, righeLog.Length)
+                    Assert.StartsWith("Linearizzatore KT121.exe ", righeLog(0))
+                    Assert.StartsWith("Linearizzatore K121-S311A.exe ", righeLog(1))
                 Else
-                    Assert.Empty(righe)
+                    Assert.Empty(righeLog)
                 End If
             Finally
                 frm.Dispose()
             End Try
         End Using
+    End Sub
+
+    Private Sub AvviaStrumenti(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.ButtonToolCreaCurva.PerformClick()
+        s.ButtonToolS311A.PerformClick()
+        ' Each click returns once its tool has ended; a missing tool is no error.
+        If IO.File.Exists(log) Then righeLog = IO.File.ReadAllLines(log)
+        aperto = s.Visible
+        s.btnErr.PerformClick()
     End Sub
 
     ''' <summary>The final page of a new configuration for the model.</summary>
@@ -410,21 +429,9 @@ Public Class SensoreCustomTests
         Assert.Equal(0, p.ExitCode)
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
-            Dim pdf As String = Path.Combine(Path.GetDirectoryName(frm.inifile), "report.pdf")
+            pdf = Path.Combine(Path.GetDirectoryName(frm.inifile), "report.pdf")
             Try
-                Dim titolo As String = Nothing
-                Dim annullato As Boolean
-                passi(GetType(frmReport)) =
-                    Sub(x)
-                        Dim r As frmReport = x
-                        titolo = r.Text
-                        r.btnPrint.PerformClick()
-                        ' Save as PDF: cancelled once, then saved.
-                        r.btnPDF.PerformClick()
-                        annullato = Not IO.File.Exists(pdf)
-                        r.btnPDF.PerformClick()
-                        r.btnChiudi.PerformClick()
-                    End Sub
+                passi(GetType(frmReport)) = AddressOf StampaEPDF
                 file.Enqueue(Nothing)
                 file.Enqueue(pdf)
                 d.Altro = AddressOf Rispondi
@@ -443,6 +450,17 @@ Public Class SensoreCustomTests
         End Using
     End Sub
 
+    Private Sub StampaEPDF(ByVal x As Form)
+        Dim r As frmReport = x
+        titolo = r.Text
+        r.btnPrint.PerformClick()
+        ' Save as PDF: cancelled once, then saved.
+        r.btnPDF.PerformClick()
+        annullato = Not IO.File.Exists(pdf)
+        r.btnPDF.PerformClick()
+        r.btnChiudi.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub LogoDelReport_SceltoConButton11()
         Using d As New Dialoghi
@@ -453,13 +471,8 @@ Public Class SensoreCustomTests
                 b.Save(rosso, Imaging.ImageFormat.Bmp)
             End Using
             Try
-                Dim logo As New List(Of Integer)
-                passi(GetType(frmReport)) =
-                    Sub(x)
-                        Dim r As frmReport = x
-                        logo.Add(DirectCast(r.picReport.Image, Bitmap).GetPixel(100, 80).ToArgb())
-                        r.btnChiudi.PerformClick()
-                    End Sub
+                logo = New List(Of Integer)
+                passi(GetType(frmReport)) = AddressOf LeggiLogo
                 ' A cancelled choice keeps the logo; a chosen one is in the next reports, also in
                 ' btnReport2's on the page of a loaded file.
                 file.Enqueue(Nothing)
@@ -483,5 +496,11 @@ Public Class SensoreCustomTests
                 frm.Dispose()
             End Try
         End Using
+    End Sub
+
+    Private Sub LeggiLogo(ByVal x As Form)
+        Dim r As frmReport = x
+        logo.Add(DirectCast(r.picReport.Image, Bitmap).GetPixel(100, 80).ToArgb())
+        r.btnChiudi.PerformClick()
     End Sub
 End Class

@@ -15,6 +15,7 @@ Friend Class Guida
     Public ReadOnly dlg As New Dialoghi()
     Public ReadOnly cartella As String = IO.Path.Combine(IO.Path.GetTempPath(), "din-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly ini As String = IO.Path.Combine(cartella, "Easy_Z_10_DIN.ini")
+    Private attesa As TabPage
 
     Public Sub New()
         IO.Directory.CreateDirectory(cartella)
@@ -25,12 +26,25 @@ Friend Class Guida
         f = New Procedura_guidata()
         f.inifile = ini
         f.Show()
-        Dialoghi.Attendi(Function() f.Visible, 5000)
+        Dialoghi.Attendi(AddressOf Visibile, 5000)
     End Sub
+
+    Private Function Visibile() As Boolean
+        Return f.Visible
+    End Function
+
+    Private Function Chiusa() As Boolean
+        Return Not f.Visible
+    End Function
 
     ''' <summary>The page the wizard shows.</summary>
     Public Function Pagina() As TabPage
         Return f.TabControl1.TabPages(0)
+    End Function
+
+    ''' <summary>True once the live test shows totalizer 1.</summary>
+    Public Function Tot1Letto() As Boolean
+        Return f.TextBoxTot1.Text <> ""
     End Function
 
     Public Function Campo(ByVal nome As String) As Object
@@ -39,7 +53,12 @@ Friend Class Guida
 
     ''' <summary>Waits until the wizard shows page p.</summary>
     Public Function Su(ByVal p As TabPage, Optional ByVal ms As Integer = 15000) As Boolean
-        Return Dialoghi.Attendi(Function() Pagina() Is p, ms)
+        attesa = p
+        Return Dialoghi.Attendi(AddressOf SuAttesa, ms)
+    End Function
+
+    Private Function SuAttesa() As Boolean
+        Return Pagina() Is attesa
     End Function
 
     ''' <summary>Welcome, intro, manual connection with port, 38400 baud, no parity, address addr.</summary>
@@ -64,12 +83,12 @@ Friend Class Guida
 
     ''' <summary>Reads registers of the module on its own port (the wizard has closed its own).</summary>
     Public Shared Function LeggiModulo(ByVal porta As String, ByVal start As Integer, ByVal n As Integer) As Integer()
-        Return LineaModulo.SulModulo(porta, Function(m) m.Read_Holding_Registers(start, n))
+        Return LineaModulo.SulModulo(porta, "Read_Holding_Registers", start, n)
     End Function
 
     ''' <summary>Sets a register of the module, as its own state (firmware, identity) would be.</summary>
     Public Shared Sub ScriviModulo(ByVal porta As String, ByVal reg As Integer, ByVal valore As Integer)
-        Assert.NotEmpty(LineaModulo.SulModulo(porta, Function(m) m.Write_Single_Register(reg, valore)))
+        Assert.NotEmpty(LineaModulo.SulModulo(porta, "Write_Single_Register", reg, valore))
     End Sub
 
     ''' <summary>Answers the next file dialog with the given path.</summary>
@@ -84,7 +103,7 @@ Friend Class Guida
         dlg.Risposte.Clear()
         If f.Visible Then
             f.Close()
-            Dialoghi.Attendi(Function() Not f.Visible, 5000)
+            Dialoghi.Attendi(AddressOf Chiusa, 5000)
         End If
         dlg.Dispose()
         f.Dispose()

@@ -9,6 +9,7 @@ Imports R = EasyZ10DIN.My.Resources.Resources
 Public Class LavoriTests
     ' /dev/ttyUSB99 sorts first among the ports the automatic search takes in reverse order.
     Friend Const TTY As Integer = 99
+    Private g As Guida, ingressi, tot3 As String
 
     <Fact>
     Public Sub RicercaAutomatica_StopETrovato()
@@ -234,25 +235,53 @@ Public Class LavoriTests
         Return c.G > 150 AndAlso c.R < 100
     End Function
 
+    Private Function leds() As String
+        Dim s As String = ""
+        For Each p As PictureBox In {g.f.Led_IN1, g.f.Led_IN2, g.f.Led_IN3, g.f.Led_IN4, g.f.Led_IN5, g.f.Led_IN6, g.f.Led_IN7, g.f.Led_IN8, g.f.Led_IN9, g.f.Led_IN10}
+            s &= IIf(Acceso(p), "1", "0")
+        Next
+        Return s
+    End Function
+
+    Private Function IngressiCambiati() As Boolean
+        Return leds() <> ingressi
+    End Function
+
+    Private Function Tot3Cambiato() As Boolean
+        Return g.f.TextBoxTot3.Text <> tot3
+    End Function
+
+    Private Function Tot2Cambiato() As Boolean
+        Return g.f.TextBoxTot2.Text <> "1234"
+    End Function
+
+    Private Function Overflow1() As Boolean
+        Return Acceso(g.f.PictureBoxLedOFLW1)
+    End Function
+
+    Private Function NoOverflow1() As Boolean
+        Return Not Acceso(g.f.PictureBoxLedOFLW1)
+    End Function
+
     <Fact>
     Public Sub ProvaDalVivo_SegueIlModulo()
         Using linea As New LineaModulo("DIN", 1, TTY), g As New Guida()
+            Me.g = g
             g.ConnettiManuale(linea.Porta)
             g.f.btnTestCfg.PerformClick()
             Assert.Same(g.f.TabPage33, g.Pagina())
-            Assert.True(Dialoghi.Attendi(Function() g.f.TextBoxTot1.Text <> "", 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf g.Tot1Letto, 5000))
             Assert.Equal(R.Misura_Frequenza, g.f.TextBoxTipoMisura1.Text)
             Assert.Equal(R.Unita_Frequenza, g.f.TextBoxUnitaMisura1.Text)
             Assert.Equal("2", g.f.TextBoxIngressoMis2.Text)
             Assert.NotEqual("", g.f.TextBoxValoreMisura1.Text)
             Assert.False(Acceso(g.f.PictureBoxLedOFLW2))
             ' The inputs toggle on the stand-in; totalizer 1 starts at 65530 and overflows.
-            Dim leds As Func(Of String) = Function() String.Concat({g.f.Led_IN1, g.f.Led_IN2, g.f.Led_IN3, g.f.Led_IN4, g.f.Led_IN5, g.f.Led_IN6, g.f.Led_IN7, g.f.Led_IN8, g.f.Led_IN9, g.f.Led_IN10}.Select(Function(p) If(Acceso(p), "1", "0")))
-            Dim ingressi As String = leds()
-            Dim tot3 As String = g.f.TextBoxTot3.Text
-            Assert.True(Dialoghi.Attendi(Function() leds() <> ingressi, 5000))
-            Assert.True(Dialoghi.Attendi(Function() g.f.TextBoxTot3.Text <> tot3, 5000))
-            Assert.True(Dialoghi.Attendi(Function() Acceso(g.f.PictureBoxLedOFLW1), 10000))
+            ingressi = leds()
+            tot3 = g.f.TextBoxTot3.Text
+            Assert.True(Dialoghi.Attendi(AddressOf IngressiCambiati, 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf Tot3Cambiato, 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf Overflow1, 10000))
             Assert.Empty(g.dlg.Testi.Skip(1))
         End Using
     End Sub
@@ -260,9 +289,10 @@ Public Class LavoriTests
     <Fact>
     Public Sub PresetTotalizzatori()
         Using linea As New LineaModulo("DIN", 1, TTY), g As New Guida()
+            Me.g = g
             g.ConnettiManuale(linea.Porta)
             g.f.btnTestCfg.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() g.f.TextBoxTot1.Text <> "", 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf g.Tot1Letto, 5000))
             g.f.SetTot2.Value = 1234
             g.f.ButtonSetTot2.PerformClick()
             ' Totalizers 9 and 10 are signed 32-bit, low word first.
@@ -270,31 +300,33 @@ Public Class LavoriTests
             g.f.ButtonSetTot9.PerformClick()
             g.f.SetTot10.Value = 100000
             g.f.ButtonSetTot10.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() g.f.TextBoxTot2.Text <> "1234", 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf Tot2Cambiato, 5000))
             Assert.InRange(CInt(g.f.TextBoxTot2.Text), 1234, 1260)
             Assert.InRange(CLng(g.f.TextBoxTot9.Text), -5L, 0L)
             Assert.InRange(CLng(g.f.TextBoxTot10.Text), 100000L, 100005L)
             ' Totalizer 1 overflows on the stand-in; a preset clears its overflow.
-            Assert.True(Dialoghi.Attendi(Function() Acceso(g.f.PictureBoxLedOFLW1), 10000))
+            Assert.True(Dialoghi.Attendi(AddressOf Overflow1, 10000))
             g.f.SetTot1.Value = 10
             g.f.ButtonSetTot1.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() Not Acceso(g.f.PictureBoxLedOFLW1), 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf NoOverflow1, 5000))
         End Using
     End Sub
 
     <Fact>
     Public Sub SceltaDellaLingua()
         Using g As New Guida()
-            g.dlg.Altro = Sub(d As Form)
-                              Dim l As frmSelezioneLinguaggio = TryCast(d, frmSelezioneLinguaggio)
-                              If l Is Nothing Then Return
-                              l.cmbLingua.SelectedIndex = 1
-                              l.AcceptButton.PerformClick()
-                          End Sub
+            g.dlg.Altro = AddressOf Italiano
             g.f.LinguaToolStripMenuItem2.PerformClick()
             Assert.Equal("it", clsINI.INI_LEGGI(g.ini, "GENERAL", "LANGUAGE", ""))
             Assert.Equal({R.avvertimentoRestart}, g.dlg.Testi)
         End Using
+    End Sub
+
+    Private Shared Sub Italiano(ByVal d As Form)
+        Dim l As frmSelezioneLinguaggio = TryCast(d, frmSelezioneLinguaggio)
+        If l Is Nothing Then Return
+        l.cmbLingua.SelectedIndex = 1
+        l.AcceptButton.PerformClick()
     End Sub
 
     <Fact>
@@ -325,7 +357,7 @@ Public Class LavoriTests
         Using linea As New LineaModulo("DIN", 1, TTY), g As New Guida()
             g.ConnettiManuale(linea.Porta)
             g.f.btnTestCfg.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() g.f.TextBoxTot1.Text <> "", 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf g.Tot1Letto, 5000))
             g.f.ButtonHome.PerformClick()
             Assert.Same(g.f.TabPage2, g.Pagina())
             Assert.False(g.f.Timer4.Enabled)

@@ -9,6 +9,7 @@ Imports R = EasyZ10DIN.My.Resources.Resources
 ''' </summary>
 Public Class RegoleTests
     Private Const TTY As Integer = LavoriTests.TTY
+    Private g As Guida
 
     Private Shared Sub Offline(ByVal g As Guida)
         g.f.btnAvanti.PerformClick()
@@ -16,14 +17,23 @@ Public Class RegoleTests
         g.f.btnOffline.PerformClick()
     End Sub
 
+    Private Function UnMessaggio() As Boolean
+        Return g.dlg.Testi.Count > 0
+    End Function
+
+    Private Function DueMessaggi() As Boolean
+        Return g.dlg.Testi.Count > 1
+    End Function
+
     <Fact>
     Public Sub RicercaAutomatica_FirmwareNonAccettato()
         Using linea As New LineaModulo("DIN", 1, TTY), g As New Guida()
+            Me.g = g
             Guida.ScriviModulo(linea.Porta, 23, 1740)
             g.f.btnAvanti.PerformClick()
             g.f.btnAvanti.PerformClick()
             g.f.btnRicercaAut.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() g.dlg.Testi.Count > 0))
+            Assert.True(Dialoghi.Attendi(AddressOf UnMessaggio))
             Assert.Equal({R.FwError}, g.dlg.Testi)
             Assert.Same(g.f.TabPage30, g.Pagina())
             Assert.Equal(R.StNonConnesso, g.f.txtStato.Text)
@@ -122,14 +132,15 @@ Public Class RegoleTests
     <Fact>
     Public Sub ProvaDalVivo_ModuloNonRispondePiu()
         Using g As New Guida()
+            Me.g = g
             Using linea As New LineaModulo("DIN", 1, TTY)
                 g.ConnettiManuale(linea.Porta)
                 g.f.btnTestCfg.PerformClick()
-                Assert.True(Dialoghi.Attendi(Function() g.f.TextBoxTot1.Text <> "", 5000))
+                Assert.True(Dialoghi.Attendi(AddressOf g.Tot1Letto, 5000))
             End Using
             ' The module comes back at another address.
             Using linea As New LineaModulo("DIN", 2, TTY)
-                Assert.True(Dialoghi.Attendi(Function() g.dlg.Testi.Count > 1, 10000))
+                Assert.True(Dialoghi.Attendi(AddressOf DueMessaggi, 10000))
                 Assert.Equal(R.CambioParModbus, g.dlg.Testi(1))
                 Assert.Same(g.f.TabPage30, g.Pagina())
                 Assert.False(g.f.Timer4.Enabled)
@@ -140,11 +151,15 @@ Public Class RegoleTests
     <Fact>
     Public Sub Lingua_SceltaAnnullata()
         Using g As New Guida()
-            g.dlg.Altro = Sub(d As Form) If TypeOf d Is frmSelezioneLinguaggio Then d.DialogResult = DialogResult.Cancel
+            g.dlg.Altro = AddressOf Annulla
             g.f.LinguaToolStripMenuItem2.PerformClick()
             Assert.Equal("en", clsINI.INI_LEGGI(g.ini, "GENERAL", "LANGUAGE", ""))
             Assert.Empty(g.dlg.Testi)
         End Using
+    End Sub
+
+    Private Shared Sub Annulla(ByVal d As Form)
+        If TypeOf d Is frmSelezioneLinguaggio Then d.DialogResult = DialogResult.Cancel
     End Sub
 
     <Fact>

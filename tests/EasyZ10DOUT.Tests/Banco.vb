@@ -25,8 +25,21 @@ Friend Class Banco
         f = New Procedura_guidata()
         f.inifile = ini
         f.Show()
-        Dialoghi.Attendi(Function() f.Visible, 5000)
+        Dialoghi.Attendi(AddressOf Visibile, 5000)
     End Sub
+
+    Private Function Visibile() As Boolean
+        Return f.Visible
+    End Function
+
+    Public Function Chiusa() As Boolean
+        Return Not f.Visible
+    End Function
+
+    ''' <summary>True when the live test's reading bar is full.</summary>
+    Public Function Letto() As Boolean
+        Return f.pBarReading.Value = 100
+    End Function
 
     ''' <summary>True when the wizard shows the page of step n.</summary>
     Public Function Su(ByVal n As Integer) As Boolean
@@ -56,12 +69,12 @@ Friend Class Banco
     End Sub
 
     Public Sub Scrivi(ByVal porta As String, ByVal reg As Integer, ByVal valore As Integer)
-        LineaModulo.SulModulo(porta, Function(m) m.Write_Single_Register(reg, valore))
+        LineaModulo.SulModulo(porta, "Write_Single_Register", reg, valore)
     End Sub
 
     ''' <summary>Reads registers of the module on its own port (the wizard has closed its own).</summary>
     Public Shared Function Leggi(ByVal porta As String, ByVal start As Integer, ByVal n As Integer) As Integer()
-        Return LineaModulo.SulModulo(porta, Function(m) m.Read_Holding_Registers(start, n))
+        Return LineaModulo.SulModulo(porta, "Read_Holding_Registers", start, n)
     End Function
 
     ''' <summary>Answers the next file dialog with the given path.</summary>
@@ -83,7 +96,7 @@ Friend Class Banco
         dlg.Altro = Nothing
         If f.Visible Then
             f.Close()
-            Dialoghi.Attendi(Function() Not f.Visible, 5000)
+            Dialoghi.Attendi(AddressOf Chiusa, 5000)
         End If
         dlg.Dispose()
         f.Dispose()

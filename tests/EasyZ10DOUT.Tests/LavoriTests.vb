@@ -10,10 +10,24 @@ Imports R = EasyZ10DOUT.My.Resources.Resources
 ''' </summary>
 Public Class LavoriTests
     Private Const TTY As Integer = 9
+    Private b As Banco
+
+    Private Function SulMenu() As Boolean
+        Return b.Su(7)
+    End Function
+
+    Private Function SullaScelta() As Boolean
+        Return b.Su(1)
+    End Function
+
+    Private Function UnMessaggio() As Boolean
+        Return b.dlg.Testi.Count > 0
+    End Function
 
     <Fact>
     Public Sub RicercaAutomatica_TrovaIlModulo_StopLaFerma()
         Using linea As New LineaModulo("DOUT", 1, TTY), b As New Banco()
+            Me.b = b
             b.f.btnAvanti.PerformClick()
             b.f.btnRicercaAut.PerformClick()
             Assert.True(b.Su(2))
@@ -22,7 +36,7 @@ Public Class LavoriTests
             Assert.False(b.f.Timer3.Enabled)
 
             b.f.btnRicercaAut.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() b.Su(7), 30000))
+            Assert.True(Dialoghi.Attendi(AddressOf SulMenu, 30000))
             Assert.Equal(linea.Porta, b.f.cmbModbusCom.SelectedItem)
             Assert.Equal(1D, b.f.numModbusAddr.Value)
             Assert.Contains(R.ConnessoaZ, b.dlg.Testi.Last())
@@ -33,10 +47,11 @@ Public Class LavoriTests
     <Fact>
     Public Sub RicercaAutomatica_FirmwareVecchio_TornaAllaScelta()
         Using linea As New LineaModulo("DOUT", 1, TTY), b As New Banco()
+            Me.b = b
             b.Scrivi(linea.Porta, 22, 745)
             b.f.btnAvanti.PerformClick()
             b.f.btnRicercaAut.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() b.dlg.Testi.Count > 0, 30000))
+            Assert.True(Dialoghi.Attendi(AddressOf UnMessaggio, 30000))
             Assert.Equal(R.FwError, b.dlg.Testi(0))
             Assert.True(b.Su(1))
         End Using
@@ -156,7 +171,7 @@ Public Class LavoriTests
             Assert.True(b.Su(9))
             Assert.Equal({1, 0, 0, 0, 0, 1, 0, 0, 0, 0}, {b.f.ComboBoxStatoSicurezza1, b.f.ComboBoxStatoSicurezza2, b.f.ComboBoxStatoSicurezza3,
                 b.f.ComboBoxStatoSicurezza4, b.f.ComboBoxStatoSicurezza5, b.f.ComboBoxStatoSicurezza6, b.f.ComboBoxStatoSicurezza7,
-                b.f.ComboBoxStatoSicurezza8, b.f.ComboBoxStatoSicurezza9, b.f.ComboBoxStatoSicurezza10}.Select(Function(c) c.SelectedIndex))
+                b.f.ComboBoxStatoSicurezza8, b.f.ComboBoxStatoSicurezza9, b.f.ComboBoxStatoSicurezza10}.Select(AddressOf Indice))
             Assert.Equal(1, b.f.ComboBoxEnableDiagnostica10.SelectedIndex)
             Assert.Equal(1D, b.f.NumericUpDownModbusNewAddr.Value)
             Assert.Equal(4, b.f.ComboBoxNewBaud.SelectedIndex)
@@ -168,6 +183,10 @@ Public Class LavoriTests
             Assert.Equal(0, b.f.cmbMBon.SelectedIndex)
         End Using
     End Sub
+
+    Private Shared Function Indice(ByVal c As ComboBox) As Integer
+        Return c.SelectedIndex
+    End Function
 
     <Fact>
     Public Sub LetturaDalModulo_SenzaRisposta_TornaAllaScelta()
@@ -208,8 +227,9 @@ Public Class LavoriTests
             Assert.True(b.Su(6))
             b.f.Btn_InviaCfg.PerformClick()
             Assert.Equal(R.SendOk, b.dlg.Testi.Last())
-            Assert.Equal({4, 0, 0, 0, 0, 3 * 256 + 1, 2 * 256 + 7, 2 * 256 + 3, 300, 0, &H3BF, 60 * 256 + 195},
-                         Banco.Leggi(linea.Porta, 4, 12).Select(Function(v, i) If(i >= 1 AndAlso i <= 4, 0, v)))
+            Dim regs As Integer() = Banco.Leggi(linea.Porta, 4, 12)
+            Array.Clear(regs, 1, 4)
+            Assert.Equal({4, 0, 0, 0, 0, 3 * 256 + 1, 2 * 256 + 7, 2 * 256 + 3, 300, 0, &H3BF, 60 * 256 + 195}, regs)
 
             b.f.ComboBoxStatoSicurezza3.SelectedIndex = 0
             b.f.NumericUpDownTempoSicurezza.Value = 0
@@ -378,10 +398,11 @@ Public Class LavoriTests
     <Fact>
     Public Sub TestDalVivo_IndicatoriSeguonoIlModulo_PulsantiEReset()
         Using linea As New LineaModulo("DOUT", 1, TTY), b As New Banco()
+            Me.b = b
             b.ConnettiManuale(linea.Porta)
             b.f.btnTestCfg.PerformClick()
             Assert.True(b.Su(10))
-            Assert.True(Dialoghi.Attendi(Function() b.f.TextBoxTensione.Text <> "" AndAlso b.f.pBarReading.Value = 100, 10000))
+            Assert.True(Dialoghi.Attendi(AddressOf TensioneLetta, 10000))
             Dim v As Double = CDbl(b.f.TextBoxTensione.Text)
             Assert.InRange(v, 18.0, 25.0)
             Assert.True(Banco.Acceso(b.f.PictureBoxCortocircuito10))
@@ -393,31 +414,48 @@ Public Class LavoriTests
             b.f.Button_onoff_03.PerformClick()
             b.f.Button_onoff_10.PerformClick()
             b.f.PictureBoxStato3.BackgroundImage = Nothing
-            Assert.True(Dialoghi.Attendi(Function() Banco.Acceso(b.f.PictureBoxStato3), 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf Stato3Acceso, 5000))
             Assert.True(Banco.Acceso(b.f.PictureBoxStato10))
             Assert.False(Banco.Acceso(b.f.PictureBoxStato1))
 
             b.f.Button_ResetDiagnostica.PerformClick()
             Assert.False(Banco.Acceso(b.f.PictureBoxCortocircuito10))
             b.f.pBarReading.Value = 0
-            Assert.True(Dialoghi.Attendi(Function() b.f.pBarReading.Value = 100, 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf b.Letto, 5000))
             Assert.False(Banco.Acceso(b.f.PictureBoxCortocircuito10))
 
             ' The supply swings between 18 and 25 V: below the 20 V threshold the low-supply LED lights.
-            Assert.True(Dialoghi.Attendi(Function() CDbl(b.f.TextBoxTensione.Text) < 20 AndAlso Banco.Acceso(b.f.PictureBoxTensioneBassa), 20000))
-            Assert.True(Dialoghi.Attendi(Function() CDbl(b.f.TextBoxTensione.Text) > 21 AndAlso Not Banco.Acceso(b.f.PictureBoxTensioneBassa), 20000))
+            Assert.True(Dialoghi.Attendi(AddressOf TensioneBassa, 20000))
+            Assert.True(Dialoghi.Attendi(AddressOf TensioneTornata, 20000))
         End Using
     End Sub
+
+    Private Function TensioneLetta() As Boolean
+        Return b.f.TextBoxTensione.Text <> "" AndAlso b.f.pBarReading.Value = 100
+    End Function
+
+    Private Function Stato3Acceso() As Boolean
+        Return Banco.Acceso(b.f.PictureBoxStato3)
+    End Function
+
+    Private Function TensioneBassa() As Boolean
+        Return CDbl(b.f.TextBoxTensione.Text) < 20 AndAlso Banco.Acceso(b.f.PictureBoxTensioneBassa)
+    End Function
+
+    Private Function TensioneTornata() As Boolean
+        Return CDbl(b.f.TextBoxTensione.Text) > 21 AndAlso Not Banco.Acceso(b.f.PictureBoxTensioneBassa)
+    End Function
 
     <Fact>
     Public Sub TestDalVivo_ModuloCheNonRisponde_TornaAllaScelta()
         Using linea As New LineaModulo("DOUT", 1, TTY), b As New Banco()
+            Me.b = b
             b.ConnettiManuale(linea.Porta)
             b.f.btnTestCfg.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() b.f.pBarReading.Value = 100, 10000))
+            Assert.True(Dialoghi.Attendi(AddressOf b.Letto, 10000))
             b.f.numModbusAddr.Value = 9
-            Assert.True(Dialoghi.Attendi(Function() b.Su(1), 10000))
-            Dialoghi.Attendi(Function() False, 4000)
+            Assert.True(Dialoghi.Attendi(AddressOf SullaScelta, 10000))
+            Dialoghi.Attendi(AddressOf Dialoghi.Mai, 4000)
             Assert.Equal({R.CambioParModbus}, b.dlg.Testi.Skip(1))
             Assert.False(b.f.Timer4.Enabled)
         End Using
@@ -428,7 +466,7 @@ Public Class LavoriTests
         Using linea As New LineaModulo("DOUT", 1, TTY), b As New Banco()
             b.ConnettiManuale(linea.Porta)
             b.f.btnTestCfg.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() b.f.pBarReading.Value = 100, 10000))
+            Assert.True(Dialoghi.Attendi(AddressOf b.Letto, 10000))
             b.f.Timer4.Stop()
             linea.Dispose()
             b.f.Button_onoff_01.PerformClick()
@@ -440,13 +478,8 @@ Public Class LavoriTests
     <Fact>
     Public Sub Lingua_ScriveLanguageEAvvisaDelRiavvio()
         Using b As New Banco()
-            b.dlg.Altro = Sub(d As Form)
-                              Dim s As frmSelezioneLinguaggio = TryCast(d, frmSelezioneLinguaggio)
-                              If s Is Nothing Then Return
-                              b.dlg.Altro = Nothing
-                              s.cmbLingua.SelectedIndex = 1
-                              CType(s.AcceptButton, Button).PerformClick()
-                          End Sub
+            Me.b = b
+            b.dlg.Altro = AddressOf Italiano
             b.f.LinguaToolStripMenuItem1.PerformClick()
             Assert.Equal("it", clsINI.INI_LEGGI(b.ini, "GENERAL", "LANGUAGE", ""))
             Assert.Equal({R.avvertimentoRestart}, b.dlg.Testi)
@@ -456,16 +489,27 @@ Public Class LavoriTests
     <Fact>
     Public Sub Lingua_Annullata_NonScriveNulla()
         Using b As New Banco()
-            b.dlg.Altro = Sub(d As Form)
-                              If Not TypeOf d Is frmSelezioneLinguaggio Then Return
-                              b.dlg.Altro = Nothing
-                              CType(d, frmSelezioneLinguaggio).cmbLingua.SelectedIndex = 1
-                              d.DialogResult = DialogResult.Cancel
-                          End Sub
+            Me.b = b
+            b.dlg.Altro = AddressOf ItalianoAnnullato
             b.f.LinguaToolStripMenuItem1.PerformClick()
             Assert.Equal("en", clsINI.INI_LEGGI(b.ini, "GENERAL", "LANGUAGE", ""))
             Assert.Empty(b.dlg.Testi)
         End Using
+    End Sub
+
+    Private Sub Italiano(ByVal d As Form)
+        Dim s As frmSelezioneLinguaggio = TryCast(d, frmSelezioneLinguaggio)
+        If s Is Nothing Then Return
+        b.dlg.Altro = Nothing
+        s.cmbLingua.SelectedIndex = 1
+        CType(s.AcceptButton, Button).PerformClick()
+    End Sub
+
+    Private Sub ItalianoAnnullato(ByVal d As Form)
+        If Not TypeOf d Is frmSelezioneLinguaggio Then Return
+        b.dlg.Altro = Nothing
+        CType(d, frmSelezioneLinguaggio).cmbLingua.SelectedIndex = 1
+        d.DialogResult = DialogResult.Cancel
     End Sub
 
     <Fact>
@@ -511,7 +555,7 @@ Public Class LavoriTests
         Using linea As New LineaModulo("DOUT", 1, TTY), b As New Banco()
             b.ConnettiManuale(linea.Porta)
             b.f.btnTestCfg.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() b.f.pBarReading.Value = 100, 10000))
+            Assert.True(Dialoghi.Attendi(AddressOf b.Letto, 10000))
             b.f.Button_onoff_02.PerformClick()
             Dim mCom As Controlli.clsSeriale = b.Campo("mCom")
             Assert.True(mCom.Serial_isOpen())
@@ -525,7 +569,7 @@ Public Class LavoriTests
             b.f.ExitToolStripMenuItem.PerformClick()
             Assert.True(b.f.Visible)
             b.f.ExitToolStripMenuItem.PerformClick()
-            Assert.True(Dialoghi.Attendi(Function() Not b.f.Visible, 5000))
+            Assert.True(Dialoghi.Attendi(AddressOf b.Chiusa, 5000))
             Assert.Equal({R.FinePrg, R.FinePrg}, b.dlg.Testi.Skip(1))
             Assert.False(mCom.Serial_isOpen())
         End Using

@@ -12,6 +12,7 @@ Public Class Dialoghi
     Public ReadOnly Risposte As New Queue(Of DialogResult)
     Public Altro As Action(Of Form)
     Private WithEvents timer As New Timer With {.Interval = 30}
+    Private percorso As String
 
     Public Sub New()
         timer.Start()
@@ -21,29 +22,55 @@ Public Class Dialoghi
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             If Not f.Visible OrElse Not f.Modal Then Continue For
             If f.GetType().Name = "frmVisualizzaMessaggio" Then
-                Testi.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                f.DialogResult = If(Risposte.Count > 0, Risposte.Dequeue(), DialogResult.OK)
+                Testi.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(AddressOf Testo)))
+                If Risposte.Count > 0 Then f.DialogResult = Risposte.Dequeue() Else f.DialogResult = DialogResult.OK
             ElseIf Altro IsNot Nothing Then
                 Altro(f)
             End If
         Next
     End Sub
 
+    Private Shared Function Testo(ByVal l As Label) As String
+        Return l.Text
+    End Function
+
     ''' <summary>Answers the next file dialog (Mono's own form) with the given path.</summary>
     Public Sub RispondiFile(ByVal percorso As String)
-        Altro = Sub(d As Form)
-                    Dim nome As ComboBox = Tutti(d).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
-                    Dim ok As Button = Tutti(d).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
-                    If nome Is Nothing OrElse ok Is Nothing Then Return
-                    Altro = Nothing
-                    nome.Text = percorso
-                    ok.PerformClick()
-                End Sub
+        Me.percorso = percorso
+        Altro = AddressOf RispondiAlDialogo
     End Sub
+
+    Private Sub RispondiAlDialogo(ByVal d As Form)
+        Dim nome As ComboBox = Tutti(d).OfType(Of ComboBox)().FirstOrDefault(AddressOf NomeFile)
+        Dim ok As Button = Tutti(d).OfType(Of Button)().FirstOrDefault(AddressOf SalvaOApri)
+        If nome Is Nothing OrElse ok Is Nothing Then Return
+        Altro = Nothing
+        nome.Text = percorso
+        ok.PerformClick()
+    End Sub
+
+    Private Shared Function NomeFile(ByVal c As ComboBox) As Boolean
+        Return c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox)
+    End Function
+
+    ''' <summary>The Save or Open button of a file dialog.</summary>
+    Public Shared Function SalvaOApri(ByVal b As Button) As Boolean
+        Return b.Text = "Save" OrElse b.Text = "Open"
+    End Function
 
     ''' <summary>Every control inside c, depth first.</summary>
     Public Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Tutti(x)))
+        Dim lista As New List(Of Control)
+        For Each x As Control In c.Controls
+            lista.Add(x)
+            lista.AddRange(Tutti(x))
+        Next
+        Return lista
+    End Function
+
+    ''' <summary>A condition that never holds: Attendi(AddressOf Mai, ms) pumps the message loop for ms.</summary>
+    Public Shared Function Mai() As Boolean
+        Return False
     End Function
 
     ''' <summary>Pumps the message loop until cond holds or ms pass; returns cond.</summary>

@@ -23,15 +23,17 @@ Public Class LineaModulo
         psi.UseShellExecute = False
         psi.RedirectStandardError = True
         socat = New System.Diagnostics.Process With {.StartInfo = psi}
-        AddHandler socat.ErrorDataReceived, Sub(s, e)
-                                                If e.Data IsNot Nothing AndAlso e.Data.Contains("pronto") Then pronto.Set()
-                                            End Sub
+        AddHandler socat.ErrorDataReceived, AddressOf socat_ErrorDataReceived
         socat.Start()
         socat.BeginErrorReadLine()
         If Not pronto.WaitOne(20000) OrElse Not IO.File.Exists(Porta) Then
             Dispose()
             Throw New InvalidOperationException("the module stand-in did not start on " & Porta)
         End If
+    End Sub
+
+    Private Sub socat_ErrorDataReceived(ByVal sender As Object, ByVal e As System.Diagnostics.DataReceivedEventArgs)
+        If e.Data IsNot Nothing AndAlso e.Data.Contains("pronto") Then pronto.Set()
     End Sub
 
     ''' <summary>The repository root: the first folder up from the test assembly that holds .git or Controlli.</summary>
@@ -44,8 +46,8 @@ Public Class LineaModulo
         Return d.FullName
     End Function
 
-    ''' <summary>Runs a request on the module through its own port, as a second master (the stand-in answers at any baud).</summary>
-    Public Shared Function SulModulo(Of T)(ByVal porta As String, ByVal richiesta As Func(Of Controlli.clsModbus, T)) As T
+    ''' <summary>Runs a request (the clsModbus method of that name) on the module through its own port, as a second master (the stand-in answers at any baud).</summary>
+    Public Shared Function SulModulo(ByVal porta As String, ByVal richiesta As String, ByVal ParamArray argomenti() As Object) As Object
         Dim mCom As New Controlli.clsSeriale
         Dim mRtu As New Controlli.clsModbus
         mCom.Serial_Open(porta, 38400, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, 300, IO.Ports.Handshake.None)
@@ -53,7 +55,7 @@ Public Class LineaModulo
         mRtu.Timeout = 800
         mRtu.nRetry = 3
         Try
-            Return richiesta(mRtu)
+            Return CallByName(mRtu, richiesta, CallType.Method, argomenti)
         Finally
             mCom.Serial_Close()
         End Try
