@@ -5,6 +5,7 @@ Partial Class Procedura_guidata
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Procedura_guidata))
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -338,33 +339,33 @@ Partial Class Procedura_guidata
         '
         Me.FileToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem1.Name = "FileToolStripMenuItem1"
-        Me.FileToolStripMenuItem1.Text = "File"
+        resources.ApplyResources(Me.FileToolStripMenuItem1, "FileToolStripMenuItem1")
         '
         'ExitToolStripMenuItem
         '
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
-        Me.ExitToolStripMenuItem.Text = "Exit"
+        resources.ApplyResources(Me.ExitToolStripMenuItem, "ExitToolStripMenuItem")
         '
         'LinguaToolStripMenuItem1
         '
         Me.LinguaToolStripMenuItem1.Name = "LinguaToolStripMenuItem1"
-        Me.LinguaToolStripMenuItem1.Text = "Language"
+        resources.ApplyResources(Me.LinguaToolStripMenuItem1, "LinguaToolStripMenuItem1")
         '
         'InformazioniToolStripMenuItem1
         '
         Me.InformazioniToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpToolStripMenuItem1, Me.ControllaAggiornamentoToolStripMenuItem1})
         Me.InformazioniToolStripMenuItem1.Name = "InformazioniToolStripMenuItem1"
-        Me.InformazioniToolStripMenuItem1.Text = "Info"
+        resources.ApplyResources(Me.InformazioniToolStripMenuItem1, "InformazioniToolStripMenuItem1")
         '
         'HelpToolStripMenuItem1
         '
         Me.HelpToolStripMenuItem1.Name = "HelpToolStripMenuItem1"
-        Me.HelpToolStripMenuItem1.Text = "Help"
+        resources.ApplyResources(Me.HelpToolStripMenuItem1, "HelpToolStripMenuItem1")
         '
         'ControllaAggiornamentoToolStripMenuItem1
         '
         Me.ControllaAggiornamentoToolStripMenuItem1.Name = "ControllaAggiornamentoToolStripMenuItem1"
-        Me.ControllaAggiornamentoToolStripMenuItem1.Text = "Check for updates"
+        resources.ApplyResources(Me.ControllaAggiornamentoToolStripMenuItem1, "ControllaAggiornamentoToolStripMenuItem1")
         '
         'btnIndietro
         '
@@ -372,7 +373,7 @@ Partial Class Procedura_guidata
         Me.btnIndietro.Name = "btnIndietro"
         Me.btnIndietro.Size = New Size(100, 32)
         Me.btnIndietro.TabIndex = 1
-        Me.btnIndietro.Text = "< Back"
+        resources.ApplyResources(Me.btnIndietro, "btnIndietro")
         '
         'btnAvanti
         '
@@ -380,7 +381,7 @@ Partial Class Procedura_guidata
         Me.btnAvanti.Name = "btnAvanti"
         Me.btnAvanti.Size = New Size(100, 32)
         Me.btnAvanti.TabIndex = 2
-        Me.btnAvanti.Text = "Next >"
+        resources.ApplyResources(Me.btnAvanti, "btnAvanti")
         '
         'ButtonHome
         '
@@ -388,7 +389,7 @@ Partial Class Procedura_guidata
         Me.ButtonHome.Name = "ButtonHome"
         Me.ButtonHome.Size = New Size(100, 32)
         Me.ButtonHome.TabIndex = 3
-        Me.ButtonHome.Text = "Home"
+        resources.ApplyResources(Me.ButtonHome, "ButtonHome")
         '
         'btnHelp
         '
@@ -396,14 +397,14 @@ Partial Class Procedura_guidata
         Me.btnHelp.Name = "btnHelp"
         Me.btnHelp.Size = New Size(100, 32)
         Me.btnHelp.TabIndex = 4
-        Me.btnHelp.Text = "Help"
+        resources.ApplyResources(Me.btnHelp, "btnHelp")
         '
         'Label38
         '
         Me.Label38.AutoSize = True
         Me.Label38.Location = New Point(446, 543)
         Me.Label38.Name = "Label38"
-        Me.Label38.Text = "Status:"
+        resources.ApplyResources(Me.Label38, "Label38")
         '
         'txtStato
         '
@@ -646,14 +647,14 @@ Partial Class Procedura_guidata
         Me.Label123.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label123.Location = New Point(40, 60)
         Me.Label123.Name = "Label123"
-        Me.Label123.Text = "Configuration wizard for the 10-channel digital output module"
+        resources.ApplyResources(Me.Label123, "Label123")
         '
         'Label124
         '
         Me.Label124.Location = New Point(40, 110)
         Me.Label124.Name = "Label124"
         Me.Label124.Size = New Size(700, 100)
-        Me.Label124.Text = "This wizard finds the module on the serial line, reads, edits, writes, saves and loads its" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "configuration, and shows its outputs live." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Press Next to start."
+        resources.ApplyResources(Me.Label124, "Label124")
         '
         'Label_versione
         '
@@ -668,14 +669,14 @@ Partial Class Procedura_guidata
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.Location = New Point(20, 16)
         Me.Label13.Name = "Label13"
-        Me.Label13.Text = "How do you want to connect to the module?"
+        resources.ApplyResources(Me.Label13, "Label13")
         '
         'btnRicercaAut
         '
         Me.btnRicercaAut.Location = New Point(40, 70)
         Me.btnRicercaAut.Name = "btnRicercaAut"
         Me.btnRicercaAut.Size = New Size(200, 40)
-        Me.btnRicercaAut.Text = "Automatic search"
+        resources.ApplyResources(Me.btnRicercaAut, "btnRicercaAut")
         Me.btnRicercaAut.TabIndex = 1
         '
         'Label102
@@ -683,14 +684,14 @@ Partial Class Procedura_guidata
         Me.Label102.AutoSize = True
         Me.Label102.Location = New Point(260, 82)
         Me.Label102.Name = "Label102"
-        Me.Label102.Text = "Tries every serial port at the recommended baud rates, addresses 1 to 15."
+        resources.ApplyResources(Me.Label102, "Label102")
         '
         'btnRicercaMan
         '
         Me.btnRicercaMan.Location = New Point(40, 140)
         Me.btnRicercaMan.Name = "btnRicercaMan"
         Me.btnRicercaMan.Size = New Size(200, 40)
-        Me.btnRicercaMan.Text = "Manual connection"
+        resources.ApplyResources(Me.btnRicercaMan, "btnRicercaMan")
         Me.btnRicercaMan.TabIndex = 3
         '
         'Label103
@@ -698,14 +699,14 @@ Partial Class Procedura_guidata
         Me.Label103.AutoSize = True
         Me.Label103.Location = New Point(260, 152)
         Me.Label103.Name = "Label103"
-        Me.Label103.Text = "Choose the port, baud rate, parity and address yourself."
+        resources.ApplyResources(Me.Label103, "Label103")
         '
         'btnOffline
         '
         Me.btnOffline.Location = New Point(40, 210)
         Me.btnOffline.Name = "btnOffline"
         Me.btnOffline.Size = New Size(200, 40)
-        Me.btnOffline.Text = "Work offline"
+        resources.ApplyResources(Me.btnOffline, "btnOffline")
         Me.btnOffline.TabIndex = 5
         '
         'Label104
@@ -713,7 +714,7 @@ Partial Class Procedura_guidata
         Me.Label104.AutoSize = True
         Me.Label104.Location = New Point(260, 222)
         Me.Label104.Name = "Label104"
-        Me.Label104.Text = "Prepare a configuration without a module and send it later."
+        resources.ApplyResources(Me.Label104, "Label104")
         '
         'Label106
         '
@@ -721,14 +722,14 @@ Partial Class Procedura_guidata
         Me.Label106.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label106.Location = New Point(20, 16)
         Me.Label106.Name = "Label106"
-        Me.Label106.Text = "Searching for the module..."
+        resources.ApplyResources(Me.Label106, "Label106")
         '
         'Label107
         '
         Me.Label107.AutoSize = True
         Me.Label107.Location = New Point(20, 60)
         Me.Label107.Name = "Label107"
-        Me.Label107.Text = "Every serial port is tried at the recommended baud rates, no parity, addresses 1 to 15."
+        resources.ApplyResources(Me.Label107, "Label107")
         '
         'pBarRicercaAut
         '
@@ -742,7 +743,7 @@ Partial Class Procedura_guidata
         Me.btnStopRicAut.Location = New Point(20, 150)
         Me.btnStopRicAut.Name = "btnStopRicAut"
         Me.btnStopRicAut.Size = New Size(120, 36)
-        Me.btnStopRicAut.Text = "Stop"
+        resources.ApplyResources(Me.btnStopRicAut, "btnStopRicAut")
         Me.btnStopRicAut.TabIndex = 3
         '
         'Label5
@@ -751,7 +752,7 @@ Partial Class Procedura_guidata
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.Location = New Point(20, 12)
         Me.Label5.Name = "Label5"
-        Me.Label5.Text = "Outputs 1 to 5: safe state and short-circuit diagnostics"
+        resources.ApplyResources(Me.Label5, "Label5")
         '
         'DratefenGroupBox11
         '
@@ -763,7 +764,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox11.Name = "DratefenGroupBox11"
         Me.DratefenGroupBox11.Size = New Size(360, 90)
         Me.DratefenGroupBox11.TabStop = False
-        Me.DratefenGroupBox11.Text = "Output 1"
+        resources.ApplyResources(Me.DratefenGroupBox11, "DratefenGroupBox11")
         Me.DratefenGroupBox11.TabIndex = 1
         '
         'Label76
@@ -771,7 +772,7 @@ Partial Class Procedura_guidata
         Me.Label76.AutoSize = True
         Me.Label76.Location = New Point(12, 28)
         Me.Label76.Name = "Label76"
-        Me.Label76.Text = "Safe state"
+        resources.ApplyResources(Me.Label76, "Label76")
         '
         'ComboBoxStatoSicurezza1
         '
@@ -788,13 +789,13 @@ Partial Class Procedura_guidata
         Me.Label7.AutoSize = True
         Me.Label7.Location = New Point(12, 58)
         Me.Label7.Name = "Label7"
-        Me.Label7.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label7, "Label7")
         '
         'ComboBoxEnableDiagnostica1
         '
         Me.ComboBoxEnableDiagnostica1.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica1.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica1.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica1.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica1.Items"), resources.GetString("ComboBoxEnableDiagnostica1.Items1")})
         Me.ComboBoxEnableDiagnostica1.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica1.Name = "ComboBoxEnableDiagnostica1"
         Me.ComboBoxEnableDiagnostica1.Size = New Size(190, 21)
@@ -810,7 +811,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox9.Name = "DratefenGroupBox9"
         Me.DratefenGroupBox9.Size = New Size(360, 90)
         Me.DratefenGroupBox9.TabStop = False
-        Me.DratefenGroupBox9.Text = "Output 2"
+        resources.ApplyResources(Me.DratefenGroupBox9, "DratefenGroupBox9")
         Me.DratefenGroupBox9.TabIndex = 2
         '
         'Label12
@@ -818,7 +819,7 @@ Partial Class Procedura_guidata
         Me.Label12.AutoSize = True
         Me.Label12.Location = New Point(12, 28)
         Me.Label12.Name = "Label12"
-        Me.Label12.Text = "Safe state"
+        resources.ApplyResources(Me.Label12, "Label12")
         '
         'ComboBoxStatoSicurezza2
         '
@@ -835,13 +836,13 @@ Partial Class Procedura_guidata
         Me.Label95.AutoSize = True
         Me.Label95.Location = New Point(12, 58)
         Me.Label95.Name = "Label95"
-        Me.Label95.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label95, "Label95")
         '
         'ComboBoxEnableDiagnostica2
         '
         Me.ComboBoxEnableDiagnostica2.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica2.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica2.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica2.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica2.Items"), resources.GetString("ComboBoxEnableDiagnostica2.Items1")})
         Me.ComboBoxEnableDiagnostica2.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica2.Name = "ComboBoxEnableDiagnostica2"
         Me.ComboBoxEnableDiagnostica2.Size = New Size(190, 21)
@@ -857,7 +858,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox12.Name = "DratefenGroupBox12"
         Me.DratefenGroupBox12.Size = New Size(360, 90)
         Me.DratefenGroupBox12.TabStop = False
-        Me.DratefenGroupBox12.Text = "Output 3"
+        resources.ApplyResources(Me.DratefenGroupBox12, "DratefenGroupBox12")
         Me.DratefenGroupBox12.TabIndex = 3
         '
         'Label122
@@ -865,7 +866,7 @@ Partial Class Procedura_guidata
         Me.Label122.AutoSize = True
         Me.Label122.Location = New Point(12, 28)
         Me.Label122.Name = "Label122"
-        Me.Label122.Text = "Safe state"
+        resources.ApplyResources(Me.Label122, "Label122")
         '
         'ComboBoxStatoSicurezza3
         '
@@ -882,13 +883,13 @@ Partial Class Procedura_guidata
         Me.Label126.AutoSize = True
         Me.Label126.Location = New Point(12, 58)
         Me.Label126.Name = "Label126"
-        Me.Label126.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label126, "Label126")
         '
         'ComboBoxEnableDiagnostica3
         '
         Me.ComboBoxEnableDiagnostica3.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica3.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica3.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica3.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica3.Items"), resources.GetString("ComboBoxEnableDiagnostica3.Items1")})
         Me.ComboBoxEnableDiagnostica3.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica3.Name = "ComboBoxEnableDiagnostica3"
         Me.ComboBoxEnableDiagnostica3.Size = New Size(190, 21)
@@ -904,7 +905,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox10.Name = "DratefenGroupBox10"
         Me.DratefenGroupBox10.Size = New Size(360, 90)
         Me.DratefenGroupBox10.TabStop = False
-        Me.DratefenGroupBox10.Text = "Output 4"
+        resources.ApplyResources(Me.DratefenGroupBox10, "DratefenGroupBox10")
         Me.DratefenGroupBox10.TabIndex = 4
         '
         'Label114
@@ -912,7 +913,7 @@ Partial Class Procedura_guidata
         Me.Label114.AutoSize = True
         Me.Label114.Location = New Point(12, 28)
         Me.Label114.Name = "Label114"
-        Me.Label114.Text = "Safe state"
+        resources.ApplyResources(Me.Label114, "Label114")
         '
         'ComboBoxStatoSicurezza4
         '
@@ -929,13 +930,13 @@ Partial Class Procedura_guidata
         Me.Label121.AutoSize = True
         Me.Label121.Location = New Point(12, 58)
         Me.Label121.Name = "Label121"
-        Me.Label121.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label121, "Label121")
         '
         'ComboBoxEnableDiagnostica4
         '
         Me.ComboBoxEnableDiagnostica4.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica4.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica4.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica4.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica4.Items"), resources.GetString("ComboBoxEnableDiagnostica4.Items1")})
         Me.ComboBoxEnableDiagnostica4.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica4.Name = "ComboBoxEnableDiagnostica4"
         Me.ComboBoxEnableDiagnostica4.Size = New Size(190, 21)
@@ -951,7 +952,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox13.Name = "DratefenGroupBox13"
         Me.DratefenGroupBox13.Size = New Size(360, 90)
         Me.DratefenGroupBox13.TabStop = False
-        Me.DratefenGroupBox13.Text = "Output 5"
+        resources.ApplyResources(Me.DratefenGroupBox13, "DratefenGroupBox13")
         Me.DratefenGroupBox13.TabIndex = 5
         '
         'Label127
@@ -959,7 +960,7 @@ Partial Class Procedura_guidata
         Me.Label127.AutoSize = True
         Me.Label127.Location = New Point(12, 28)
         Me.Label127.Name = "Label127"
-        Me.Label127.Text = "Safe state"
+        resources.ApplyResources(Me.Label127, "Label127")
         '
         'ComboBoxStatoSicurezza5
         '
@@ -976,13 +977,13 @@ Partial Class Procedura_guidata
         Me.Label128.AutoSize = True
         Me.Label128.Location = New Point(12, 58)
         Me.Label128.Name = "Label128"
-        Me.Label128.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label128, "Label128")
         '
         'ComboBoxEnableDiagnostica5
         '
         Me.ComboBoxEnableDiagnostica5.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica5.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica5.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica5.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica5.Items"), resources.GetString("ComboBoxEnableDiagnostica5.Items1")})
         Me.ComboBoxEnableDiagnostica5.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica5.Name = "ComboBoxEnableDiagnostica5"
         Me.ComboBoxEnableDiagnostica5.Size = New Size(190, 21)
@@ -993,7 +994,7 @@ Partial Class Procedura_guidata
         Me.Label37.Location = New Point(20, 360)
         Me.Label37.Name = "Label37"
         Me.Label37.Size = New Size(740, 40)
-        Me.Label37.Text = "Safe state: the state the output takes when the safety timeout expires." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Diagnostics: short-circuit detection on the output."
+        resources.ApplyResources(Me.Label37, "Label37")
         '
         'Label10
         '
@@ -1001,7 +1002,7 @@ Partial Class Procedura_guidata
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.Location = New Point(20, 12)
         Me.Label10.Name = "Label10"
-        Me.Label10.Text = "Outputs 6 to 10: safe state and short-circuit diagnostics"
+        resources.ApplyResources(Me.Label10, "Label10")
         '
         'DratefenGroupBox17
         '
@@ -1013,7 +1014,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox17.Name = "DratefenGroupBox17"
         Me.DratefenGroupBox17.Size = New Size(360, 90)
         Me.DratefenGroupBox17.TabStop = False
-        Me.DratefenGroupBox17.Text = "Output 6"
+        resources.ApplyResources(Me.DratefenGroupBox17, "DratefenGroupBox17")
         Me.DratefenGroupBox17.TabIndex = 1
         '
         'Label129
@@ -1021,7 +1022,7 @@ Partial Class Procedura_guidata
         Me.Label129.AutoSize = True
         Me.Label129.Location = New Point(12, 28)
         Me.Label129.Name = "Label129"
-        Me.Label129.Text = "Safe state"
+        resources.ApplyResources(Me.Label129, "Label129")
         '
         'ComboBoxStatoSicurezza6
         '
@@ -1038,13 +1039,13 @@ Partial Class Procedura_guidata
         Me.Label130.AutoSize = True
         Me.Label130.Location = New Point(12, 58)
         Me.Label130.Name = "Label130"
-        Me.Label130.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label130, "Label130")
         '
         'ComboBoxEnableDiagnostica6
         '
         Me.ComboBoxEnableDiagnostica6.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica6.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica6.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica6.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica6.Items"), resources.GetString("ComboBoxEnableDiagnostica6.Items1")})
         Me.ComboBoxEnableDiagnostica6.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica6.Name = "ComboBoxEnableDiagnostica6"
         Me.ComboBoxEnableDiagnostica6.Size = New Size(190, 21)
@@ -1060,7 +1061,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox16.Name = "DratefenGroupBox16"
         Me.DratefenGroupBox16.Size = New Size(360, 90)
         Me.DratefenGroupBox16.TabStop = False
-        Me.DratefenGroupBox16.Text = "Output 7"
+        resources.ApplyResources(Me.DratefenGroupBox16, "DratefenGroupBox16")
         Me.DratefenGroupBox16.TabIndex = 2
         '
         'Label92
@@ -1068,7 +1069,7 @@ Partial Class Procedura_guidata
         Me.Label92.AutoSize = True
         Me.Label92.Location = New Point(12, 28)
         Me.Label92.Name = "Label92"
-        Me.Label92.Text = "Safe state"
+        resources.ApplyResources(Me.Label92, "Label92")
         '
         'ComboBoxStatoSicurezza7
         '
@@ -1085,13 +1086,13 @@ Partial Class Procedura_guidata
         Me.Label96.AutoSize = True
         Me.Label96.Location = New Point(12, 58)
         Me.Label96.Name = "Label96"
-        Me.Label96.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label96, "Label96")
         '
         'ComboBoxEnableDiagnostica7
         '
         Me.ComboBoxEnableDiagnostica7.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica7.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica7.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica7.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica7.Items"), resources.GetString("ComboBoxEnableDiagnostica7.Items1")})
         Me.ComboBoxEnableDiagnostica7.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica7.Name = "ComboBoxEnableDiagnostica7"
         Me.ComboBoxEnableDiagnostica7.Size = New Size(190, 21)
@@ -1107,7 +1108,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox15.Name = "DratefenGroupBox15"
         Me.DratefenGroupBox15.Size = New Size(360, 90)
         Me.DratefenGroupBox15.TabStop = False
-        Me.DratefenGroupBox15.Text = "Output 8"
+        resources.ApplyResources(Me.DratefenGroupBox15, "DratefenGroupBox15")
         Me.DratefenGroupBox15.TabIndex = 3
         '
         'Label64
@@ -1115,7 +1116,7 @@ Partial Class Procedura_guidata
         Me.Label64.AutoSize = True
         Me.Label64.Location = New Point(12, 28)
         Me.Label64.Name = "Label64"
-        Me.Label64.Text = "Safe state"
+        resources.ApplyResources(Me.Label64, "Label64")
         '
         'ComboBoxStatoSicurezza8
         '
@@ -1132,13 +1133,13 @@ Partial Class Procedura_guidata
         Me.Label79.AutoSize = True
         Me.Label79.Location = New Point(12, 58)
         Me.Label79.Name = "Label79"
-        Me.Label79.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label79, "Label79")
         '
         'ComboBoxEnableDiagnostica8
         '
         Me.ComboBoxEnableDiagnostica8.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica8.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica8.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica8.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica8.Items"), resources.GetString("ComboBoxEnableDiagnostica8.Items1")})
         Me.ComboBoxEnableDiagnostica8.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica8.Name = "ComboBoxEnableDiagnostica8"
         Me.ComboBoxEnableDiagnostica8.Size = New Size(190, 21)
@@ -1154,7 +1155,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox14.Name = "DratefenGroupBox14"
         Me.DratefenGroupBox14.Size = New Size(360, 90)
         Me.DratefenGroupBox14.TabStop = False
-        Me.DratefenGroupBox14.Text = "Output 9"
+        resources.ApplyResources(Me.DratefenGroupBox14, "DratefenGroupBox14")
         Me.DratefenGroupBox14.TabIndex = 4
         '
         'Label48
@@ -1162,7 +1163,7 @@ Partial Class Procedura_guidata
         Me.Label48.AutoSize = True
         Me.Label48.Location = New Point(12, 28)
         Me.Label48.Name = "Label48"
-        Me.Label48.Text = "Safe state"
+        resources.ApplyResources(Me.Label48, "Label48")
         '
         'ComboBoxStatoSicurezza9
         '
@@ -1179,13 +1180,13 @@ Partial Class Procedura_guidata
         Me.Label54.AutoSize = True
         Me.Label54.Location = New Point(12, 58)
         Me.Label54.Name = "Label54"
-        Me.Label54.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label54, "Label54")
         '
         'ComboBoxEnableDiagnostica9
         '
         Me.ComboBoxEnableDiagnostica9.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica9.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica9.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica9.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica9.Items"), resources.GetString("ComboBoxEnableDiagnostica9.Items1")})
         Me.ComboBoxEnableDiagnostica9.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica9.Name = "ComboBoxEnableDiagnostica9"
         Me.ComboBoxEnableDiagnostica9.Size = New Size(190, 21)
@@ -1201,7 +1202,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox5.Name = "DratefenGroupBox5"
         Me.DratefenGroupBox5.Size = New Size(360, 90)
         Me.DratefenGroupBox5.TabStop = False
-        Me.DratefenGroupBox5.Text = "Output 10"
+        resources.ApplyResources(Me.DratefenGroupBox5, "DratefenGroupBox5")
         Me.DratefenGroupBox5.TabIndex = 5
         '
         'Label14
@@ -1209,7 +1210,7 @@ Partial Class Procedura_guidata
         Me.Label14.AutoSize = True
         Me.Label14.Location = New Point(12, 28)
         Me.Label14.Name = "Label14"
-        Me.Label14.Text = "Safe state"
+        resources.ApplyResources(Me.Label14, "Label14")
         '
         'ComboBoxStatoSicurezza10
         '
@@ -1226,13 +1227,13 @@ Partial Class Procedura_guidata
         Me.Label41.AutoSize = True
         Me.Label41.Location = New Point(12, 58)
         Me.Label41.Name = "Label41"
-        Me.Label41.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label41, "Label41")
         '
         'ComboBoxEnableDiagnostica10
         '
         Me.ComboBoxEnableDiagnostica10.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableDiagnostica10.FormattingEnabled = True
-        Me.ComboBoxEnableDiagnostica10.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableDiagnostica10.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableDiagnostica10.Items"), resources.GetString("ComboBoxEnableDiagnostica10.Items1")})
         Me.ComboBoxEnableDiagnostica10.Location = New Point(150, 54)
         Me.ComboBoxEnableDiagnostica10.Name = "ComboBoxEnableDiagnostica10"
         Me.ComboBoxEnableDiagnostica10.Size = New Size(190, 21)
@@ -1243,7 +1244,7 @@ Partial Class Procedura_guidata
         Me.Label36.Location = New Point(20, 360)
         Me.Label36.Name = "Label36"
         Me.Label36.Size = New Size(740, 40)
-        Me.Label36.Text = "Safe state: the state the output takes when the safety timeout expires." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Diagnostics: short-circuit detection on the output."
+        resources.ApplyResources(Me.Label36, "Label36")
         '
         'Label53
         '
@@ -1251,27 +1252,27 @@ Partial Class Procedura_guidata
         Me.Label53.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label53.Location = New Point(20, 12)
         Me.Label53.Name = "Label53"
-        Me.Label53.Text = "Safety timeout"
+        resources.ApplyResources(Me.Label53, "Label53")
         '
         'Label56
         '
         Me.Label56.Location = New Point(20, 50)
         Me.Label56.Name = "Label56"
         Me.Label56.Size = New Size(740, 40)
-        Me.Label56.Text = "If the module receives no Modbus message for the set time, every output goes to its safe state."
+        resources.ApplyResources(Me.Label56, "Label56")
         '
         'Label46
         '
         Me.Label46.AutoSize = True
         Me.Label46.Location = New Point(40, 110)
         Me.Label46.Name = "Label46"
-        Me.Label46.Text = "Safety timeout"
+        resources.ApplyResources(Me.Label46, "Label46")
         '
         'ComboBoxEnableTimeoutSicurezza
         '
         Me.ComboBoxEnableTimeoutSicurezza.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxEnableTimeoutSicurezza.FormattingEnabled = True
-        Me.ComboBoxEnableTimeoutSicurezza.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxEnableTimeoutSicurezza.Items.AddRange(New Object() {resources.GetString("ComboBoxEnableTimeoutSicurezza.Items"), resources.GetString("ComboBoxEnableTimeoutSicurezza.Items1")})
         Me.ComboBoxEnableTimeoutSicurezza.Location = New Point(300, 106)
         Me.ComboBoxEnableTimeoutSicurezza.Name = "ComboBoxEnableTimeoutSicurezza"
         Me.ComboBoxEnableTimeoutSicurezza.Size = New Size(200, 21)
@@ -1282,7 +1283,7 @@ Partial Class Procedura_guidata
         Me.LabelStatoSicurezza.AutoSize = True
         Me.LabelStatoSicurezza.Location = New Point(40, 150)
         Me.LabelStatoSicurezza.Name = "LabelStatoSicurezza"
-        Me.LabelStatoSicurezza.Text = "Time without communication"
+        resources.ApplyResources(Me.LabelStatoSicurezza, "LabelStatoSicurezza")
         '
         'NumericUpDownTempoSicurezza
         '
@@ -1304,13 +1305,13 @@ Partial Class Procedura_guidata
         Me.LabelStatoSicurezzaAggiornaTimeout.AutoSize = True
         Me.LabelStatoSicurezzaAggiornaTimeout.Location = New Point(40, 190)
         Me.LabelStatoSicurezzaAggiornaTimeout.Name = "LabelStatoSicurezzaAggiornaTimeout"
-        Me.LabelStatoSicurezzaAggiornaTimeout.Text = "Timer restarted by"
+        resources.ApplyResources(Me.LabelStatoSicurezzaAggiornaTimeout, "LabelStatoSicurezzaAggiornaTimeout")
         '
         'ComboBoxTimeoutSicurezzaAggiornamento
         '
         Me.ComboBoxTimeoutSicurezzaAggiornamento.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxTimeoutSicurezzaAggiornamento.FormattingEnabled = True
-        Me.ComboBoxTimeoutSicurezzaAggiornamento.Items.AddRange(New Object() {"Any Modbus message", "Writes only"})
+        Me.ComboBoxTimeoutSicurezzaAggiornamento.Items.AddRange(New Object() {resources.GetString("ComboBoxTimeoutSicurezzaAggiornamento.Items"), resources.GetString("ComboBoxTimeoutSicurezzaAggiornamento.Items1")})
         Me.ComboBoxTimeoutSicurezzaAggiornamento.Location = New Point(300, 186)
         Me.ComboBoxTimeoutSicurezzaAggiornamento.Name = "ComboBoxTimeoutSicurezzaAggiornamento"
         Me.ComboBoxTimeoutSicurezzaAggiornamento.Size = New Size(300, 21)
@@ -1322,14 +1323,14 @@ Partial Class Procedura_guidata
         Me.Label40.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label40.Location = New Point(20, 12)
         Me.Label40.Name = "Label40"
-        Me.Label40.Text = "The configuration is ready: send it to the module or save it to a file."
+        resources.ApplyResources(Me.Label40, "Label40")
         '
         'Btn_InviaCfg
         '
         Me.Btn_InviaCfg.Location = New Point(40, 60)
         Me.Btn_InviaCfg.Name = "Btn_InviaCfg"
         Me.Btn_InviaCfg.Size = New Size(200, 40)
-        Me.Btn_InviaCfg.Text = "Send to module"
+        resources.ApplyResources(Me.Btn_InviaCfg, "Btn_InviaCfg")
         Me.Btn_InviaCfg.TabIndex = 1
         '
         'btnSaveCfgFile
@@ -1337,7 +1338,7 @@ Partial Class Procedura_guidata
         Me.btnSaveCfgFile.Location = New Point(260, 60)
         Me.btnSaveCfgFile.Name = "btnSaveCfgFile"
         Me.btnSaveCfgFile.Size = New Size(200, 40)
-        Me.btnSaveCfgFile.Text = "Save to file"
+        resources.ApplyResources(Me.btnSaveCfgFile, "btnSaveCfgFile")
         Me.btnSaveCfgFile.TabIndex = 2
         '
         'ButtonTornaMenuCfg
@@ -1345,7 +1346,7 @@ Partial Class Procedura_guidata
         Me.ButtonTornaMenuCfg.Location = New Point(480, 60)
         Me.ButtonTornaMenuCfg.Name = "ButtonTornaMenuCfg"
         Me.ButtonTornaMenuCfg.Size = New Size(200, 40)
-        Me.ButtonTornaMenuCfg.Text = "Back to the menu"
+        resources.ApplyResources(Me.ButtonTornaMenuCfg, "ButtonTornaMenuCfg")
         Me.ButtonTornaMenuCfg.TabIndex = 3
         '
         'pBar1
@@ -1384,7 +1385,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBox1.Name = "DratefenGroupBox1"
         Me.DratefenGroupBox1.Size = New Size(700, 170)
         Me.DratefenGroupBox1.TabStop = False
-        Me.DratefenGroupBox1.Text = "DIP switches on the module"
+        resources.ApplyResources(Me.DratefenGroupBox1, "DratefenGroupBox1")
         Me.DratefenGroupBox1.TabIndex = 5
         '
         'LabelBaud
@@ -1392,14 +1393,14 @@ Partial Class Procedura_guidata
         Me.LabelBaud.AutoSize = True
         Me.LabelBaud.Location = New Point(20, 40)
         Me.LabelBaud.Name = "LabelBaud"
-        Me.LabelBaud.Text = "Baud rate and parity are taken from the DIP switches."
+        resources.ApplyResources(Me.LabelBaud, "LabelBaud")
         '
         'LabelAddr
         '
         Me.LabelAddr.AutoSize = True
         Me.LabelAddr.Location = New Point(20, 70)
         Me.LabelAddr.Name = "LabelAddr"
-        Me.LabelAddr.Text = "The address is taken from the DIP switches."
+        resources.ApplyResources(Me.LabelAddr, "LabelAddr")
         '
         'picSwitchAddr1
         '
@@ -1557,14 +1558,14 @@ Partial Class Procedura_guidata
         Me.Label100.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label100.Location = New Point(20, 12)
         Me.Label100.Name = "Label100"
-        Me.Label100.Text = "What do you want to do?"
+        resources.ApplyResources(Me.Label100, "Label100")
         '
         'btnNuovaCfg
         '
         Me.btnNuovaCfg.Location = New Point(40, 60)
         Me.btnNuovaCfg.Name = "btnNuovaCfg"
         Me.btnNuovaCfg.Size = New Size(220, 40)
-        Me.btnNuovaCfg.Text = "New configuration"
+        resources.ApplyResources(Me.btnNuovaCfg, "btnNuovaCfg")
         Me.btnNuovaCfg.TabIndex = 1
         '
         'Label101
@@ -1572,14 +1573,14 @@ Partial Class Procedura_guidata
         Me.Label101.AutoSize = True
         Me.Label101.Location = New Point(280, 72)
         Me.Label101.Name = "Label101"
-        Me.Label101.Text = "Start from the default configuration."
+        resources.ApplyResources(Me.Label101, "Label101")
         '
         'btnModCfg
         '
         Me.btnModCfg.Location = New Point(40, 120)
         Me.btnModCfg.Name = "btnModCfg"
         Me.btnModCfg.Size = New Size(220, 40)
-        Me.btnModCfg.Text = "Modify a configuration"
+        resources.ApplyResources(Me.btnModCfg, "btnModCfg")
         Me.btnModCfg.TabIndex = 3
         '
         'Label168
@@ -1587,14 +1588,14 @@ Partial Class Procedura_guidata
         Me.Label168.AutoSize = True
         Me.Label168.Location = New Point(280, 132)
         Me.Label168.Name = "Label168"
-        Me.Label168.Text = "Read it from the module or load it from a file."
+        resources.ApplyResources(Me.Label168, "Label168")
         '
         'btnTestCfg
         '
         Me.btnTestCfg.Location = New Point(40, 180)
         Me.btnTestCfg.Name = "btnTestCfg"
         Me.btnTestCfg.Size = New Size(220, 40)
-        Me.btnTestCfg.Text = "Test the module"
+        resources.ApplyResources(Me.btnTestCfg, "btnTestCfg")
         Me.btnTestCfg.TabIndex = 5
         '
         'Label8
@@ -1602,7 +1603,7 @@ Partial Class Procedura_guidata
         Me.Label8.AutoSize = True
         Me.Label8.Location = New Point(280, 192)
         Me.Label8.Name = "Label8"
-        Me.Label8.Text = "Watch and switch the outputs live."
+        resources.ApplyResources(Me.Label8, "Label8")
         '
         'Label173
         '
@@ -1610,14 +1611,14 @@ Partial Class Procedura_guidata
         Me.Label173.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label173.Location = New Point(20, 12)
         Me.Label173.Name = "Label173"
-        Me.Label173.Text = "Where is the configuration?"
+        resources.ApplyResources(Me.Label173, "Label173")
         '
         'btnLoadStrum
         '
         Me.btnLoadStrum.Location = New Point(40, 60)
         Me.btnLoadStrum.Name = "btnLoadStrum"
         Me.btnLoadStrum.Size = New Size(220, 40)
-        Me.btnLoadStrum.Text = "Read from module"
+        resources.ApplyResources(Me.btnLoadStrum, "btnLoadStrum")
         Me.btnLoadStrum.TabIndex = 1
         '
         'btnLoadFile
@@ -1625,7 +1626,7 @@ Partial Class Procedura_guidata
         Me.btnLoadFile.Location = New Point(40, 120)
         Me.btnLoadFile.Name = "btnLoadFile"
         Me.btnLoadFile.Size = New Size(220, 40)
-        Me.btnLoadFile.Text = "Load from file"
+        resources.ApplyResources(Me.btnLoadFile, "btnLoadFile")
         Me.btnLoadFile.TabIndex = 2
         '
         'pBar2
@@ -1642,14 +1643,14 @@ Partial Class Procedura_guidata
         Me.Label175.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label175.Location = New Point(20, 12)
         Me.Label175.Name = "Label175"
-        Me.Label175.Text = "Configuration loaded: what next?"
+        resources.ApplyResources(Me.Label175, "Label175")
         '
         'btnSendStrum
         '
         Me.btnSendStrum.Location = New Point(40, 60)
         Me.btnSendStrum.Name = "btnSendStrum"
         Me.btnSendStrum.Size = New Size(220, 40)
-        Me.btnSendStrum.Text = "Send to module"
+        resources.ApplyResources(Me.btnSendStrum, "btnSendStrum")
         Me.btnSendStrum.TabIndex = 1
         '
         'btnChangeCfg
@@ -1657,7 +1658,7 @@ Partial Class Procedura_guidata
         Me.btnChangeCfg.Location = New Point(40, 120)
         Me.btnChangeCfg.Name = "btnChangeCfg"
         Me.btnChangeCfg.Size = New Size(220, 40)
-        Me.btnChangeCfg.Text = "Edit configuration"
+        resources.ApplyResources(Me.btnChangeCfg, "btnChangeCfg")
         Me.btnChangeCfg.TabIndex = 2
         '
         'btnSendMultipleStrum
@@ -1665,7 +1666,7 @@ Partial Class Procedura_guidata
         Me.btnSendMultipleStrum.Location = New Point(40, 180)
         Me.btnSendMultipleStrum.Name = "btnSendMultipleStrum"
         Me.btnSendMultipleStrum.Size = New Size(220, 40)
-        Me.btnSendMultipleStrum.Text = "Send to several modules"
+        resources.ApplyResources(Me.btnSendMultipleStrum, "btnSendMultipleStrum")
         Me.btnSendMultipleStrum.TabIndex = 3
         '
         'pBar3
@@ -1682,7 +1683,7 @@ Partial Class Procedura_guidata
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.Location = New Point(16, 8)
         Me.Label9.Name = "Label9"
-        Me.Label9.Text = "Live test: output states and diagnostics"
+        resources.ApplyResources(Me.Label9, "Label9")
         '
         'gboxTestConf1
         '
@@ -1733,7 +1734,7 @@ Partial Class Procedura_guidata
         Me.gboxTestConf1.Name = "gboxTestConf1"
         Me.gboxTestConf1.Size = New Size(750, 190)
         Me.gboxTestConf1.TabStop = False
-        Me.gboxTestConf1.Text = "Outputs"
+        resources.ApplyResources(Me.gboxTestConf1, "gboxTestConf1")
         Me.gboxTestConf1.TabIndex = 1
         '
         'Label15
@@ -1741,21 +1742,21 @@ Partial Class Procedura_guidata
         Me.Label15.AutoSize = True
         Me.Label15.Location = New Point(10, 40)
         Me.Label15.Name = "Label15"
-        Me.Label15.Text = "State"
+        resources.ApplyResources(Me.Label15, "Label15")
         '
         'Label176
         '
         Me.Label176.AutoSize = True
         Me.Label176.Location = New Point(10, 80)
         Me.Label176.Name = "Label176"
-        Me.Label176.Text = "Switch"
+        resources.ApplyResources(Me.Label176, "Label176")
         '
         'Label177
         '
         Me.Label177.AutoSize = True
         Me.Label177.Location = New Point(10, 128)
         Me.Label177.Name = "Label177"
-        Me.Label177.Text = "Short circuit"
+        resources.ApplyResources(Me.Label177, "Label177")
         '
         'PictureBoxStato1
         '
@@ -1770,7 +1771,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_01.Location = New Point(100, 72)
         Me.Button_onoff_01.Name = "Button_onoff_01"
         Me.Button_onoff_01.Size = New Size(58, 30)
-        Me.Button_onoff_01.Text = "Out 1"
+        resources.ApplyResources(Me.Button_onoff_01, "Button_onoff_01")
         Me.Button_onoff_01.TabIndex = 4
         '
         'PictureBoxCortocircuito1
@@ -1786,7 +1787,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito1.AutoSize = True
         Me.LabelCortocircuito1.Location = New Point(112, 152)
         Me.LabelCortocircuito1.Name = "LabelCortocircuito1"
-        Me.LabelCortocircuito1.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito1, "LabelCortocircuito1")
         '
         'PictureBoxStato2
         '
@@ -1801,7 +1802,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_02.Location = New Point(164, 72)
         Me.Button_onoff_02.Name = "Button_onoff_02"
         Me.Button_onoff_02.Size = New Size(58, 30)
-        Me.Button_onoff_02.Text = "Out 2"
+        resources.ApplyResources(Me.Button_onoff_02, "Button_onoff_02")
         Me.Button_onoff_02.TabIndex = 8
         '
         'PictureBoxCortocircuito2
@@ -1817,7 +1818,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito2.AutoSize = True
         Me.LabelCortocircuito2.Location = New Point(176, 152)
         Me.LabelCortocircuito2.Name = "LabelCortocircuito2"
-        Me.LabelCortocircuito2.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito2, "LabelCortocircuito2")
         '
         'PictureBoxStato3
         '
@@ -1832,7 +1833,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_03.Location = New Point(228, 72)
         Me.Button_onoff_03.Name = "Button_onoff_03"
         Me.Button_onoff_03.Size = New Size(58, 30)
-        Me.Button_onoff_03.Text = "Out 3"
+        resources.ApplyResources(Me.Button_onoff_03, "Button_onoff_03")
         Me.Button_onoff_03.TabIndex = 12
         '
         'PictureBoxCortocircuito3
@@ -1848,7 +1849,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito3.AutoSize = True
         Me.LabelCortocircuito3.Location = New Point(240, 152)
         Me.LabelCortocircuito3.Name = "LabelCortocircuito3"
-        Me.LabelCortocircuito3.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito3, "LabelCortocircuito3")
         '
         'PictureBoxStato4
         '
@@ -1863,7 +1864,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_04.Location = New Point(292, 72)
         Me.Button_onoff_04.Name = "Button_onoff_04"
         Me.Button_onoff_04.Size = New Size(58, 30)
-        Me.Button_onoff_04.Text = "Out 4"
+        resources.ApplyResources(Me.Button_onoff_04, "Button_onoff_04")
         Me.Button_onoff_04.TabIndex = 16
         '
         'PictureBoxCortocircuito4
@@ -1879,7 +1880,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito4.AutoSize = True
         Me.LabelCortocircuito4.Location = New Point(304, 152)
         Me.LabelCortocircuito4.Name = "LabelCortocircuito4"
-        Me.LabelCortocircuito4.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito4, "LabelCortocircuito4")
         '
         'PictureBoxStato5
         '
@@ -1894,7 +1895,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_05.Location = New Point(356, 72)
         Me.Button_onoff_05.Name = "Button_onoff_05"
         Me.Button_onoff_05.Size = New Size(58, 30)
-        Me.Button_onoff_05.Text = "Out 5"
+        resources.ApplyResources(Me.Button_onoff_05, "Button_onoff_05")
         Me.Button_onoff_05.TabIndex = 20
         '
         'PictureBoxCortocircuito5
@@ -1910,7 +1911,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito5.AutoSize = True
         Me.LabelCortocircuito5.Location = New Point(368, 152)
         Me.LabelCortocircuito5.Name = "LabelCortocircuito5"
-        Me.LabelCortocircuito5.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito5, "LabelCortocircuito5")
         '
         'PictureBoxStato6
         '
@@ -1925,7 +1926,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_06.Location = New Point(420, 72)
         Me.Button_onoff_06.Name = "Button_onoff_06"
         Me.Button_onoff_06.Size = New Size(58, 30)
-        Me.Button_onoff_06.Text = "Out 6"
+        resources.ApplyResources(Me.Button_onoff_06, "Button_onoff_06")
         Me.Button_onoff_06.TabIndex = 24
         '
         'PictureBoxCortocircuito6
@@ -1941,7 +1942,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito6.AutoSize = True
         Me.LabelCortocircuito6.Location = New Point(432, 152)
         Me.LabelCortocircuito6.Name = "LabelCortocircuito6"
-        Me.LabelCortocircuito6.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito6, "LabelCortocircuito6")
         '
         'PictureBoxStato7
         '
@@ -1956,7 +1957,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_07.Location = New Point(484, 72)
         Me.Button_onoff_07.Name = "Button_onoff_07"
         Me.Button_onoff_07.Size = New Size(58, 30)
-        Me.Button_onoff_07.Text = "Out 7"
+        resources.ApplyResources(Me.Button_onoff_07, "Button_onoff_07")
         Me.Button_onoff_07.TabIndex = 28
         '
         'PictureBoxCortocircuito7
@@ -1972,7 +1973,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito7.AutoSize = True
         Me.LabelCortocircuito7.Location = New Point(496, 152)
         Me.LabelCortocircuito7.Name = "LabelCortocircuito7"
-        Me.LabelCortocircuito7.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito7, "LabelCortocircuito7")
         '
         'PictureBoxStato8
         '
@@ -1987,7 +1988,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_08.Location = New Point(548, 72)
         Me.Button_onoff_08.Name = "Button_onoff_08"
         Me.Button_onoff_08.Size = New Size(58, 30)
-        Me.Button_onoff_08.Text = "Out 8"
+        resources.ApplyResources(Me.Button_onoff_08, "Button_onoff_08")
         Me.Button_onoff_08.TabIndex = 32
         '
         'PictureBoxCortocircuito8
@@ -2003,7 +2004,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito8.AutoSize = True
         Me.LabelCortocircuito8.Location = New Point(560, 152)
         Me.LabelCortocircuito8.Name = "LabelCortocircuito8"
-        Me.LabelCortocircuito8.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito8, "LabelCortocircuito8")
         '
         'PictureBoxStato9
         '
@@ -2018,7 +2019,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_09.Location = New Point(612, 72)
         Me.Button_onoff_09.Name = "Button_onoff_09"
         Me.Button_onoff_09.Size = New Size(58, 30)
-        Me.Button_onoff_09.Text = "Out 9"
+        resources.ApplyResources(Me.Button_onoff_09, "Button_onoff_09")
         Me.Button_onoff_09.TabIndex = 36
         '
         'PictureBoxCortocircuito9
@@ -2034,7 +2035,7 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito9.AutoSize = True
         Me.LabelCortocircuito9.Location = New Point(624, 152)
         Me.LabelCortocircuito9.Name = "LabelCortocircuito9"
-        Me.LabelCortocircuito9.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito9, "LabelCortocircuito9")
         '
         'PictureBoxStato10
         '
@@ -2049,7 +2050,7 @@ Partial Class Procedura_guidata
         Me.Button_onoff_10.Location = New Point(676, 72)
         Me.Button_onoff_10.Name = "Button_onoff_10"
         Me.Button_onoff_10.Size = New Size(58, 30)
-        Me.Button_onoff_10.Text = "Out 10"
+        resources.ApplyResources(Me.Button_onoff_10, "Button_onoff_10")
         Me.Button_onoff_10.TabIndex = 40
         '
         'PictureBoxCortocircuito10
@@ -2065,14 +2066,14 @@ Partial Class Procedura_guidata
         Me.LabelCortocircuito10.AutoSize = True
         Me.LabelCortocircuito10.Location = New Point(688, 152)
         Me.LabelCortocircuito10.Name = "LabelCortocircuito10"
-        Me.LabelCortocircuito10.Text = "Short"
+        resources.ApplyResources(Me.LabelCortocircuito10, "LabelCortocircuito10")
         '
         'Label2
         '
         Me.Label2.AutoSize = True
         Me.Label2.Location = New Point(30, 250)
         Me.Label2.Name = "Label2"
-        Me.Label2.Text = "Supply voltage"
+        resources.ApplyResources(Me.Label2, "Label2")
         '
         'TextBoxTensione
         '
@@ -2103,7 +2104,7 @@ Partial Class Procedura_guidata
         Me.LabelTensioneBassa.AutoSize = True
         Me.LabelTensioneBassa.Location = New Point(360, 250)
         Me.LabelTensioneBassa.Name = "LabelTensioneBassa"
-        Me.LabelTensioneBassa.Text = "Low supply voltage"
+        resources.ApplyResources(Me.LabelTensioneBassa, "LabelTensioneBassa")
         Me.LabelTensioneBassa.Visible = False
         '
         'Button_ResetDiagnostica
@@ -2111,7 +2112,7 @@ Partial Class Procedura_guidata
         Me.Button_ResetDiagnostica.Location = New Point(580, 240)
         Me.Button_ResetDiagnostica.Name = "Button_ResetDiagnostica"
         Me.Button_ResetDiagnostica.Size = New Size(180, 36)
-        Me.Button_ResetDiagnostica.Text = "Reset diagnostics"
+        resources.ApplyResources(Me.Button_ResetDiagnostica, "Button_ResetDiagnostica")
         Me.Button_ResetDiagnostica.TabIndex = 7
         '
         'Label178
@@ -2119,7 +2120,7 @@ Partial Class Procedura_guidata
         Me.Label178.AutoSize = True
         Me.Label178.Location = New Point(30, 300)
         Me.Label178.Name = "Label178"
-        Me.Label178.Text = "Reading"
+        resources.ApplyResources(Me.Label178, "Label178")
         '
         'pBarReading
         '
@@ -2134,14 +2135,14 @@ Partial Class Procedura_guidata
         Me.Label109.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label109.Location = New Point(20, 16)
         Me.Label109.Name = "Label109"
-        Me.Label109.Text = "Manual connection"
+        resources.ApplyResources(Me.Label109, "Label109")
         '
         'Label110
         '
         Me.Label110.AutoSize = True
         Me.Label110.Location = New Point(40, 70)
         Me.Label110.Name = "Label110"
-        Me.Label110.Text = "Serial port"
+        resources.ApplyResources(Me.Label110, "Label110")
         '
         'cmbModbusCom
         '
@@ -2157,7 +2158,7 @@ Partial Class Procedura_guidata
         Me.Label111.AutoSize = True
         Me.Label111.Location = New Point(40, 110)
         Me.Label111.Name = "Label111"
-        Me.Label111.Text = "Baud rate"
+        resources.ApplyResources(Me.Label111, "Label111")
         '
         'cmbModbusBaud
         '
@@ -2174,13 +2175,13 @@ Partial Class Procedura_guidata
         Me.Label112.AutoSize = True
         Me.Label112.Location = New Point(40, 150)
         Me.Label112.Name = "Label112"
-        Me.Label112.Text = "Parity"
+        resources.ApplyResources(Me.Label112, "Label112")
         '
         'cmbModbusParity
         '
         Me.cmbModbusParity.DropDownStyle = ComboBoxStyle.DropDownList
         Me.cmbModbusParity.FormattingEnabled = True
-        Me.cmbModbusParity.Items.AddRange(New Object() {"None", "Even", "Odd"})
+        Me.cmbModbusParity.Items.AddRange(New Object() {resources.GetString("cmbModbusParity.Items"), resources.GetString("cmbModbusParity.Items1"), resources.GetString("cmbModbusParity.Items2")})
         Me.cmbModbusParity.Location = New Point(200, 146)
         Me.cmbModbusParity.Name = "cmbModbusParity"
         Me.cmbModbusParity.Size = New Size(200, 21)
@@ -2191,7 +2192,7 @@ Partial Class Procedura_guidata
         Me.Label113.AutoSize = True
         Me.Label113.Location = New Point(40, 190)
         Me.Label113.Name = "Label113"
-        Me.Label113.Text = "Address"
+        resources.ApplyResources(Me.Label113, "Label113")
         '
         'numModbusAddr
         '
@@ -2208,7 +2209,7 @@ Partial Class Procedura_guidata
         Me.Label115.AutoSize = True
         Me.Label115.Location = New Point(40, 240)
         Me.Label115.Name = "Label115"
-        Me.Label115.Text = "Press Next to connect."
+        resources.ApplyResources(Me.Label115, "Label115")
         '
         'Label152
         '
@@ -2216,20 +2217,20 @@ Partial Class Procedura_guidata
         Me.Label152.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label152.Location = New Point(20, 12)
         Me.Label152.Name = "Label152"
-        Me.Label152.Text = "Modbus settings of the module"
+        resources.ApplyResources(Me.Label152, "Label152")
         '
         'Label166
         '
         Me.Label166.AutoSize = True
         Me.Label166.Location = New Point(40, 64)
         Me.Label166.Name = "Label166"
-        Me.Label166.Text = "Settings taken from"
+        resources.ApplyResources(Me.Label166, "Label166")
         '
         'cmbMBon
         '
         Me.cmbMBon.DropDownStyle = ComboBoxStyle.DropDownList
         Me.cmbMBon.FormattingEnabled = True
-        Me.cmbMBon.Items.AddRange(New Object() {"DIP switches", "Software (below)"})
+        Me.cmbMBon.Items.AddRange(New Object() {resources.GetString("cmbMBon.Items"), resources.GetString("cmbMBon.Items1")})
         Me.cmbMBon.Location = New Point(240, 60)
         Me.cmbMBon.Name = "cmbMBon"
         Me.cmbMBon.Size = New Size(260, 21)
@@ -2249,7 +2250,7 @@ Partial Class Procedura_guidata
         Me.DratefenGroupBoxProtocol.Name = "DratefenGroupBoxProtocol"
         Me.DratefenGroupBoxProtocol.Size = New Size(700, 200)
         Me.DratefenGroupBoxProtocol.TabStop = False
-        Me.DratefenGroupBoxProtocol.Text = "Modbus protocol"
+        resources.ApplyResources(Me.DratefenGroupBoxProtocol, "DratefenGroupBoxProtocol")
         Me.DratefenGroupBoxProtocol.TabIndex = 3
         '
         'Label139
@@ -2257,7 +2258,7 @@ Partial Class Procedura_guidata
         Me.Label139.AutoSize = True
         Me.Label139.Location = New Point(20, 36)
         Me.Label139.Name = "Label139"
-        Me.Label139.Text = "Address"
+        resources.ApplyResources(Me.Label139, "Label139")
         '
         'NumericUpDownModbusNewAddr
         '
@@ -2274,7 +2275,7 @@ Partial Class Procedura_guidata
         Me.Label138.AutoSize = True
         Me.Label138.Location = New Point(20, 76)
         Me.Label138.Name = "Label138"
-        Me.Label138.Text = "Baud rate"
+        resources.ApplyResources(Me.Label138, "Label138")
         '
         'ComboBoxNewBaud
         '
@@ -2291,13 +2292,13 @@ Partial Class Procedura_guidata
         Me.Label133.AutoSize = True
         Me.Label133.Location = New Point(20, 116)
         Me.Label133.Name = "Label133"
-        Me.Label133.Text = "Parity"
+        resources.ApplyResources(Me.Label133, "Label133")
         '
         'ComboBoxNewParity
         '
         Me.ComboBoxNewParity.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxNewParity.FormattingEnabled = True
-        Me.ComboBoxNewParity.Items.AddRange(New Object() {"None", "Even", "Odd"})
+        Me.ComboBoxNewParity.Items.AddRange(New Object() {resources.GetString("ComboBoxNewParity.Items"), resources.GetString("ComboBoxNewParity.Items1"), resources.GetString("ComboBoxNewParity.Items2")})
         Me.ComboBoxNewParity.Location = New Point(220, 112)
         Me.ComboBoxNewParity.Name = "ComboBoxNewParity"
         Me.ComboBoxNewParity.Size = New Size(200, 21)
@@ -2308,7 +2309,7 @@ Partial Class Procedura_guidata
         Me.Label119.AutoSize = True
         Me.Label119.Location = New Point(20, 156)
         Me.Label119.Name = "Label119"
-        Me.Label119.Text = "Response delay (ms)"
+        resources.ApplyResources(Me.Label119, "Label119")
         '
         'NumericUpDownModbusDelayResponse
         '
@@ -2324,20 +2325,20 @@ Partial Class Procedura_guidata
         Me.Label71.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label71.Location = New Point(20, 12)
         Me.Label71.Name = "Label71"
-        Me.Label71.Text = "Diagnostics"
+        resources.ApplyResources(Me.Label71, "Label71")
         '
         'Label73
         '
         Me.Label73.AutoSize = True
         Me.Label73.Location = New Point(40, 64)
         Me.Label73.Name = "Label73"
-        Me.Label73.Text = "Supply voltage diagnostics"
+        resources.ApplyResources(Me.Label73, "Label73")
         '
         'ComboBoxDiagnosticaAlimentazione
         '
         Me.ComboBoxDiagnosticaAlimentazione.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxDiagnosticaAlimentazione.FormattingEnabled = True
-        Me.ComboBoxDiagnosticaAlimentazione.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.ComboBoxDiagnosticaAlimentazione.Items.AddRange(New Object() {resources.GetString("ComboBoxDiagnosticaAlimentazione.Items"), resources.GetString("ComboBoxDiagnosticaAlimentazione.Items1")})
         Me.ComboBoxDiagnosticaAlimentazione.Location = New Point(320, 60)
         Me.ComboBoxDiagnosticaAlimentazione.Name = "ComboBoxDiagnosticaAlimentazione"
         Me.ComboBoxDiagnosticaAlimentazione.Size = New Size(200, 21)
@@ -2348,7 +2349,7 @@ Partial Class Procedura_guidata
         Me.Label43.AutoSize = True
         Me.Label43.Location = New Point(40, 104)
         Me.Label43.Name = "Label43"
-        Me.Label43.Text = "Low supply threshold"
+        resources.ApplyResources(Me.Label43, "Label43")
         '
         'NumericUpDownTensioneSoglia
         '
@@ -2372,7 +2373,7 @@ Partial Class Procedura_guidata
         Me.Label60.AutoSize = True
         Me.Label60.Location = New Point(40, 144)
         Me.Label60.Name = "Label60"
-        Me.Label60.Text = "Short-circuit detection delay"
+        resources.ApplyResources(Me.Label60, "Label60")
         '
         'NumericUpDownRitardoRilevazioneCortocircuito
         '
@@ -2394,13 +2395,13 @@ Partial Class Procedura_guidata
         Me.Label131.AutoSize = True
         Me.Label131.Location = New Point(40, 184)
         Me.Label131.Name = "Label131"
-        Me.Label131.Text = "Front LED on a fault"
+        resources.ApplyResources(Me.Label131, "Label131")
         '
         'ComboBoxTipoLampeggio
         '
         Me.ComboBoxTipoLampeggio.DropDownStyle = ComboBoxStyle.DropDownList
         Me.ComboBoxTipoLampeggio.FormattingEnabled = True
-        Me.ComboBoxTipoLampeggio.Items.AddRange(New Object() {"Steady", "Slow flashing", "Fast flashing", "Off"})
+        Me.ComboBoxTipoLampeggio.Items.AddRange(New Object() {resources.GetString("ComboBoxTipoLampeggio.Items"), resources.GetString("ComboBoxTipoLampeggio.Items1"), resources.GetString("ComboBoxTipoLampeggio.Items2"), resources.GetString("ComboBoxTipoLampeggio.Items3")})
         Me.ComboBoxTipoLampeggio.Location = New Point(320, 180)
         Me.ComboBoxTipoLampeggio.Name = "ComboBoxTipoLampeggio"
         Me.ComboBoxTipoLampeggio.Size = New Size(200, 21)
@@ -2412,21 +2413,21 @@ Partial Class Procedura_guidata
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New Point(20, 12)
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "Send the configuration to several modules"
+        resources.ApplyResources(Me.Label1, "Label1")
         '
         'Label147
         '
         Me.Label147.Location = New Point(20, 50)
         Me.Label147.Name = "Label147"
         Me.Label147.Size = New Size(740, 40)
-        Me.Label147.Text = "Connect the modules one at a time. Each one is reached at the current address" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "and gets the Modbus settings of this configuration with the new address below."
+        resources.ApplyResources(Me.Label147, "Label147")
         '
         'Label169
         '
         Me.Label169.AutoSize = True
         Me.Label169.Location = New Point(40, 110)
         Me.Label169.Name = "Label169"
-        Me.Label169.Text = "New address"
+        resources.ApplyResources(Me.Label169, "Label169")
         '
         'numAddrSendMult
         '
@@ -2443,7 +2444,7 @@ Partial Class Procedura_guidata
         Me.btn_sendClone.Location = New Point(300, 100)
         Me.btn_sendClone.Name = "btn_sendClone"
         Me.btn_sendClone.Size = New Size(160, 36)
-        Me.btn_sendClone.Text = "Send"
+        resources.ApplyResources(Me.btn_sendClone, "btn_sendClone")
         Me.btn_sendClone.TabIndex = 4
         '
         'pBarMult

@@ -159,7 +159,7 @@ Public Class RegoleTests
     End Sub
 
     Private Shared Sub Annulla(ByVal d As Form)
-        If TypeOf d Is frmSelezioneLinguaggio Then d.DialogResult = DialogResult.Cancel
+        If TypeOf d Is frmSelezioneLinguaggio Then CType(d.CancelButton, Button).PerformClick()
     End Sub
 
     <Fact>

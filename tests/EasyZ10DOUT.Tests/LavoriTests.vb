@@ -509,7 +509,7 @@ Public Class LavoriTests
         If Not TypeOf d Is frmSelezioneLinguaggio Then Return
         b.dlg.Altro = Nothing
         CType(d, frmSelezioneLinguaggio).cmbLingua.SelectedIndex = 1
-        d.DialogResult = DialogResult.Cancel
+        CType(d.CancelButton, Button).PerformClick()
     End Sub
 
     <Fact>
