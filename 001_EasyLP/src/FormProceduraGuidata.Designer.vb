@@ -70,6 +70,7 @@ Partial Class FormProceduraGuidata
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FormProceduraGuidata))
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer3 = New System.Windows.Forms.Timer(Me.components)
@@ -565,14 +566,14 @@ Partial Class FormProceduraGuidata
         Me.Label123.AutoSize = True
         Me.Label123.Location = New System.Drawing.Point(30, 100)
         Me.Label123.Name = "Label123"
-        Me.Label123.Text = "Configuration wizard for the loop-powered transmitters T121, T120, K120 and K121."
+        resources.ApplyResources(Me.Label123, "Label123")
         '
         'Label124
         '
         Me.Label124.AutoSize = True
         Me.Label124.Location = New System.Drawing.Point(30, 130)
         Me.Label124.Name = "Label124"
-        Me.Label124.Text = "Press Next to connect a module or to work offline."
+        resources.ApplyResources(Me.Label124, "Label124")
         '
         'Label_version
         '
@@ -597,7 +598,7 @@ Partial Class FormProceduraGuidata
         Me.Label153.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label153.Location = New System.Drawing.Point(20, 15)
         Me.Label153.Name = "Label153"
-        Me.Label153.Text = "Offline: choose the module"
+        resources.ApplyResources(Me.Label153, "Label153")
         '
         'btnT121
         '
@@ -644,7 +645,7 @@ Partial Class FormProceduraGuidata
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label13.Location = New System.Drawing.Point(20, 15)
         Me.Label13.Name = "Label13"
-        Me.Label13.Text = "Connection"
+        resources.ApplyResources(Me.Label13, "Label13")
         '
         'btnRicercaAut
         '
@@ -652,7 +653,7 @@ Partial Class FormProceduraGuidata
         Me.btnRicercaAut.Location = New System.Drawing.Point(60, 90)
         Me.btnRicercaAut.Name = "btnRicercaAut"
         Me.btnRicercaAut.Size = New System.Drawing.Size(220, 70)
-        Me.btnRicercaAut.Text = "Automatic search"
+        resources.ApplyResources(Me.btnRicercaAut, "btnRicercaAut")
         Me.btnRicercaAut.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'btnRicercaMan
@@ -660,14 +661,14 @@ Partial Class FormProceduraGuidata
         Me.btnRicercaMan.Location = New System.Drawing.Point(60, 230)
         Me.btnRicercaMan.Name = "btnRicercaMan"
         Me.btnRicercaMan.Size = New System.Drawing.Size(220, 40)
-        Me.btnRicercaMan.Text = "Manual search"
+        resources.ApplyResources(Me.btnRicercaMan, "btnRicercaMan")
         '
         'Label33
         '
         Me.Label33.Location = New System.Drawing.Point(60, 170)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(220, 40)
-        Me.Label33.Text = "Searches every serial port for a module."
+        resources.ApplyResources(Me.Label33, "Label33")
         '
         'btnOffline
         '
@@ -675,7 +676,7 @@ Partial Class FormProceduraGuidata
         Me.btnOffline.Location = New System.Drawing.Point(340, 90)
         Me.btnOffline.Name = "btnOffline"
         Me.btnOffline.Size = New System.Drawing.Size(220, 70)
-        Me.btnOffline.Text = "Offline"
+        resources.ApplyResources(Me.btnOffline, "btnOffline")
         Me.btnOffline.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label102
@@ -683,7 +684,7 @@ Partial Class FormProceduraGuidata
         Me.Label102.Location = New System.Drawing.Point(340, 170)
         Me.Label102.Name = "Label102"
         Me.Label102.Size = New System.Drawing.Size(220, 40)
-        Me.Label102.Text = "Works on a configuration without a module."
+        resources.ApplyResources(Me.Label102, "Label102")
         '
         'TabPage4
         '
@@ -699,14 +700,14 @@ Partial Class FormProceduraGuidata
         Me.Label107.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label107.Location = New System.Drawing.Point(20, 15)
         Me.Label107.Name = "Label107"
-        Me.Label107.Text = "Automatic search"
+        resources.ApplyResources(Me.Label107, "Label107")
         '
         'Label106
         '
         Me.Label106.AutoSize = True
         Me.Label106.Location = New System.Drawing.Point(30, 70)
         Me.Label106.Name = "Label106"
-        Me.Label106.Text = "Searching the serial ports for a module, please wait..."
+        resources.ApplyResources(Me.Label106, "Label106")
         '
         'pBarRicercaAut
         '
@@ -729,14 +730,14 @@ Partial Class FormProceduraGuidata
         Me.Label108.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label108.Location = New System.Drawing.Point(20, 15)
         Me.Label108.Name = "Label108"
-        Me.Label108.Text = "Manual search"
+        resources.ApplyResources(Me.Label108, "Label108")
         '
         'Label109
         '
         Me.Label109.AutoSize = True
         Me.Label109.Location = New System.Drawing.Point(30, 73)
         Me.Label109.Name = "Label109"
-        Me.Label109.Text = "Serial port"
+        resources.ApplyResources(Me.Label109, "Label109")
         '
         'cmbModbusCom
         '
@@ -753,28 +754,28 @@ Partial Class FormProceduraGuidata
         Me.GroupBox45.Location = New System.Drawing.Point(30, 110)
         Me.GroupBox45.Name = "GroupBox45"
         Me.GroupBox45.Size = New System.Drawing.Size(300, 100)
-        Me.GroupBox45.Text = "Serial settings"
+        resources.ApplyResources(Me.GroupBox45, "GroupBox45")
         '
         'Label110
         '
         Me.Label110.AutoSize = True
         Me.Label110.Location = New System.Drawing.Point(15, 25)
         Me.Label110.Name = "Label110"
-        Me.Label110.Text = "Baud rate: 9600"
+        resources.ApplyResources(Me.Label110, "Label110")
         '
         'Label111
         '
         Me.Label111.AutoSize = True
         Me.Label111.Location = New System.Drawing.Point(15, 48)
         Me.Label111.Name = "Label111"
-        Me.Label111.Text = "Parity: none, 8 data bits, 1 stop bit"
+        resources.ApplyResources(Me.Label111, "Label111")
         '
         'Label112
         '
         Me.Label112.AutoSize = True
         Me.Label112.Location = New System.Drawing.Point(15, 71)
         Me.Label112.Name = "Label112"
-        Me.Label112.Text = "Modbus address: 1"
+        resources.ApplyResources(Me.Label112, "Label112")
         '
         'TabPage6
         '
@@ -794,7 +795,7 @@ Partial Class FormProceduraGuidata
         Me.Label125.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label125.Location = New System.Drawing.Point(20, 15)
         Me.Label125.Name = "Label125"
-        Me.Label125.Text = "Configuration"
+        resources.ApplyResources(Me.Label125, "Label125")
         '
         'btnNuovaCfg
         '
@@ -802,7 +803,7 @@ Partial Class FormProceduraGuidata
         Me.btnNuovaCfg.Location = New System.Drawing.Point(40, 90)
         Me.btnNuovaCfg.Name = "btnNuovaCfg"
         Me.btnNuovaCfg.Size = New System.Drawing.Size(200, 90)
-        Me.btnNuovaCfg.Text = "New configuration"
+        resources.ApplyResources(Me.btnNuovaCfg, "btnNuovaCfg")
         Me.btnNuovaCfg.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label6
@@ -810,7 +811,7 @@ Partial Class FormProceduraGuidata
         Me.Label6.Location = New System.Drawing.Point(40, 190)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(200, 40)
-        Me.Label6.Text = "Starts from the default configuration of the module."
+        resources.ApplyResources(Me.Label6, "Label6")
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'btnModCfg
@@ -818,7 +819,7 @@ Partial Class FormProceduraGuidata
         Me.btnModCfg.Location = New System.Drawing.Point(290, 90)
         Me.btnModCfg.Name = "btnModCfg"
         Me.btnModCfg.Size = New System.Drawing.Size(200, 90)
-        Me.btnModCfg.Text = "Open configuration"
+        resources.ApplyResources(Me.btnModCfg, "btnModCfg")
         Me.btnModCfg.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label10
@@ -826,7 +827,7 @@ Partial Class FormProceduraGuidata
         Me.Label10.Location = New System.Drawing.Point(290, 190)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(200, 40)
-        Me.Label10.Text = "Reads the configuration from a file or from the module."
+        resources.ApplyResources(Me.Label10, "Label10")
         Me.Label10.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'btnTestCfg
@@ -835,7 +836,7 @@ Partial Class FormProceduraGuidata
         Me.btnTestCfg.Location = New System.Drawing.Point(540, 90)
         Me.btnTestCfg.Name = "btnTestCfg"
         Me.btnTestCfg.Size = New System.Drawing.Size(200, 90)
-        Me.btnTestCfg.Text = "Test"
+        resources.ApplyResources(Me.btnTestCfg, "btnTestCfg")
         Me.btnTestCfg.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label36
@@ -843,7 +844,7 @@ Partial Class FormProceduraGuidata
         Me.Label36.Location = New System.Drawing.Point(540, 190)
         Me.Label36.Name = "Label36"
         Me.Label36.Size = New System.Drawing.Size(200, 40)
-        Me.Label36.Text = "Shows the live values of the module."
+        resources.ApplyResources(Me.Label36, "Label36")
         Me.Label36.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'TabPage7
@@ -863,7 +864,7 @@ Partial Class FormProceduraGuidata
         Me.Label100.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label100.Location = New System.Drawing.Point(20, 15)
         Me.Label100.Name = "Label100"
-        Me.Label100.Text = "Open configuration"
+        resources.ApplyResources(Me.Label100, "Label100")
         '
         'btnLoadFile
         '
@@ -871,7 +872,7 @@ Partial Class FormProceduraGuidata
         Me.btnLoadFile.Location = New System.Drawing.Point(60, 90)
         Me.btnLoadFile.Name = "btnLoadFile"
         Me.btnLoadFile.Size = New System.Drawing.Size(220, 90)
-        Me.btnLoadFile.Text = "From file"
+        resources.ApplyResources(Me.btnLoadFile, "btnLoadFile")
         Me.btnLoadFile.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label34
@@ -879,7 +880,7 @@ Partial Class FormProceduraGuidata
         Me.Label34.Location = New System.Drawing.Point(60, 190)
         Me.Label34.Name = "Label34"
         Me.Label34.Size = New System.Drawing.Size(220, 30)
-        Me.Label34.Text = "Loads a configuration file."
+        resources.ApplyResources(Me.Label34, "Label34")
         Me.Label34.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'btnLoadS311A
@@ -887,7 +888,7 @@ Partial Class FormProceduraGuidata
         Me.btnLoadS311A.Location = New System.Drawing.Point(340, 90)
         Me.btnLoadS311A.Name = "btnLoadS311A"
         Me.btnLoadS311A.Size = New System.Drawing.Size(220, 90)
-        Me.btnLoadS311A.Text = "From module"
+        resources.ApplyResources(Me.btnLoadS311A, "btnLoadS311A")
         Me.btnLoadS311A.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label35
@@ -895,7 +896,7 @@ Partial Class FormProceduraGuidata
         Me.Label35.Location = New System.Drawing.Point(340, 190)
         Me.Label35.Name = "Label35"
         Me.Label35.Size = New System.Drawing.Size(220, 30)
-        Me.Label35.Text = "Reads the configuration from the module."
+        resources.ApplyResources(Me.Label35, "Label35")
         Me.Label35.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'pBar2
@@ -924,14 +925,14 @@ Partial Class FormProceduraGuidata
         Me.Label101.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label101.Location = New System.Drawing.Point(20, 15)
         Me.Label101.Name = "Label101"
-        Me.Label101.Text = "Configuration loaded"
+        resources.ApplyResources(Me.Label101, "Label101")
         '
         'btnSendS311A
         '
         Me.btnSendS311A.Location = New System.Drawing.Point(40, 90)
         Me.btnSendS311A.Name = "btnSendS311A"
         Me.btnSendS311A.Size = New System.Drawing.Size(200, 90)
-        Me.btnSendS311A.Text = "Send to module"
+        resources.ApplyResources(Me.btnSendS311A, "btnSendS311A")
         Me.btnSendS311A.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label5
@@ -939,7 +940,7 @@ Partial Class FormProceduraGuidata
         Me.Label5.Location = New System.Drawing.Point(40, 190)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(200, 40)
-        Me.Label5.Text = "Writes the loaded configuration to the module."
+        resources.ApplyResources(Me.Label5, "Label5")
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'btnChangeCfg
@@ -947,14 +948,14 @@ Partial Class FormProceduraGuidata
         Me.btnChangeCfg.Location = New System.Drawing.Point(290, 90)
         Me.btnChangeCfg.Name = "btnChangeCfg"
         Me.btnChangeCfg.Size = New System.Drawing.Size(200, 90)
-        Me.btnChangeCfg.Text = "Edit"
+        resources.ApplyResources(Me.btnChangeCfg, "btnChangeCfg")
         '
         'Label37
         '
         Me.Label37.Location = New System.Drawing.Point(290, 190)
         Me.Label37.Name = "Label37"
         Me.Label37.Size = New System.Drawing.Size(200, 40)
-        Me.Label37.Text = "Changes the loaded configuration."
+        resources.ApplyResources(Me.Label37, "Label37")
         Me.Label37.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'btnReport2
@@ -963,7 +964,7 @@ Partial Class FormProceduraGuidata
         Me.btnReport2.Location = New System.Drawing.Point(540, 90)
         Me.btnReport2.Name = "btnReport2"
         Me.btnReport2.Size = New System.Drawing.Size(200, 90)
-        Me.btnReport2.Text = "Report"
+        resources.ApplyResources(Me.btnReport2, "btnReport2")
         Me.btnReport2.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label45
@@ -971,7 +972,7 @@ Partial Class FormProceduraGuidata
         Me.Label45.Location = New System.Drawing.Point(540, 190)
         Me.Label45.Name = "Label45"
         Me.Label45.Size = New System.Drawing.Size(200, 40)
-        Me.Label45.Text = "Shows the report of the configuration."
+        resources.ApplyResources(Me.Label45, "Label45")
         Me.Label45.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'pBar3
@@ -1003,14 +1004,14 @@ Partial Class FormProceduraGuidata
         Me.Label44.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label44.Location = New System.Drawing.Point(20, 15)
         Me.Label44.Name = "Label44"
-        Me.Label44.Text = "Configuration ready"
+        resources.ApplyResources(Me.Label44, "Label44")
         '
         'Btn_InviaCfg
         '
         Me.Btn_InviaCfg.Location = New System.Drawing.Point(40, 90)
         Me.Btn_InviaCfg.Name = "Btn_InviaCfg"
         Me.Btn_InviaCfg.Size = New System.Drawing.Size(200, 90)
-        Me.Btn_InviaCfg.Text = "Send to module"
+        resources.ApplyResources(Me.Btn_InviaCfg, "Btn_InviaCfg")
         Me.Btn_InviaCfg.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label42
@@ -1018,7 +1019,7 @@ Partial Class FormProceduraGuidata
         Me.Label42.Location = New System.Drawing.Point(40, 190)
         Me.Label42.Name = "Label42"
         Me.Label42.Size = New System.Drawing.Size(200, 40)
-        Me.Label42.Text = "Writes the configuration to the module."
+        resources.ApplyResources(Me.Label42, "Label42")
         Me.Label42.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'btnSaveCfgFile
@@ -1027,7 +1028,7 @@ Partial Class FormProceduraGuidata
         Me.btnSaveCfgFile.Location = New System.Drawing.Point(290, 90)
         Me.btnSaveCfgFile.Name = "btnSaveCfgFile"
         Me.btnSaveCfgFile.Size = New System.Drawing.Size(200, 90)
-        Me.btnSaveCfgFile.Text = "Save to file"
+        resources.ApplyResources(Me.btnSaveCfgFile, "btnSaveCfgFile")
         Me.btnSaveCfgFile.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label43
@@ -1035,7 +1036,7 @@ Partial Class FormProceduraGuidata
         Me.Label43.Location = New System.Drawing.Point(290, 190)
         Me.Label43.Name = "Label43"
         Me.Label43.Size = New System.Drawing.Size(200, 40)
-        Me.Label43.Text = "Saves the configuration to a file."
+        resources.ApplyResources(Me.Label43, "Label43")
         Me.Label43.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'btnReport1
@@ -1044,7 +1045,7 @@ Partial Class FormProceduraGuidata
         Me.btnReport1.Location = New System.Drawing.Point(540, 90)
         Me.btnReport1.Name = "btnReport1"
         Me.btnReport1.Size = New System.Drawing.Size(200, 90)
-        Me.btnReport1.Text = "Report"
+        resources.ApplyResources(Me.btnReport1, "btnReport1")
         Me.btnReport1.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'Label41
@@ -1052,7 +1053,7 @@ Partial Class FormProceduraGuidata
         Me.Label41.Location = New System.Drawing.Point(540, 190)
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(200, 40)
-        Me.Label41.Text = "Shows the report of the configuration."
+        resources.ApplyResources(Me.Label41, "Label41")
         Me.Label41.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'pBar1
@@ -1067,21 +1068,21 @@ Partial Class FormProceduraGuidata
         Me.btnTornaMenuCfg.Location = New System.Drawing.Point(40, 300)
         Me.btnTornaMenuCfg.Name = "btnTornaMenuCfg"
         Me.btnTornaMenuCfg.Size = New System.Drawing.Size(200, 40)
-        Me.btnTornaMenuCfg.Text = "Back to menu"
+        resources.ApplyResources(Me.btnTornaMenuCfg, "btnTornaMenuCfg")
         '
         'Button11
         '
         Me.Button11.Location = New System.Drawing.Point(540, 300)
         Me.Button11.Name = "Button11"
         Me.Button11.Size = New System.Drawing.Size(200, 40)
-        Me.Button11.Text = "Report logo..."
+        resources.ApplyResources(Me.Button11, "Button11")
         '
         'Label21
         '
         Me.Label21.Location = New System.Drawing.Point(540, 345)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(200, 30)
-        Me.Label21.Text = "Picks the logo printed on the report."
+        resources.ApplyResources(Me.Label21, "Label21")
         Me.Label21.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'TabPage10
@@ -1103,14 +1104,14 @@ Partial Class FormProceduraGuidata
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label4.Location = New System.Drawing.Point(20, 15)
         Me.Label4.Name = "Label4"
-        Me.Label4.Text = "Module"
+        resources.ApplyResources(Me.Label4, "Label4")
         '
         'Label1
         '
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(30, 63)
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "Firmware"
+        resources.ApplyResources(Me.Label1, "Label1")
         '
         'txtVersione
         '
@@ -1124,7 +1125,7 @@ Partial Class FormProceduraGuidata
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(30, 99)
         Me.Label2.Name = "Label2"
-        Me.Label2.Text = "Serial number"
+        resources.ApplyResources(Me.Label2, "Label2")
         '
         'txtNumSerie
         '
@@ -1138,7 +1139,7 @@ Partial Class FormProceduraGuidata
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(30, 135)
         Me.Label3.Name = "Label3"
-        Me.Label3.Text = "Tag"
+        resources.ApplyResources(Me.Label3, "Label3")
         '
         'txtTAG
         '
@@ -1152,7 +1153,7 @@ Partial Class FormProceduraGuidata
         Me.btnEditTag.Location = New System.Drawing.Point(610, 129)
         Me.btnEditTag.Name = "btnEditTag"
         Me.btnEditTag.Size = New System.Drawing.Size(120, 26)
-        Me.btnEditTag.Text = "Edit tag..."
+        resources.ApplyResources(Me.btnEditTag, "btnEditTag")
         '
         'TabPage11
         '
@@ -1189,14 +1190,14 @@ Partial Class FormProceduraGuidata
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label8.Location = New System.Drawing.Point(20, 15)
         Me.Label8.Name = "Label8"
-        Me.Label8.Text = "T121 - Input"
+        resources.ApplyResources(Me.Label8, "Label8")
         '
         'Label7
         '
         Me.Label7.AutoSize = True
         Me.Label7.Location = New System.Drawing.Point(30, 63)
         Me.Label7.Name = "Label7"
-        Me.Label7.Text = "Sensor"
+        resources.ApplyResources(Me.Label7, "Label7")
         '
         'Inpt_type
         '
@@ -1210,14 +1211,14 @@ Partial Class FormProceduraGuidata
         Me.btnLinT121.Location = New System.Drawing.Point(480, 58)
         Me.btnLinT121.Name = "btnLinT121"
         Me.btnLinT121.Size = New System.Drawing.Size(180, 25)
-        Me.btnLinT121.Text = "Custom linearisation..."
+        resources.ApplyResources(Me.btnLinT121, "btnLinT121")
         '
         'Label51
         '
         Me.Label51.AutoSize = True
         Me.Label51.Location = New System.Drawing.Point(30, 99)
         Me.Label51.Name = "Label51"
-        Me.Label51.Text = "Unit"
+        resources.ApplyResources(Me.Label51, "Label51")
         '
         'cmbTempUnit
         '
@@ -1232,7 +1233,7 @@ Partial Class FormProceduraGuidata
         Me.lblNfili.AutoSize = True
         Me.lblNfili.Location = New System.Drawing.Point(30, 135)
         Me.lblNfili.Name = "lblNfili"
-        Me.lblNfili.Text = "Wiring"
+        resources.ApplyResources(Me.lblNfili, "lblNfili")
         '
         'cmbNfili
         '
@@ -1240,21 +1241,21 @@ Partial Class FormProceduraGuidata
         Me.cmbNfili.Location = New System.Drawing.Point(200, 132)
         Me.cmbNfili.Name = "cmbNfili"
         Me.cmbNfili.Size = New System.Drawing.Size(100, 21)
-        Me.cmbNfili.Items.AddRange(New Object() {"2 wires", "3 wires", "4 wires"})
+        Me.cmbNfili.Items.AddRange(New Object() {resources.GetString("cmbNfili.Items"), resources.GetString("cmbNfili.Items1"), resources.GetString("cmbNfili.Items2")})
         '
         'lblNfiliWarningT121
         '
         Me.lblNfiliWarningT121.AutoSize = True
         Me.lblNfiliWarningT121.Location = New System.Drawing.Point(320, 135)
         Me.lblNfiliWarningT121.Name = "lblNfiliWarningT121"
-        Me.lblNfiliWarningT121.Text = "With 2 wires, set the offset of the leads."
+        resources.ApplyResources(Me.lblNfiliWarningT121, "lblNfiliWarningT121")
         '
         'lblGiunto
         '
         Me.lblGiunto.AutoSize = True
         Me.lblGiunto.Location = New System.Drawing.Point(30, 171)
         Me.lblGiunto.Name = "lblGiunto"
-        Me.lblGiunto.Text = "Cold junction"
+        resources.ApplyResources(Me.lblGiunto, "lblGiunto")
         '
         'cmbCJC
         '
@@ -1262,14 +1263,14 @@ Partial Class FormProceduraGuidata
         Me.cmbCJC.Location = New System.Drawing.Point(200, 168)
         Me.cmbCJC.Name = "cmbCJC"
         Me.cmbCJC.Size = New System.Drawing.Size(100, 21)
-        Me.cmbCJC.Items.AddRange(New Object() {"Off", "On"})
+        Me.cmbCJC.Items.AddRange(New Object() {resources.GetString("cmbCJC.Items"), resources.GetString("cmbCJC.Items1")})
         '
         'lblOffset
         '
         Me.lblOffset.AutoSize = True
         Me.lblOffset.Location = New System.Drawing.Point(30, 207)
         Me.lblOffset.Name = "lblOffset"
-        Me.lblOffset.Text = "Offset"
+        resources.ApplyResources(Me.lblOffset, "lblOffset")
         '
         'txtOffset
         '
@@ -1290,14 +1291,14 @@ Partial Class FormProceduraGuidata
         Me.btnCorrezione.Location = New System.Drawing.Point(340, 201)
         Me.btnCorrezione.Name = "btnCorrezione"
         Me.btnCorrezione.Size = New System.Drawing.Size(180, 25)
-        Me.btnCorrezione.Text = "Offset correction..."
+        resources.ApplyResources(Me.btnCorrezione, "btnCorrezione")
         '
         'Label11
         '
         Me.Label11.AutoSize = True
         Me.Label11.Location = New System.Drawing.Point(30, 243)
         Me.Label11.Name = "Label11"
-        Me.Label11.Text = "Scale start"
+        resources.ApplyResources(Me.Label11, "Label11")
         '
         'txtInizioScala
         '
@@ -1319,14 +1320,14 @@ Partial Class FormProceduraGuidata
         Me.btnOutScale.Location = New System.Drawing.Point(340, 255)
         Me.btnOutScale.Name = "btnOutScale"
         Me.btnOutScale.Size = New System.Drawing.Size(180, 25)
-        Me.btnOutScale.Text = "Output scale..."
+        resources.ApplyResources(Me.btnOutScale, "btnOutScale")
         '
         'Label12
         '
         Me.Label12.AutoSize = True
         Me.Label12.Location = New System.Drawing.Point(30, 279)
         Me.Label12.Name = "Label12"
-        Me.Label12.Text = "Scale end"
+        resources.ApplyResources(Me.Label12, "Label12")
         '
         'txtFondoScala
         '
@@ -1348,7 +1349,7 @@ Partial Class FormProceduraGuidata
         Me.Label27.AutoSize = True
         Me.Label27.Location = New System.Drawing.Point(30, 315)
         Me.Label27.Name = "Label27"
-        Me.Label27.Text = "Open sensor test"
+        resources.ApplyResources(Me.Label27, "Label27")
         '
         'cmbTestJ3open
         '
@@ -1356,7 +1357,7 @@ Partial Class FormProceduraGuidata
         Me.cmbTestJ3open.Location = New System.Drawing.Point(200, 312)
         Me.cmbTestJ3open.Name = "cmbTestJ3open"
         Me.cmbTestJ3open.Size = New System.Drawing.Size(100, 21)
-        Me.cmbTestJ3open.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.cmbTestJ3open.Items.AddRange(New Object() {resources.GetString("cmbTestJ3open.Items"), resources.GetString("cmbTestJ3open.Items1")})
         '
         'TabPage12
         '
@@ -1383,14 +1384,14 @@ Partial Class FormProceduraGuidata
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label17.Location = New System.Drawing.Point(20, 15)
         Me.Label17.Name = "Label17"
-        Me.Label17.Text = "T121 - Output"
+        resources.ApplyResources(Me.Label17, "Label17")
         '
         'LabelVersioneFW
         '
         Me.LabelVersioneFW.AutoSize = True
         Me.LabelVersioneFW.Location = New System.Drawing.Point(30, 63)
         Me.LabelVersioneFW.Name = "LabelVersioneFW"
-        Me.LabelVersioneFW.Text = "Firmware"
+        resources.ApplyResources(Me.LabelVersioneFW, "LabelVersioneFW")
         '
         'ComboBoxVersioneFW
         '
@@ -1398,14 +1399,14 @@ Partial Class FormProceduraGuidata
         Me.ComboBoxVersioneFW.Location = New System.Drawing.Point(200, 60)
         Me.ComboBoxVersioneFW.Name = "ComboBoxVersioneFW"
         Me.ComboBoxVersioneFW.Size = New System.Drawing.Size(200, 21)
-        Me.ComboBoxVersioneFW.Items.AddRange(New Object() {"Before 1722", "1722 and later"})
+        Me.ComboBoxVersioneFW.Items.AddRange(New Object() {resources.GetString("ComboBoxVersioneFW.Items"), resources.GetString("ComboBoxVersioneFW.Items1")})
         '
         'Label16
         '
         Me.Label16.AutoSize = True
         Me.Label16.Location = New System.Drawing.Point(30, 99)
         Me.Label16.Name = "Label16"
-        Me.Label16.Text = "Output mode"
+        resources.ApplyResources(Me.Label16, "Label16")
         '
         'cmbOutInv
         '
@@ -1413,14 +1414,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutInv.Location = New System.Drawing.Point(200, 96)
         Me.cmbOutInv.Name = "cmbOutInv"
         Me.cmbOutInv.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutInv.Items.AddRange(New Object() {"Direct (4-20 mA)", "Reverse (20-4 mA)"})
+        Me.cmbOutInv.Items.AddRange(New Object() {resources.GetString("cmbOutInv.Items"), resources.GetString("cmbOutInv.Items1")})
         '
         'Label18
         '
         Me.Label18.AutoSize = True
         Me.Label18.Location = New System.Drawing.Point(30, 135)
         Me.Label18.Name = "Label18"
-        Me.Label18.Text = "Out of scale"
+        resources.ApplyResources(Me.Label18, "Label18")
         '
         'cmbOutOver
         '
@@ -1428,14 +1429,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutOver.Location = New System.Drawing.Point(200, 132)
         Me.cmbOutOver.Name = "cmbOutOver"
         Me.cmbOutOver.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutOver.Items.AddRange(New Object() {"Limited to 4-20 mA", "Extended"})
+        Me.cmbOutOver.Items.AddRange(New Object() {resources.GetString("cmbOutOver.Items"), resources.GetString("cmbOutOver.Items1")})
         '
         'LabelFailFlag
         '
         Me.LabelFailFlag.AutoSize = True
         Me.LabelFailFlag.Location = New System.Drawing.Point(30, 171)
         Me.LabelFailFlag.Name = "LabelFailFlag"
-        Me.LabelFailFlag.Text = "Output on fault"
+        resources.ApplyResources(Me.LabelFailFlag, "LabelFailFlag")
         '
         'cmbOutFault
         '
@@ -1443,14 +1444,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutFault.Location = New System.Drawing.Point(200, 168)
         Me.cmbOutFault.Name = "cmbOutFault"
         Me.cmbOutFault.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutFault.Items.AddRange(New Object() {"Low (downscale)", "High (upscale)"})
+        Me.cmbOutFault.Items.AddRange(New Object() {resources.GetString("cmbOutFault.Items"), resources.GetString("cmbOutFault.Items1")})
         '
         'Labelfail
         '
         Me.Labelfail.AutoSize = True
         Me.Labelfail.Location = New System.Drawing.Point(30, 171)
         Me.Labelfail.Name = "Labelfail"
-        Me.Labelfail.Text = "Output on fault"
+        resources.ApplyResources(Me.Labelfail, "Labelfail")
         Me.Labelfail.Visible = False
         '
         'mAOut_on_fail
@@ -1468,7 +1469,7 @@ Partial Class FormProceduraGuidata
         Me.lblUnitOffset.AutoSize = True
         Me.lblUnitOffset.Location = New System.Drawing.Point(305, 171)
         Me.lblUnitOffset.Name = "lblUnitOffset"
-        Me.lblUnitOffset.Text = "uA (3400 = 3.4 mA)"
+        resources.ApplyResources(Me.lblUnitOffset, "lblUnitOffset")
         Me.lblUnitOffset.Visible = False
         '
         'Label20
@@ -1476,7 +1477,7 @@ Partial Class FormProceduraGuidata
         Me.Label20.AutoSize = True
         Me.Label20.Location = New System.Drawing.Point(30, 207)
         Me.Label20.Name = "Label20"
-        Me.Label20.Text = "Filter"
+        resources.ApplyResources(Me.Label20, "Label20")
         '
         'cmbFilter
         '
@@ -1484,7 +1485,7 @@ Partial Class FormProceduraGuidata
         Me.cmbFilter.Location = New System.Drawing.Point(200, 204)
         Me.cmbFilter.Name = "cmbFilter"
         Me.cmbFilter.Size = New System.Drawing.Size(200, 21)
-        Me.cmbFilter.Items.AddRange(New Object() {"0 (off)", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
+        Me.cmbFilter.Items.AddRange(New Object() {resources.GetString("cmbFilter.Items"), "1", "2", "3", "4", "5", "6", "7", "8", "9"})
         '
         'TabPage13
         '
@@ -1532,7 +1533,7 @@ Partial Class FormProceduraGuidata
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label14.Location = New System.Drawing.Point(20, 15)
         Me.Label14.Name = "Label14"
-        Me.Label14.Text = "T121 - Test"
+        resources.ApplyResources(Me.Label14, "Label14")
         '
         'lblTestSensore
         '
@@ -1581,7 +1582,7 @@ Partial Class FormProceduraGuidata
         Me.Label24.AutoSize = True
         Me.Label24.Location = New System.Drawing.Point(30, 203)
         Me.Label24.Name = "Label24"
-        Me.Label24.Text = "Measurement"
+        resources.ApplyResources(Me.Label24, "Label24")
         '
         'txtValMis
         '
@@ -1602,7 +1603,7 @@ Partial Class FormProceduraGuidata
         Me.Label25.AutoSize = True
         Me.Label25.Location = New System.Drawing.Point(300, 203)
         Me.Label25.Name = "Label25"
-        Me.Label25.Text = "Unit"
+        resources.ApplyResources(Me.Label25, "Label25")
         '
         'cmbTestTempUnit
         '
@@ -1617,7 +1618,7 @@ Partial Class FormProceduraGuidata
         Me.lblCJCtest.AutoSize = True
         Me.lblCJCtest.Location = New System.Drawing.Point(30, 235)
         Me.lblCJCtest.Name = "lblCJCtest"
-        Me.lblCJCtest.Text = "Cold junction"
+        resources.ApplyResources(Me.lblCJCtest, "lblCJCtest")
         '
         'txtCJC
         '
@@ -1653,7 +1654,7 @@ Partial Class FormProceduraGuidata
         Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label22.Location = New System.Drawing.Point(10, 10)
         Me.Label22.Name = "Label22"
-        Me.Label22.Text = "Output"
+        resources.ApplyResources(Me.Label22, "Label22")
         '
         'lblTestAutMan
         '
@@ -1695,7 +1696,7 @@ Partial Class FormProceduraGuidata
         Me.btnAutMan.Location = New System.Drawing.Point(260, 36)
         Me.btnAutMan.Name = "btnAutMan"
         Me.btnAutMan.Size = New System.Drawing.Size(130, 27)
-        Me.btnAutMan.Text = "Auto / Manual"
+        resources.ApplyResources(Me.btnAutMan, "btnAutMan")
         '
         'pBarTest
         '
@@ -1716,7 +1717,7 @@ Partial Class FormProceduraGuidata
         Me.Label31.AutoSize = True
         Me.Label31.Location = New System.Drawing.Point(495, 57)
         Me.Label31.Name = "Label31"
-        Me.Label31.Text = "Internal error"
+        resources.ApplyResources(Me.Label31, "Label31")
         '
         'pnlFlag3
         '
@@ -1731,7 +1732,7 @@ Partial Class FormProceduraGuidata
         Me.Label32.AutoSize = True
         Me.Label32.Location = New System.Drawing.Point(495, 83)
         Me.Label32.Name = "Label32"
-        Me.Label32.Text = "Sensor open"
+        resources.ApplyResources(Me.Label32, "Label32")
         '
         'pnlFlag8
         '
@@ -1746,7 +1747,7 @@ Partial Class FormProceduraGuidata
         Me.Label38.AutoSize = True
         Me.Label38.Location = New System.Drawing.Point(495, 109)
         Me.Label38.Name = "Label38"
-        Me.Label38.Text = "Output below 4 mA"
+        resources.ApplyResources(Me.Label38, "Label38")
         '
         'pnlFlag9
         '
@@ -1761,7 +1762,7 @@ Partial Class FormProceduraGuidata
         Me.Label40.AutoSize = True
         Me.Label40.Location = New System.Drawing.Point(495, 135)
         Me.Label40.Name = "Label40"
-        Me.Label40.Text = "Output above 20 mA"
+        resources.ApplyResources(Me.Label40, "Label40")
         '
         'pnlFlag10
         '
@@ -1776,7 +1777,7 @@ Partial Class FormProceduraGuidata
         Me.Label30.AutoSize = True
         Me.Label30.Location = New System.Drawing.Point(495, 161)
         Me.Label30.Name = "Label30"
-        Me.Label30.Text = "Linearised value"
+        resources.ApplyResources(Me.Label30, "Label30")
         '
         'pnlFlag11
         '
@@ -1791,7 +1792,7 @@ Partial Class FormProceduraGuidata
         Me.Label29.AutoSize = True
         Me.Label29.Location = New System.Drawing.Point(495, 187)
         Me.Label29.Name = "Label29"
-        Me.Label29.Text = "Value fault"
+        resources.ApplyResources(Me.Label29, "Label29")
         '
         'pnlFlag12
         '
@@ -1806,7 +1807,7 @@ Partial Class FormProceduraGuidata
         Me.Label28.AutoSize = True
         Me.Label28.Location = New System.Drawing.Point(495, 213)
         Me.Label28.Name = "Label28"
-        Me.Label28.Text = "Cold junction"
+        resources.ApplyResources(Me.Label28, "Label28")
         '
         'pnlFlag14
         '
@@ -1821,7 +1822,7 @@ Partial Class FormProceduraGuidata
         Me.Label15.AutoSize = True
         Me.Label15.Location = New System.Drawing.Point(495, 239)
         Me.Label15.Name = "Label15"
-        Me.Label15.Text = "Status bit 14"
+        resources.ApplyResources(Me.Label15, "Label15")
         '
         'pnlFlag15
         '
@@ -1836,7 +1837,7 @@ Partial Class FormProceduraGuidata
         Me.Label9.AutoSize = True
         Me.Label9.Location = New System.Drawing.Point(495, 265)
         Me.Label9.Name = "Label9"
-        Me.Label9.Text = "Status bit 15"
+        resources.ApplyResources(Me.Label9, "Label9")
         '
         'TabPage14
         '
@@ -1870,14 +1871,14 @@ Partial Class FormProceduraGuidata
         Me.Label87.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label87.Location = New System.Drawing.Point(20, 15)
         Me.Label87.Name = "Label87"
-        Me.Label87.Text = "T120 - Input"
+        resources.ApplyResources(Me.Label87, "Label87")
         '
         'Label93
         '
         Me.Label93.AutoSize = True
         Me.Label93.Location = New System.Drawing.Point(30, 63)
         Me.Label93.Name = "Label93"
-        Me.Label93.Text = "Sensor"
+        resources.ApplyResources(Me.Label93, "Label93")
         '
         'cmbSensoreT120
         '
@@ -1892,7 +1893,7 @@ Partial Class FormProceduraGuidata
         Me.Label92.AutoSize = True
         Me.Label92.Location = New System.Drawing.Point(30, 99)
         Me.Label92.Name = "Label92"
-        Me.Label92.Text = "Unit"
+        resources.ApplyResources(Me.Label92, "Label92")
         '
         'cmbUnitaMisuraT120
         '
@@ -1907,7 +1908,7 @@ Partial Class FormProceduraGuidata
         Me.Label91.AutoSize = True
         Me.Label91.Location = New System.Drawing.Point(30, 135)
         Me.Label91.Name = "Label91"
-        Me.Label91.Text = "Wiring"
+        resources.ApplyResources(Me.Label91, "Label91")
         '
         'cmbNfiliT120
         '
@@ -1915,21 +1916,21 @@ Partial Class FormProceduraGuidata
         Me.cmbNfiliT120.Location = New System.Drawing.Point(200, 132)
         Me.cmbNfiliT120.Name = "cmbNfiliT120"
         Me.cmbNfiliT120.Size = New System.Drawing.Size(100, 21)
-        Me.cmbNfiliT120.Items.AddRange(New Object() {"2 wires", "3 wires", "4 wires"})
+        Me.cmbNfiliT120.Items.AddRange(New Object() {resources.GetString("cmbNfiliT120.Items"), resources.GetString("cmbNfiliT120.Items1"), resources.GetString("cmbNfiliT120.Items2")})
         '
         'lblNfiliWarningT120
         '
         Me.lblNfiliWarningT120.AutoSize = True
         Me.lblNfiliWarningT120.Location = New System.Drawing.Point(320, 135)
         Me.lblNfiliWarningT120.Name = "lblNfiliWarningT120"
-        Me.lblNfiliWarningT120.Text = "With 2 wires, set the offset of the leads."
+        resources.ApplyResources(Me.lblNfiliWarningT120, "lblNfiliWarningT120")
         '
         'Label95
         '
         Me.Label95.AutoSize = True
         Me.Label95.Location = New System.Drawing.Point(30, 171)
         Me.Label95.Name = "Label95"
-        Me.Label95.Text = "Mains filter"
+        resources.ApplyResources(Me.Label95, "Label95")
         '
         'cmbFiltroHzT120
         '
@@ -1944,7 +1945,7 @@ Partial Class FormProceduraGuidata
         Me.Label88.AutoSize = True
         Me.Label88.Location = New System.Drawing.Point(30, 207)
         Me.Label88.Name = "Label88"
-        Me.Label88.Text = "Offset"
+        resources.ApplyResources(Me.Label88, "Label88")
         '
         'txtOffsetT120
         '
@@ -1966,14 +1967,14 @@ Partial Class FormProceduraGuidata
         Me.btnOffsetT120.Location = New System.Drawing.Point(340, 201)
         Me.btnOffsetT120.Name = "btnOffsetT120"
         Me.btnOffsetT120.Size = New System.Drawing.Size(180, 25)
-        Me.btnOffsetT120.Text = "Offset correction..."
+        resources.ApplyResources(Me.btnOffsetT120, "btnOffsetT120")
         '
         'Label99
         '
         Me.Label99.AutoSize = True
         Me.Label99.Location = New System.Drawing.Point(30, 243)
         Me.Label99.Name = "Label99"
-        Me.Label99.Text = "Scale start"
+        resources.ApplyResources(Me.Label99, "Label99")
         '
         'txtInizioScalaT120
         '
@@ -1995,14 +1996,14 @@ Partial Class FormProceduraGuidata
         Me.btnScalaT120.Location = New System.Drawing.Point(340, 255)
         Me.btnScalaT120.Name = "btnScalaT120"
         Me.btnScalaT120.Size = New System.Drawing.Size(180, 25)
-        Me.btnScalaT120.Text = "Output scale..."
+        resources.ApplyResources(Me.btnScalaT120, "btnScalaT120")
         '
         'Label98
         '
         Me.Label98.AutoSize = True
         Me.Label98.Location = New System.Drawing.Point(30, 279)
         Me.Label98.Name = "Label98"
-        Me.Label98.Text = "Scale end"
+        resources.ApplyResources(Me.Label98, "Label98")
         '
         'txtFineScalaT120
         '
@@ -2039,14 +2040,14 @@ Partial Class FormProceduraGuidata
         Me.Label114.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label114.Location = New System.Drawing.Point(20, 15)
         Me.Label114.Name = "Label114"
-        Me.Label114.Text = "T120 - Output"
+        resources.ApplyResources(Me.Label114, "Label114")
         '
         'Label113
         '
         Me.Label113.AutoSize = True
         Me.Label113.Location = New System.Drawing.Point(30, 63)
         Me.Label113.Name = "Label113"
-        Me.Label113.Text = "Output mode"
+        resources.ApplyResources(Me.Label113, "Label113")
         '
         'cmbOutModeT120
         '
@@ -2054,14 +2055,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutModeT120.Location = New System.Drawing.Point(200, 60)
         Me.cmbOutModeT120.Name = "cmbOutModeT120"
         Me.cmbOutModeT120.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutModeT120.Items.AddRange(New Object() {"Direct (4-20 mA)", "Reverse (20-4 mA)"})
+        Me.cmbOutModeT120.Items.AddRange(New Object() {resources.GetString("cmbOutModeT120.Items"), resources.GetString("cmbOutModeT120.Items1")})
         '
         'Label105
         '
         Me.Label105.AutoSize = True
         Me.Label105.Location = New System.Drawing.Point(30, 99)
         Me.Label105.Name = "Label105"
-        Me.Label105.Text = "Out of scale"
+        resources.ApplyResources(Me.Label105, "Label105")
         '
         'cmbOutOverT120
         '
@@ -2069,14 +2070,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutOverT120.Location = New System.Drawing.Point(200, 96)
         Me.cmbOutOverT120.Name = "cmbOutOverT120"
         Me.cmbOutOverT120.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutOverT120.Items.AddRange(New Object() {"Limited to 4-20 mA", "Extended"})
+        Me.cmbOutOverT120.Items.AddRange(New Object() {resources.GetString("cmbOutOverT120.Items"), resources.GetString("cmbOutOverT120.Items1")})
         '
         'Label94
         '
         Me.Label94.AutoSize = True
         Me.Label94.Location = New System.Drawing.Point(30, 135)
         Me.Label94.Name = "Label94"
-        Me.Label94.Text = "Output on fault"
+        resources.ApplyResources(Me.Label94, "Label94")
         '
         'cmbOutFaultT120
         '
@@ -2084,14 +2085,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutFaultT120.Location = New System.Drawing.Point(200, 132)
         Me.cmbOutFaultT120.Name = "cmbOutFaultT120"
         Me.cmbOutFaultT120.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutFaultT120.Items.AddRange(New Object() {"Low (downscale)", "High (upscale)"})
+        Me.cmbOutFaultT120.Items.AddRange(New Object() {resources.GetString("cmbOutFaultT120.Items"), resources.GetString("cmbOutFaultT120.Items1")})
         '
         'Label89
         '
         Me.Label89.AutoSize = True
         Me.Label89.Location = New System.Drawing.Point(30, 171)
         Me.Label89.Name = "Label89"
-        Me.Label89.Text = "Filter"
+        resources.ApplyResources(Me.Label89, "Label89")
         '
         'cmbOutFilterT120
         '
@@ -2099,7 +2100,7 @@ Partial Class FormProceduraGuidata
         Me.cmbOutFilterT120.Location = New System.Drawing.Point(200, 168)
         Me.cmbOutFilterT120.Name = "cmbOutFilterT120"
         Me.cmbOutFilterT120.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutFilterT120.Items.AddRange(New Object() {"0 (off)", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
+        Me.cmbOutFilterT120.Items.AddRange(New Object() {resources.GetString("cmbOutFilterT120.Items"), "1", "2", "3", "4", "5", "6", "7", "8", "9"})
         '
         'TabPage16
         '
@@ -2140,7 +2141,7 @@ Partial Class FormProceduraGuidata
         Me.Label130.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label130.Location = New System.Drawing.Point(20, 15)
         Me.Label130.Name = "Label130"
-        Me.Label130.Text = "T120 - Test"
+        resources.ApplyResources(Me.Label130, "Label130")
         '
         'lblSensoreTT120
         '
@@ -2189,7 +2190,7 @@ Partial Class FormProceduraGuidata
         Me.Label127.AutoSize = True
         Me.Label127.Location = New System.Drawing.Point(30, 203)
         Me.Label127.Name = "Label127"
-        Me.Label127.Text = "Measurement"
+        resources.ApplyResources(Me.Label127, "Label127")
         '
         'txtMisuraTT120
         '
@@ -2210,7 +2211,7 @@ Partial Class FormProceduraGuidata
         Me.Label129.AutoSize = True
         Me.Label129.Location = New System.Drawing.Point(300, 203)
         Me.Label129.Name = "Label129"
-        Me.Label129.Text = "Unit"
+        resources.ApplyResources(Me.Label129, "Label129")
         '
         'cmbUnitaMisuraTT120
         '
@@ -2273,7 +2274,7 @@ Partial Class FormProceduraGuidata
         Me.btnAutManTT120.Location = New System.Drawing.Point(260, 36)
         Me.btnAutManTT120.Name = "btnAutManTT120"
         Me.btnAutManTT120.Size = New System.Drawing.Size(130, 27)
-        Me.btnAutManTT120.Text = "Auto / Manual"
+        resources.ApplyResources(Me.btnAutManTT120, "btnAutManTT120")
         '
         'pBarT120
         '
@@ -2294,7 +2295,7 @@ Partial Class FormProceduraGuidata
         Me.Label131.AutoSize = True
         Me.Label131.Location = New System.Drawing.Point(495, 57)
         Me.Label131.Name = "Label131"
-        Me.Label131.Text = "Internal error"
+        resources.ApplyResources(Me.Label131, "Label131")
         '
         'pnlFlag3T120
         '
@@ -2309,7 +2310,7 @@ Partial Class FormProceduraGuidata
         Me.Label132.AutoSize = True
         Me.Label132.Location = New System.Drawing.Point(495, 83)
         Me.Label132.Name = "Label132"
-        Me.Label132.Text = "Sensor open"
+        resources.ApplyResources(Me.Label132, "Label132")
         '
         'pnlFlag8T120
         '
@@ -2324,7 +2325,7 @@ Partial Class FormProceduraGuidata
         Me.Label133.AutoSize = True
         Me.Label133.Location = New System.Drawing.Point(495, 109)
         Me.Label133.Name = "Label133"
-        Me.Label133.Text = "Output below 4 mA"
+        resources.ApplyResources(Me.Label133, "Label133")
         '
         'pnlFlag9T120
         '
@@ -2339,7 +2340,7 @@ Partial Class FormProceduraGuidata
         Me.Label135.AutoSize = True
         Me.Label135.Location = New System.Drawing.Point(495, 135)
         Me.Label135.Name = "Label135"
-        Me.Label135.Text = "Output above 20 mA"
+        resources.ApplyResources(Me.Label135, "Label135")
         '
         'pnlFlag10T120
         '
@@ -2354,7 +2355,7 @@ Partial Class FormProceduraGuidata
         Me.Label136.AutoSize = True
         Me.Label136.Location = New System.Drawing.Point(495, 161)
         Me.Label136.Name = "Label136"
-        Me.Label136.Text = "Linearised value"
+        resources.ApplyResources(Me.Label136, "Label136")
         '
         'pnlFlag11T120
         '
@@ -2369,7 +2370,7 @@ Partial Class FormProceduraGuidata
         Me.Label137.AutoSize = True
         Me.Label137.Location = New System.Drawing.Point(495, 187)
         Me.Label137.Name = "Label137"
-        Me.Label137.Text = "Value fault"
+        resources.ApplyResources(Me.Label137, "Label137")
         '
         'pnlFLag12T120
         '
@@ -2384,7 +2385,7 @@ Partial Class FormProceduraGuidata
         Me.Label138.AutoSize = True
         Me.Label138.Location = New System.Drawing.Point(495, 213)
         Me.Label138.Name = "Label138"
-        Me.Label138.Text = "Cold junction"
+        resources.ApplyResources(Me.Label138, "Label138")
         '
         'TabPage17
         '
@@ -2422,14 +2423,14 @@ Partial Class FormProceduraGuidata
         Me.Label141.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label141.Location = New System.Drawing.Point(20, 15)
         Me.Label141.Name = "Label141"
-        Me.Label141.Text = "K120 RTD - Input"
+        resources.ApplyResources(Me.Label141, "Label141")
         '
         'Label140
         '
         Me.Label140.AutoSize = True
         Me.Label140.Location = New System.Drawing.Point(30, 63)
         Me.Label140.Name = "Label140"
-        Me.Label140.Text = "Sensor"
+        resources.ApplyResources(Me.Label140, "Label140")
         '
         'cmbSensoreK120
         '
@@ -2444,7 +2445,7 @@ Partial Class FormProceduraGuidata
         Me.Label139.AutoSize = True
         Me.Label139.Location = New System.Drawing.Point(30, 99)
         Me.Label139.Name = "Label139"
-        Me.Label139.Text = "Unit"
+        resources.ApplyResources(Me.Label139, "Label139")
         '
         'cmbUnitaMisuraK120
         '
@@ -2459,7 +2460,7 @@ Partial Class FormProceduraGuidata
         Me.Label134.AutoSize = True
         Me.Label134.Location = New System.Drawing.Point(30, 135)
         Me.Label134.Name = "Label134"
-        Me.Label134.Text = "Wiring"
+        resources.ApplyResources(Me.Label134, "Label134")
         '
         'cmbNfiliK120
         '
@@ -2467,14 +2468,14 @@ Partial Class FormProceduraGuidata
         Me.cmbNfiliK120.Location = New System.Drawing.Point(200, 132)
         Me.cmbNfiliK120.Name = "cmbNfiliK120"
         Me.cmbNfiliK120.Size = New System.Drawing.Size(100, 21)
-        Me.cmbNfiliK120.Items.AddRange(New Object() {"2 wires", "3 wires", "4 wires"})
+        Me.cmbNfiliK120.Items.AddRange(New Object() {resources.GetString("cmbNfiliK120.Items"), resources.GetString("cmbNfiliK120.Items1"), resources.GetString("cmbNfiliK120.Items2")})
         '
         'Label115
         '
         Me.Label115.AutoSize = True
         Me.Label115.Location = New System.Drawing.Point(30, 171)
         Me.Label115.Name = "Label115"
-        Me.Label115.Text = "Mains filter"
+        resources.ApplyResources(Me.Label115, "Label115")
         '
         'cmbFiltroHzK120
         '
@@ -2489,7 +2490,7 @@ Partial Class FormProceduraGuidata
         Me.Label120.AutoSize = True
         Me.Label120.Location = New System.Drawing.Point(30, 207)
         Me.Label120.Name = "Label120"
-        Me.Label120.Text = "Offset"
+        resources.ApplyResources(Me.Label120, "Label120")
         '
         'txtOffsetK120
         '
@@ -2511,14 +2512,14 @@ Partial Class FormProceduraGuidata
         Me.btnOffsetK120.Location = New System.Drawing.Point(340, 201)
         Me.btnOffsetK120.Name = "btnOffsetK120"
         Me.btnOffsetK120.Size = New System.Drawing.Size(180, 25)
-        Me.btnOffsetK120.Text = "Offset correction..."
+        resources.ApplyResources(Me.btnOffsetK120, "btnOffsetK120")
         '
         'Label119
         '
         Me.Label119.AutoSize = True
         Me.Label119.Location = New System.Drawing.Point(30, 243)
         Me.Label119.Name = "Label119"
-        Me.Label119.Text = "Scale start"
+        resources.ApplyResources(Me.Label119, "Label119")
         '
         'txtInizioScalaK120
         '
@@ -2540,14 +2541,14 @@ Partial Class FormProceduraGuidata
         Me.btnScalaK120.Location = New System.Drawing.Point(340, 255)
         Me.btnScalaK120.Name = "btnScalaK120"
         Me.btnScalaK120.Size = New System.Drawing.Size(180, 25)
-        Me.btnScalaK120.Text = "Output scale..."
+        resources.ApplyResources(Me.btnScalaK120, "btnScalaK120")
         '
         'Label118
         '
         Me.Label118.AutoSize = True
         Me.Label118.Location = New System.Drawing.Point(30, 279)
         Me.Label118.Name = "Label118"
-        Me.Label118.Text = "Scale end"
+        resources.ApplyResources(Me.Label118, "Label118")
         '
         'txtFineScalaK120
         '
@@ -2570,7 +2571,7 @@ Partial Class FormProceduraGuidata
         Me.Label128.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label128.Location = New System.Drawing.Point(560, 63)
         Me.Label128.Name = "Label128"
-        Me.Label128.Text = "DIP switches"
+        resources.ApplyResources(Me.Label128, "Label128")
         '
         'Label96
         '
@@ -2616,14 +2617,14 @@ Partial Class FormProceduraGuidata
         Me.Label144.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label144.Location = New System.Drawing.Point(20, 15)
         Me.Label144.Name = "Label144"
-        Me.Label144.Text = "K120 RTD - Output"
+        resources.ApplyResources(Me.Label144, "Label144")
         '
         'Label143
         '
         Me.Label143.AutoSize = True
         Me.Label143.Location = New System.Drawing.Point(30, 63)
         Me.Label143.Name = "Label143"
-        Me.Label143.Text = "Output mode"
+        resources.ApplyResources(Me.Label143, "Label143")
         '
         'cmbUscitaModoK120
         '
@@ -2631,14 +2632,14 @@ Partial Class FormProceduraGuidata
         Me.cmbUscitaModoK120.Location = New System.Drawing.Point(200, 60)
         Me.cmbUscitaModoK120.Name = "cmbUscitaModoK120"
         Me.cmbUscitaModoK120.Size = New System.Drawing.Size(200, 21)
-        Me.cmbUscitaModoK120.Items.AddRange(New Object() {"Direct (4-20 mA)", "Reverse (20-4 mA)"})
+        Me.cmbUscitaModoK120.Items.AddRange(New Object() {resources.GetString("cmbUscitaModoK120.Items"), resources.GetString("cmbUscitaModoK120.Items1")})
         '
         'Label142
         '
         Me.Label142.AutoSize = True
         Me.Label142.Location = New System.Drawing.Point(30, 99)
         Me.Label142.Name = "Label142"
-        Me.Label142.Text = "Out of scale"
+        resources.ApplyResources(Me.Label142, "Label142")
         '
         'cmbUscitaOverK120
         '
@@ -2646,14 +2647,14 @@ Partial Class FormProceduraGuidata
         Me.cmbUscitaOverK120.Location = New System.Drawing.Point(200, 96)
         Me.cmbUscitaOverK120.Name = "cmbUscitaOverK120"
         Me.cmbUscitaOverK120.Size = New System.Drawing.Size(200, 21)
-        Me.cmbUscitaOverK120.Items.AddRange(New Object() {"Limited to 4-20 mA", "Extended"})
+        Me.cmbUscitaOverK120.Items.AddRange(New Object() {resources.GetString("cmbUscitaOverK120.Items"), resources.GetString("cmbUscitaOverK120.Items1")})
         '
         'Label117
         '
         Me.Label117.AutoSize = True
         Me.Label117.Location = New System.Drawing.Point(30, 135)
         Me.Label117.Name = "Label117"
-        Me.Label117.Text = "Output on fault"
+        resources.ApplyResources(Me.Label117, "Label117")
         '
         'cmbUscitaFaultK120
         '
@@ -2661,14 +2662,14 @@ Partial Class FormProceduraGuidata
         Me.cmbUscitaFaultK120.Location = New System.Drawing.Point(200, 132)
         Me.cmbUscitaFaultK120.Name = "cmbUscitaFaultK120"
         Me.cmbUscitaFaultK120.Size = New System.Drawing.Size(200, 21)
-        Me.cmbUscitaFaultK120.Items.AddRange(New Object() {"Low (downscale)", "High (upscale)"})
+        Me.cmbUscitaFaultK120.Items.AddRange(New Object() {resources.GetString("cmbUscitaFaultK120.Items"), resources.GetString("cmbUscitaFaultK120.Items1")})
         '
         'Label116
         '
         Me.Label116.AutoSize = True
         Me.Label116.Location = New System.Drawing.Point(30, 171)
         Me.Label116.Name = "Label116"
-        Me.Label116.Text = "Filter"
+        resources.ApplyResources(Me.Label116, "Label116")
         '
         'cmbUscitaFiltroK120
         '
@@ -2676,7 +2677,7 @@ Partial Class FormProceduraGuidata
         Me.cmbUscitaFiltroK120.Location = New System.Drawing.Point(200, 168)
         Me.cmbUscitaFiltroK120.Name = "cmbUscitaFiltroK120"
         Me.cmbUscitaFiltroK120.Size = New System.Drawing.Size(200, 21)
-        Me.cmbUscitaFiltroK120.Items.AddRange(New Object() {"0 (off)", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
+        Me.cmbUscitaFiltroK120.Items.AddRange(New Object() {resources.GetString("cmbUscitaFiltroK120.Items"), "1", "2", "3", "4", "5", "6", "7", "8", "9"})
         '
         'TabPage19
         '
@@ -2717,7 +2718,7 @@ Partial Class FormProceduraGuidata
         Me.Label164.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label164.Location = New System.Drawing.Point(20, 15)
         Me.Label164.Name = "Label164"
-        Me.Label164.Text = "K120 RTD - Test"
+        resources.ApplyResources(Me.Label164, "Label164")
         '
         'lblSensoreTK120
         '
@@ -2766,7 +2767,7 @@ Partial Class FormProceduraGuidata
         Me.Label161.AutoSize = True
         Me.Label161.Location = New System.Drawing.Point(30, 203)
         Me.Label161.Name = "Label161"
-        Me.Label161.Text = "Measurement"
+        resources.ApplyResources(Me.Label161, "Label161")
         '
         'txtMisuraTK120
         '
@@ -2787,7 +2788,7 @@ Partial Class FormProceduraGuidata
         Me.Label163.AutoSize = True
         Me.Label163.Location = New System.Drawing.Point(300, 203)
         Me.Label163.Name = "Label163"
-        Me.Label163.Text = "Unit"
+        resources.ApplyResources(Me.Label163, "Label163")
         '
         'cmbUnitaMisuraTK120
         '
@@ -2850,7 +2851,7 @@ Partial Class FormProceduraGuidata
         Me.btnAutManTK120.Location = New System.Drawing.Point(260, 36)
         Me.btnAutManTK120.Name = "btnAutManTK120"
         Me.btnAutManTK120.Size = New System.Drawing.Size(130, 27)
-        Me.btnAutManTK120.Text = "Auto / Manual"
+        resources.ApplyResources(Me.btnAutManTK120, "btnAutManTK120")
         '
         'pBarK120
         '
@@ -2871,7 +2872,7 @@ Partial Class FormProceduraGuidata
         Me.Label145.AutoSize = True
         Me.Label145.Location = New System.Drawing.Point(495, 57)
         Me.Label145.Name = "Label145"
-        Me.Label145.Text = "Internal error"
+        resources.ApplyResources(Me.Label145, "Label145")
         '
         'pnlFlag3TK120
         '
@@ -2886,7 +2887,7 @@ Partial Class FormProceduraGuidata
         Me.Label146.AutoSize = True
         Me.Label146.Location = New System.Drawing.Point(495, 83)
         Me.Label146.Name = "Label146"
-        Me.Label146.Text = "Sensor open"
+        resources.ApplyResources(Me.Label146, "Label146")
         '
         'pnlFlag8TK120
         '
@@ -2901,7 +2902,7 @@ Partial Class FormProceduraGuidata
         Me.Label147.AutoSize = True
         Me.Label147.Location = New System.Drawing.Point(495, 109)
         Me.Label147.Name = "Label147"
-        Me.Label147.Text = "Output below 4 mA"
+        resources.ApplyResources(Me.Label147, "Label147")
         '
         'pnlFlag9TK120
         '
@@ -2916,7 +2917,7 @@ Partial Class FormProceduraGuidata
         Me.Label148.AutoSize = True
         Me.Label148.Location = New System.Drawing.Point(495, 135)
         Me.Label148.Name = "Label148"
-        Me.Label148.Text = "Output above 20 mA"
+        resources.ApplyResources(Me.Label148, "Label148")
         '
         'pnlFlag10TK120
         '
@@ -2931,7 +2932,7 @@ Partial Class FormProceduraGuidata
         Me.Label149.AutoSize = True
         Me.Label149.Location = New System.Drawing.Point(495, 161)
         Me.Label149.Name = "Label149"
-        Me.Label149.Text = "Linearised value"
+        resources.ApplyResources(Me.Label149, "Label149")
         '
         'pnlFlag11TK120
         '
@@ -2946,7 +2947,7 @@ Partial Class FormProceduraGuidata
         Me.Label150.AutoSize = True
         Me.Label150.Location = New System.Drawing.Point(495, 187)
         Me.Label150.Name = "Label150"
-        Me.Label150.Text = "Value fault"
+        resources.ApplyResources(Me.Label150, "Label150")
         '
         'pnlFlag12TK120
         '
@@ -2961,7 +2962,7 @@ Partial Class FormProceduraGuidata
         Me.Label151.AutoSize = True
         Me.Label151.Location = New System.Drawing.Point(495, 213)
         Me.Label151.Name = "Label151"
-        Me.Label151.Text = "Cold junction"
+        resources.ApplyResources(Me.Label151, "Label151")
         '
         'TabPage20
         '
@@ -2997,14 +2998,14 @@ Partial Class FormProceduraGuidata
         Me.Label186.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label186.Location = New System.Drawing.Point(20, 15)
         Me.Label186.Name = "Label186"
-        Me.Label186.Text = "K121 - Input"
+        resources.ApplyResources(Me.Label186, "Label186")
         '
         'Label185
         '
         Me.Label185.AutoSize = True
         Me.Label185.Location = New System.Drawing.Point(30, 63)
         Me.Label185.Name = "Label185"
-        Me.Label185.Text = "Sensor"
+        resources.ApplyResources(Me.Label185, "Label185")
         '
         'Inpt_typeK121
         '
@@ -3018,14 +3019,14 @@ Partial Class FormProceduraGuidata
         Me.btnLinK121.Location = New System.Drawing.Point(480, 58)
         Me.btnLinK121.Name = "btnLinK121"
         Me.btnLinK121.Size = New System.Drawing.Size(180, 25)
-        Me.btnLinK121.Text = "Custom linearisation..."
+        resources.ApplyResources(Me.btnLinK121, "btnLinK121")
         '
         'Label184
         '
         Me.Label184.AutoSize = True
         Me.Label184.Location = New System.Drawing.Point(30, 99)
         Me.Label184.Name = "Label184"
-        Me.Label184.Text = "Unit"
+        resources.ApplyResources(Me.Label184, "Label184")
         '
         'cmbTempUnitK121
         '
@@ -3040,7 +3041,7 @@ Partial Class FormProceduraGuidata
         Me.lblNfiliK121.AutoSize = True
         Me.lblNfiliK121.Location = New System.Drawing.Point(30, 135)
         Me.lblNfiliK121.Name = "lblNfiliK121"
-        Me.lblNfiliK121.Text = "Wiring"
+        resources.ApplyResources(Me.lblNfiliK121, "lblNfiliK121")
         '
         'cmbNfiliK121
         '
@@ -3048,14 +3049,14 @@ Partial Class FormProceduraGuidata
         Me.cmbNfiliK121.Location = New System.Drawing.Point(200, 132)
         Me.cmbNfiliK121.Name = "cmbNfiliK121"
         Me.cmbNfiliK121.Size = New System.Drawing.Size(100, 21)
-        Me.cmbNfiliK121.Items.AddRange(New Object() {"2 wires", "3 wires", "4 wires"})
+        Me.cmbNfiliK121.Items.AddRange(New Object() {resources.GetString("cmbNfiliK121.Items"), resources.GetString("cmbNfiliK121.Items1"), resources.GetString("cmbNfiliK121.Items2")})
         '
         'lblGiuntoK121
         '
         Me.lblGiuntoK121.AutoSize = True
         Me.lblGiuntoK121.Location = New System.Drawing.Point(30, 171)
         Me.lblGiuntoK121.Name = "lblGiuntoK121"
-        Me.lblGiuntoK121.Text = "Cold junction"
+        resources.ApplyResources(Me.lblGiuntoK121, "lblGiuntoK121")
         '
         'cmbCJCK121
         '
@@ -3063,14 +3064,14 @@ Partial Class FormProceduraGuidata
         Me.cmbCJCK121.Location = New System.Drawing.Point(200, 168)
         Me.cmbCJCK121.Name = "cmbCJCK121"
         Me.cmbCJCK121.Size = New System.Drawing.Size(100, 21)
-        Me.cmbCJCK121.Items.AddRange(New Object() {"Off", "On"})
+        Me.cmbCJCK121.Items.AddRange(New Object() {resources.GetString("cmbCJCK121.Items"), resources.GetString("cmbCJCK121.Items1")})
         '
         'lblOffsetK121
         '
         Me.lblOffsetK121.AutoSize = True
         Me.lblOffsetK121.Location = New System.Drawing.Point(30, 207)
         Me.lblOffsetK121.Name = "lblOffsetK121"
-        Me.lblOffsetK121.Text = "Offset"
+        resources.ApplyResources(Me.lblOffsetK121, "lblOffsetK121")
         '
         'txtOffsetK121
         '
@@ -3091,14 +3092,14 @@ Partial Class FormProceduraGuidata
         Me.btnCorrezioneK121.Location = New System.Drawing.Point(340, 201)
         Me.btnCorrezioneK121.Name = "btnCorrezioneK121"
         Me.btnCorrezioneK121.Size = New System.Drawing.Size(180, 25)
-        Me.btnCorrezioneK121.Text = "Offset correction..."
+        resources.ApplyResources(Me.btnCorrezioneK121, "btnCorrezioneK121")
         '
         'Label182
         '
         Me.Label182.AutoSize = True
         Me.Label182.Location = New System.Drawing.Point(30, 243)
         Me.Label182.Name = "Label182"
-        Me.Label182.Text = "Scale start"
+        resources.ApplyResources(Me.Label182, "Label182")
         '
         'txtInizioScalaK121
         '
@@ -3120,14 +3121,14 @@ Partial Class FormProceduraGuidata
         Me.btnOutScaleK121.Location = New System.Drawing.Point(340, 255)
         Me.btnOutScaleK121.Name = "btnOutScaleK121"
         Me.btnOutScaleK121.Size = New System.Drawing.Size(180, 25)
-        Me.btnOutScaleK121.Text = "Output scale..."
+        resources.ApplyResources(Me.btnOutScaleK121, "btnOutScaleK121")
         '
         'Label181
         '
         Me.Label181.AutoSize = True
         Me.Label181.Location = New System.Drawing.Point(30, 279)
         Me.Label181.Name = "Label181"
-        Me.Label181.Text = "Scale end"
+        resources.ApplyResources(Me.Label181, "Label181")
         '
         'txtFondoScalaK121
         '
@@ -3149,7 +3150,7 @@ Partial Class FormProceduraGuidata
         Me.Label174.AutoSize = True
         Me.Label174.Location = New System.Drawing.Point(30, 315)
         Me.Label174.Name = "Label174"
-        Me.Label174.Text = "Open sensor test"
+        resources.ApplyResources(Me.Label174, "Label174")
         '
         'cmbTestJ3openK121
         '
@@ -3157,7 +3158,7 @@ Partial Class FormProceduraGuidata
         Me.cmbTestJ3openK121.Location = New System.Drawing.Point(200, 312)
         Me.cmbTestJ3openK121.Name = "cmbTestJ3openK121"
         Me.cmbTestJ3openK121.Size = New System.Drawing.Size(100, 21)
-        Me.cmbTestJ3openK121.Items.AddRange(New Object() {"Disabled", "Enabled"})
+        Me.cmbTestJ3openK121.Items.AddRange(New Object() {resources.GetString("cmbTestJ3openK121.Items"), resources.GetString("cmbTestJ3openK121.Items1")})
         '
         'TabPage21
         '
@@ -3179,14 +3180,14 @@ Partial Class FormProceduraGuidata
         Me.Label192.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label192.Location = New System.Drawing.Point(20, 15)
         Me.Label192.Name = "Label192"
-        Me.Label192.Text = "K121 - Output"
+        resources.ApplyResources(Me.Label192, "Label192")
         '
         'Label191
         '
         Me.Label191.AutoSize = True
         Me.Label191.Location = New System.Drawing.Point(30, 63)
         Me.Label191.Name = "Label191"
-        Me.Label191.Text = "Output mode"
+        resources.ApplyResources(Me.Label191, "Label191")
         '
         'cmbOutInvK121
         '
@@ -3194,14 +3195,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutInvK121.Location = New System.Drawing.Point(200, 60)
         Me.cmbOutInvK121.Name = "cmbOutInvK121"
         Me.cmbOutInvK121.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutInvK121.Items.AddRange(New Object() {"Direct (4-20 mA)", "Reverse (20-4 mA)"})
+        Me.cmbOutInvK121.Items.AddRange(New Object() {resources.GetString("cmbOutInvK121.Items"), resources.GetString("cmbOutInvK121.Items1")})
         '
         'Label190
         '
         Me.Label190.AutoSize = True
         Me.Label190.Location = New System.Drawing.Point(30, 99)
         Me.Label190.Name = "Label190"
-        Me.Label190.Text = "Out of scale"
+        resources.ApplyResources(Me.Label190, "Label190")
         '
         'cmbOutOverK121
         '
@@ -3209,14 +3210,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutOverK121.Location = New System.Drawing.Point(200, 96)
         Me.cmbOutOverK121.Name = "cmbOutOverK121"
         Me.cmbOutOverK121.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutOverK121.Items.AddRange(New Object() {"Limited to 4-20 mA", "Extended"})
+        Me.cmbOutOverK121.Items.AddRange(New Object() {resources.GetString("cmbOutOverK121.Items"), resources.GetString("cmbOutOverK121.Items1")})
         '
         'Label189
         '
         Me.Label189.AutoSize = True
         Me.Label189.Location = New System.Drawing.Point(30, 135)
         Me.Label189.Name = "Label189"
-        Me.Label189.Text = "Output on fault"
+        resources.ApplyResources(Me.Label189, "Label189")
         '
         'cmbOutFaultK121
         '
@@ -3224,14 +3225,14 @@ Partial Class FormProceduraGuidata
         Me.cmbOutFaultK121.Location = New System.Drawing.Point(200, 132)
         Me.cmbOutFaultK121.Name = "cmbOutFaultK121"
         Me.cmbOutFaultK121.Size = New System.Drawing.Size(200, 21)
-        Me.cmbOutFaultK121.Items.AddRange(New Object() {"Low (downscale)", "High (upscale)"})
+        Me.cmbOutFaultK121.Items.AddRange(New Object() {resources.GetString("cmbOutFaultK121.Items"), resources.GetString("cmbOutFaultK121.Items1")})
         '
         'Label188
         '
         Me.Label188.AutoSize = True
         Me.Label188.Location = New System.Drawing.Point(30, 171)
         Me.Label188.Name = "Label188"
-        Me.Label188.Text = "Filter"
+        resources.ApplyResources(Me.Label188, "Label188")
         '
         'cmbFilterK121
         '
@@ -3239,7 +3240,7 @@ Partial Class FormProceduraGuidata
         Me.cmbFilterK121.Location = New System.Drawing.Point(200, 168)
         Me.cmbFilterK121.Name = "cmbFilterK121"
         Me.cmbFilterK121.Size = New System.Drawing.Size(200, 21)
-        Me.cmbFilterK121.Items.AddRange(New Object() {"0 (off)", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
+        Me.cmbFilterK121.Items.AddRange(New Object() {resources.GetString("cmbFilterK121.Items"), "1", "2", "3", "4", "5", "6", "7", "8", "9"})
         '
         'TabPage22
         '
@@ -3287,7 +3288,7 @@ Partial Class FormProceduraGuidata
         Me.Label264.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label264.Location = New System.Drawing.Point(20, 15)
         Me.Label264.Name = "Label264"
-        Me.Label264.Text = "K121 - Test"
+        resources.ApplyResources(Me.Label264, "Label264")
         '
         'lblTestSensoreK121
         '
@@ -3336,7 +3337,7 @@ Partial Class FormProceduraGuidata
         Me.Label262.AutoSize = True
         Me.Label262.Location = New System.Drawing.Point(30, 203)
         Me.Label262.Name = "Label262"
-        Me.Label262.Text = "Measurement"
+        resources.ApplyResources(Me.Label262, "Label262")
         '
         'txtValMisK121
         '
@@ -3357,7 +3358,7 @@ Partial Class FormProceduraGuidata
         Me.Label263.AutoSize = True
         Me.Label263.Location = New System.Drawing.Point(300, 203)
         Me.Label263.Name = "Label263"
-        Me.Label263.Text = "Unit"
+        resources.ApplyResources(Me.Label263, "Label263")
         '
         'cmbTestTempUnitK121
         '
@@ -3372,7 +3373,7 @@ Partial Class FormProceduraGuidata
         Me.lblCJCtestK121.AutoSize = True
         Me.lblCJCtestK121.Location = New System.Drawing.Point(30, 235)
         Me.lblCJCtestK121.Name = "lblCJCtestK121"
-        Me.lblCJCtestK121.Text = "Cold junction"
+        resources.ApplyResources(Me.lblCJCtestK121, "lblCJCtestK121")
         '
         'txtCJCK121
         '
@@ -3408,7 +3409,7 @@ Partial Class FormProceduraGuidata
         Me.Label183.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Label183.Location = New System.Drawing.Point(10, 10)
         Me.Label183.Name = "Label183"
-        Me.Label183.Text = "Output"
+        resources.ApplyResources(Me.Label183, "Label183")
         '
         'lblTestAutManK121
         '
@@ -3450,7 +3451,7 @@ Partial Class FormProceduraGuidata
         Me.btnAutManK121.Location = New System.Drawing.Point(260, 36)
         Me.btnAutManK121.Name = "btnAutManK121"
         Me.btnAutManK121.Size = New System.Drawing.Size(130, 27)
-        Me.btnAutManK121.Text = "Auto / Manual"
+        resources.ApplyResources(Me.btnAutManK121, "btnAutManK121")
         '
         'pBarTestK121
         '
@@ -3471,7 +3472,7 @@ Partial Class FormProceduraGuidata
         Me.Label247.AutoSize = True
         Me.Label247.Location = New System.Drawing.Point(495, 57)
         Me.Label247.Name = "Label247"
-        Me.Label247.Text = "Internal error"
+        resources.ApplyResources(Me.Label247, "Label247")
         '
         'pnlFlag3K121
         '
@@ -3486,7 +3487,7 @@ Partial Class FormProceduraGuidata
         Me.Label249.AutoSize = True
         Me.Label249.Location = New System.Drawing.Point(495, 83)
         Me.Label249.Name = "Label249"
-        Me.Label249.Text = "Sensor open"
+        resources.ApplyResources(Me.Label249, "Label249")
         '
         'pnlFlag8K121
         '
@@ -3501,7 +3502,7 @@ Partial Class FormProceduraGuidata
         Me.Label250.AutoSize = True
         Me.Label250.Location = New System.Drawing.Point(495, 109)
         Me.Label250.Name = "Label250"
-        Me.Label250.Text = "Output below 4 mA"
+        resources.ApplyResources(Me.Label250, "Label250")
         '
         'pnlFlag9K121
         '
@@ -3516,7 +3517,7 @@ Partial Class FormProceduraGuidata
         Me.Label251.AutoSize = True
         Me.Label251.Location = New System.Drawing.Point(495, 135)
         Me.Label251.Name = "Label251"
-        Me.Label251.Text = "Output above 20 mA"
+        resources.ApplyResources(Me.Label251, "Label251")
         '
         'pnlFlag10K121
         '
@@ -3531,7 +3532,7 @@ Partial Class FormProceduraGuidata
         Me.Label252.AutoSize = True
         Me.Label252.Location = New System.Drawing.Point(495, 161)
         Me.Label252.Name = "Label252"
-        Me.Label252.Text = "Linearised value"
+        resources.ApplyResources(Me.Label252, "Label252")
         '
         'pnlFlag11K121
         '
@@ -3546,7 +3547,7 @@ Partial Class FormProceduraGuidata
         Me.Label253.AutoSize = True
         Me.Label253.Location = New System.Drawing.Point(495, 187)
         Me.Label253.Name = "Label253"
-        Me.Label253.Text = "Value fault"
+        resources.ApplyResources(Me.Label253, "Label253")
         '
         'pnlFlag12K121
         '
@@ -3561,7 +3562,7 @@ Partial Class FormProceduraGuidata
         Me.Label254.AutoSize = True
         Me.Label254.Location = New System.Drawing.Point(495, 213)
         Me.Label254.Name = "Label254"
-        Me.Label254.Text = "Cold junction"
+        resources.ApplyResources(Me.Label254, "Label254")
         '
         'pnlFlag14K121
         '
@@ -3576,7 +3577,7 @@ Partial Class FormProceduraGuidata
         Me.Label255.AutoSize = True
         Me.Label255.Location = New System.Drawing.Point(495, 239)
         Me.Label255.Name = "Label255"
-        Me.Label255.Text = "Status bit 14"
+        resources.ApplyResources(Me.Label255, "Label255")
         '
         'pnlFlag15K121
         '
@@ -3591,7 +3592,7 @@ Partial Class FormProceduraGuidata
         Me.Label256.AutoSize = True
         Me.Label256.Location = New System.Drawing.Point(495, 265)
         Me.Label256.Name = "Label256"
-        Me.Label256.Text = "Status bit 15"
+        resources.ApplyResources(Me.Label256, "Label256")
         '
         'btnHome
         '
@@ -3601,7 +3602,7 @@ Partial Class FormProceduraGuidata
         Me.btnHome.Location = New System.Drawing.Point(12, 534)
         Me.btnHome.Name = "btnHome"
         Me.btnHome.Size = New System.Drawing.Size(90, 36)
-        Me.btnHome.Text = "Home"
+        resources.ApplyResources(Me.btnHome, "btnHome")
         Me.btnHome.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.btnHome.UseVisualStyleBackColor = False
         '
@@ -3613,7 +3614,7 @@ Partial Class FormProceduraGuidata
         Me.btnHelp.Location = New System.Drawing.Point(108, 534)
         Me.btnHelp.Name = "btnHelp"
         Me.btnHelp.Size = New System.Drawing.Size(90, 36)
-        Me.btnHelp.Text = "Help"
+        resources.ApplyResources(Me.btnHelp, "btnHelp")
         Me.btnHelp.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.btnHelp.UseVisualStyleBackColor = False
         '
@@ -3634,7 +3635,7 @@ Partial Class FormProceduraGuidata
         Me.btnIndietro.Location = New System.Drawing.Point(592, 534)
         Me.btnIndietro.Name = "btnIndietro"
         Me.btnIndietro.Size = New System.Drawing.Size(95, 36)
-        Me.btnIndietro.Text = "Back"
+        resources.ApplyResources(Me.btnIndietro, "btnIndietro")
         Me.btnIndietro.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.btnIndietro.UseVisualStyleBackColor = False
         '
@@ -3646,7 +3647,7 @@ Partial Class FormProceduraGuidata
         Me.btnAvanti.Location = New System.Drawing.Point(693, 534)
         Me.btnAvanti.Name = "btnAvanti"
         Me.btnAvanti.Size = New System.Drawing.Size(95, 36)
-        Me.btnAvanti.Text = "Next"
+        resources.ApplyResources(Me.btnAvanti, "btnAvanti")
         Me.btnAvanti.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.btnAvanti.UseVisualStyleBackColor = False
         '
@@ -3660,33 +3661,33 @@ Partial Class FormProceduraGuidata
         '
         Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EsciToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
-        Me.FileToolStripMenuItem.Text = "File"
+        resources.ApplyResources(Me.FileToolStripMenuItem, "FileToolStripMenuItem")
         '
         'EsciToolStripMenuItem
         '
         Me.EsciToolStripMenuItem.Name = "EsciToolStripMenuItem"
-        Me.EsciToolStripMenuItem.Text = "Exit"
+        resources.ApplyResources(Me.EsciToolStripMenuItem, "EsciToolStripMenuItem")
         '
         'LinguaToolStripMenuItem
         '
         Me.LinguaToolStripMenuItem.Name = "LinguaToolStripMenuItem"
-        Me.LinguaToolStripMenuItem.Text = "Language"
+        resources.ApplyResources(Me.LinguaToolStripMenuItem, "LinguaToolStripMenuItem")
         '
         'InformazioniToolStripMenuItem
         '
         Me.InformazioniToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpT121ToolStripMenuItem, Me.VerificaAggiornamentoToolStripMenuItem})
         Me.InformazioniToolStripMenuItem.Name = "InformazioniToolStripMenuItem"
-        Me.InformazioniToolStripMenuItem.Text = "Info"
+        resources.ApplyResources(Me.InformazioniToolStripMenuItem, "InformazioniToolStripMenuItem")
         '
         'HelpT121ToolStripMenuItem
         '
         Me.HelpT121ToolStripMenuItem.Name = "HelpT121ToolStripMenuItem"
-        Me.HelpT121ToolStripMenuItem.Text = "Help"
+        resources.ApplyResources(Me.HelpT121ToolStripMenuItem, "HelpT121ToolStripMenuItem")
         '
         'VerificaAggiornamentoToolStripMenuItem
         '
         Me.VerificaAggiornamentoToolStripMenuItem.Name = "VerificaAggiornamentoToolStripMenuItem"
-        Me.VerificaAggiornamentoToolStripMenuItem.Text = "Check for updates"
+        resources.ApplyResources(Me.VerificaAggiornamentoToolStripMenuItem, "VerificaAggiornamentoToolStripMenuItem")
         '
         'FormProceduraGuidata
         '
