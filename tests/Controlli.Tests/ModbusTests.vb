@@ -1,5 +1,3 @@
-Imports System.Threading.Tasks
-
 ''' <summary>
 ''' clsModbus against a module the test plays itself on the other end of a pseudo-terminal pair.
 ''' </summary>

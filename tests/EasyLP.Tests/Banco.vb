@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.IO.Ports
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports R = EasyLP.My.Resources.Resources
-
 ''' <summary>The jobs on a module: search, read, send, offset calibration, live test, DIP switches.</summary>
 Public Class LavoriConModulo
 

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports R = EasyLP.My.Resources.Resources
-
 ''' <summary>The jobs that need no module: offline work, files, edits, language, update, help, home and exit.</summary>
 Public Class LavoriSenzaModulo
 

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>The language job as the user sees it: LANGUAGE=it in the user's INI starts the program in Italian.</summary>
 Public Class LinguaTests
 

@@ -1,9 +1,3 @@
-Imports System.Diagnostics
-Imports System.Drawing
-Imports System.IO
-Imports System.Reflection
-Imports R = EasyLP.My.Resources.Resources
-
 ''' <summary>
 ''' The custom sensor jobs (frmSensorCustom, frmCustomCJC, frmPuntoXY, the sensor report, the
 ''' external tools) and the configuration report with its logo (frmReport). The modal forms the

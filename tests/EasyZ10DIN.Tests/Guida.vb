@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports EasyZ10DIN
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

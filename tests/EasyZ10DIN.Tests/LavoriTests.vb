@@ -1,6 +1,3 @@
-Imports EasyZ10DIN
-Imports R = EasyZ10DIN.My.Resources.Resources
-
 ''' <summary>
 ''' One test per job of the wizard, driven as a user drives it: the form created and shown as the
 ''' program starts it, buttons clicked, the message loop pumped, its message boxes answered, and

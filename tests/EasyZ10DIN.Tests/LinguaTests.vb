@@ -1,7 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
-Imports EasyZ10DIN
-
 ''' <summary>
 ''' The program after the user chose Italiano and restarted it: the form's constructor reads
 ''' [GENERAL] LANGUAGE=it from the INI in the documents folder, and its pages and messages are in
@@ -14,8 +10,8 @@ Public Class LinguaTests
         Dim ini As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Dratefen", "Easy_Z_10_DIN", "Easy_Z_10_DIN.ini")
         Dim prima As Byte() = Nothing
         If IO.File.Exists(ini) Then prima = IO.File.ReadAllBytes(ini)
-        Dim cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Dim culturaUI As CultureInfo = Thread.CurrentThread.CurrentUICulture
+        Dim cultura As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim culturaUI As CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
         Try
             clsINI.INI_SCRIVI(ini, "GENERAL", "LANGUAGE", "it")
             Using g As New Guida()
@@ -33,8 +29,8 @@ Public Class LinguaTests
             Else
                 IO.File.WriteAllBytes(ini, prima)
             End If
-            Thread.CurrentThread.CurrentCulture = cultura
-            Thread.CurrentThread.CurrentUICulture = culturaUI
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Threading.Thread.CurrentThread.CurrentUICulture = culturaUI
         End Try
     End Sub
 End Class

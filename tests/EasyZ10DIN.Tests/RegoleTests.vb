@@ -1,6 +1,3 @@
-Imports EasyZ10DIN
-Imports R = EasyZ10DIN.My.Resources.Resources
-
 ''' <summary>
 ''' The checks the jobs rest on, each error path tried once: a module that fails the firmware
 ''' check, no module at the address, no module for an offline send or clone, no default file, a

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports EasyZ10DOUT
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

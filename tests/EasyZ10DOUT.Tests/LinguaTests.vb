@@ -1,5 +1,3 @@
-Imports EasyZ10DOUT
-
 ''' <summary>
 ''' The program started in Italian as it starts itself: the form's constructor reads [GENERAL]
 ''' LANGUAGE from the INI in the documents folder, so the test writes LANGUAGE=it there first and

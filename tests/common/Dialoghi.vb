@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Test helper: answers the programs' modal message boxes (frmVisualizzaMessaggio) from a
 ''' WinForms timer while a test pumps the message loop, and records their texts. Answers are
