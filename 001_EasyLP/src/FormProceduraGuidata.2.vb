@@ -453,13 +453,12 @@ Partial Public Class FormProceduraGuidata
         ElseIf (stato = 4) Then
             If (checkConnected(cmbModbusCom.SelectedItem)) Then
                 Timer1.Stop()
-                visualizzaMsg(My.Resources.ConnessoT121)
+                setStatoConnesso()
                 stato = 5
                 nuovaTab()
                 btnAvanti.Enabled = True
                 btnIndietro.Enabled = True
 
-                txtStato.Text = My.Resources.StConnessoT121 + String.Format(" SN : {0}{1}", toHexString(snc(0)), toHexString(snc(1)))
 
             Else
                 visualizzaMsg(My.Resources.NonConnessoT121)

@@ -43,7 +43,7 @@ Public Class LavoriConModulo
 
     <Fact>
     Public Sub RicercaManualeSullaPortaScelta()
-        Using l As LineaModulo = Linea("T121"), d As New Dialoghi
+        Using l As LineaModulo = Linea("K120"), d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
             Try
                 frm.btnAvanti.PerformClick()
@@ -54,7 +54,9 @@ Public Class LavoriConModulo
                 frm.cmbModbusCom.SelectedItem = l.Porta
                 frm.btnAvanti.PerformClick()
                 Assert.Equal(5, frm.stato)
-                Assert.Equal({R.ConnessoT121}, d.Testi.ToArray())
+                ' The message and the status name the model that answered.
+                Assert.Equal({R.ConnessoK120}, d.Testi.ToArray())
+                Assert.StartsWith(R.StConnessoK120, frm.txtStato.Text)
             Finally
                 frm.Dispose()
             End Try
