@@ -3,26 +3,17 @@ Public Class LinguaTests
 
     <Fact>
     Public Sub InItalianoPaginaEMessaggio()
-        Dim ini As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Dratefen", "EasyLP", "EasyLP.ini")
-        Dim prima As Byte() = Nothing
-        If File.Exists(ini) Then prima = File.ReadAllBytes(ini)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Dim culturaUI As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
-        Using d As New Dialoghi
-            Dim frm As FormProceduraGuidata = Nothing
+        Using ini As New IniUtente("EasyLP", "EasyLP.ini"), d As New Dialoghi
+            EasyLP.clsINI.INI_SCRIVI(ini.Percorso, "GENERAL", "LANGUAGE", "it")
+            Dim frm As FormProceduraGuidata = NuovoForm()
             Try
-                EasyLP.clsINI.INI_SCRIVI(ini, "GENERAL", "LANGUAGE", "it")
-                frm = NuovoForm()
                 Offline(frm, "T121")
                 Assert.Equal("Nuova configurazione", frm.btnNuovaCfg.Text)
                 d.Risposte.Enqueue(DialogResult.Cancel)
                 frm.EsciToolStripMenuItem.PerformClick()
                 Assert.Equal(New String() {"Uscire dal programma?"}, d.Testi.ToArray())
             Finally
-                If frm IsNot Nothing Then frm.Dispose()
-                If prima Is Nothing Then File.Delete(ini) Else File.WriteAllBytes(ini, prima)
-                Threading.Thread.CurrentThread.CurrentCulture = cultura
-                Threading.Thread.CurrentThread.CurrentUICulture = culturaUI
+                frm.Dispose()
             End Try
         End Using
     End Sub

@@ -7,13 +7,8 @@ Public Class LinguaTests
 
     <Fact>
     Public Sub AvvioInItaliano_PaginaEMessaggio()
-        Dim ini As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Dratefen", "Easy_Z_10_DIN", "Easy_Z_10_DIN.ini")
-        Dim prima As Byte() = Nothing
-        If IO.File.Exists(ini) Then prima = IO.File.ReadAllBytes(ini)
-        Dim cultura As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Dim culturaUI As CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
-        Try
-            clsINI.INI_SCRIVI(ini, "GENERAL", "LANGUAGE", "it")
+        Using ini As New IniUtente("Easy_Z_10_DIN", "Easy_Z_10_DIN.ini")
+            clsINI.INI_SCRIVI(ini.Percorso, "GENERAL", "LANGUAGE", "it")
             Using g As New Guida()
                 Assert.Equal("Benvenuto", g.f.Label123.Text)
                 g.f.btnAvanti.PerformClick()
@@ -23,14 +18,6 @@ Public Class LinguaTests
                 Assert.Equal({"Uscire dal programma?"}, g.dlg.Testi)
                 Assert.False(g.f.Visible)
             End Using
-        Finally
-            If prima Is Nothing Then
-                IO.File.Delete(ini)
-            Else
-                IO.File.WriteAllBytes(ini, prima)
-            End If
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-            Threading.Thread.CurrentThread.CurrentUICulture = culturaUI
-        End Try
+        End Using
     End Sub
 End Class
