@@ -121,7 +121,7 @@ Partial Public Class FormProceduraGuidata
             Dim sensv As New ArrayList
 
             For el = 0 To SensoriArray.Length - 1
-                IDsensore = clsINI.INI_LEGGI(inifile, sezSensori, SensoriArray(el), "")
+                IDsensore = clsINI.INI_LEGGI(inifile, sezSensoriK121, SensoriArray(el), "")
                 sensorsValueK121(el) = IDsensore
                 sens.Add(IDsensore)
             Next

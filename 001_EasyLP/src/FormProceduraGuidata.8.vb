@@ -378,10 +378,11 @@ Partial Public Class FormProceduraGuidata
         Dim v As Version = Nothing
         If (visualizzaConfermaMsg(My.Resources.Resources.checkVersione)) Then
             Dim u As String = ""
+            Dim reader As XmlTextReader = Nothing
             Try
                 Dim file As String = clsINI.INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
 
-                Dim reader As XmlTextReader = New XmlTextReader(file)
+                reader = New XmlTextReader(file)
                 reader.DtdProcessing = DtdProcessing.Ignore
                 reader.MoveToContent()
 
@@ -420,6 +421,7 @@ Partial Public Class FormProceduraGuidata
                     visualizzaMsg(My.Resources.Resources.versioneAggiornata)
                 End If
             Catch ex As Exception
+                If reader IsNot Nothing Then reader.Close()
                 visualizzaMsgErrore(My.Resources.Resources.Aggiornamento)
             End Try
         End If

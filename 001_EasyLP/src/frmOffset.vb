@@ -111,6 +111,7 @@ Public Class frmOffset
 
             Timer1.Start()
         Catch ex As Exception
+            mSer.Serial_Close()
             visualizzaMsg(My.Resources.errReadRRtd)
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Hide()
@@ -176,6 +177,7 @@ Public Class frmOffset
             mSer.Serial_Close()
 
         Catch ex As Exception
+            mSer.Serial_Close()
         End Try
 
     End Sub

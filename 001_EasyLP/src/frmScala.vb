@@ -126,5 +126,6 @@ Public Class frmScala
     Public Sub visualizzaMsgErrore(ByVal s As String)
         Dim frmErrore As frmVisualizzaMessaggio = New frmVisualizzaMessaggio(0, s, Me.Location, CType(Me.Size, System.Drawing.Point))
         frmErrore.ShowDialog()
+        frmErrore.Dispose()
     End Sub
 End Class

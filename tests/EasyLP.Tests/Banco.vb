@@ -10,8 +10,8 @@ Friend Module Banco
 
     Public ReadOnly Uscita As String = AppDomain.CurrentDomain.BaseDirectory
 
-    ''' <summary>A new form, shown, on a fresh copy of the installed settings.</summary>
-    Public Function NuovoForm() As FormProceduraGuidata
+    ''' <summary>A new form, shown, on a fresh copy of the installed settings (edited by prima, given its path, before the form reads it).</summary>
+    Public Function NuovoForm(Optional ByVal prima As Action(Of String) = Nothing) As FormProceduraGuidata
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "EasyLP.Tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(cartella, "Tabelle"))
         File.Copy(Path.Combine(Uscita, "EasyLP.ini"), Path.Combine(cartella, "EasyLP.ini"))
@@ -30,6 +30,7 @@ Friend Module Banco
         ' The constructor takes the language of the user's own INI; the tests' INI says en.
         Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.CreateSpecificCulture("en")
         frm.inifile = Path.Combine(cartella, "EasyLP.ini")
+        If prima IsNot Nothing Then prima(frm.inifile)
         frm.Show()
         Application.DoEvents()
         Return frm
@@ -128,9 +129,9 @@ Friend Module Banco
     End Sub
 
     ''' <summary>The line with the model's stand-in (tty from EASYLP_TTY, else /dev/ttyUSB0).</summary>
-    Public Function Linea(ByVal modello As String) As LineaModulo
+    Public Function Linea(ByVal modello As String, Optional ByVal indirizzo As Integer = 1) As LineaModulo
         Dim tty As String = Environment.GetEnvironmentVariable("EASYLP_TTY")
-        Return New LineaModulo(modello, 1, CInt(IIf(tty Is Nothing, "0", tty)))
+        Return New LineaModulo(modello, indirizzo, CInt(IIf(tty Is Nothing, "0", tty)))
     End Function
 
     ''' <summary>The sensor name the installed INI gives to an id.</summary>

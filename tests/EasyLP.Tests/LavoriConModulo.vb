@@ -280,6 +280,37 @@ Public Class LavoriConModulo
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CorrezioneOffsetSenzaRispostaChiudeLaPorta()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Using l As LineaModulo = Linea("T121")
+                    Connetti(frm)
+                End Using
+                ' The port is there, but the module now answers at another address only.
+                Using l As LineaModulo = Linea("T121", 2)
+                    frm.btnNuovaCfg.PerformClick()
+                    frm.btnAvanti.PerformClick()
+                    frm.cmbNfili.SelectedIndex = 0
+                    frm.btnCorrezione.PerformClick()
+                    Assert.Equal({R.ConnessoT121, R.ccRTD, R.errReadRRtd}, d.Testi.ToArray())
+                    Dim terminale As String = Comando("readlink", "-f " & l.Porta).Trim()
+                    Assert.Equal("", Comando("find", "/proc/" & Process.GetCurrentProcess().Id & "/fd -lname " & terminale))
+                End Using
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    Private Function Comando(ByVal programma As String, ByVal argomenti As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo(programma, argomenti) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim uscita As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return uscita
+    End Function
+
     <Theory>
     <InlineData("T121")>
     <InlineData("T120")>

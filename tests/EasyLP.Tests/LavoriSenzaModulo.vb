@@ -45,6 +45,24 @@ Public Class LavoriSenzaModulo
     End Sub
 
     <Fact>
+    Public Sub SensoriDelK121DallaLoroSezione()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm(AddressOf SensoreSoloK121)
+            Try
+                Assert.Contains("Solo K121", frm.Inpt_typeK121.Items.Cast(Of String)())
+                Assert.DoesNotContain("Solo K121", frm.Inpt_type.Items.Cast(Of String)())
+                Assert.Empty(d.Testi)
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    Private Sub SensoreSoloK121(ByVal ini As String)
+        EasyLP.clsINI.INI_SCRIVI(ini, "SENSORS-K121", "Solo K121", "18")
+    End Sub
+
+    <Fact>
     Public Sub NuovaConfigurazioneSenzaFileDiDefault()
         Using d As New Dialoghi
             Dim frm As FormProceduraGuidata = NuovoForm()
