@@ -340,10 +340,9 @@ Partial Public Class Procedura_guidata
             Dim reply() As Integer = New Integer() {}
             reply = mRtu.Read_Holding_Registers(0, 1)
             If reply.Length = 1 Then
-                ' The device is accepted only when the register value divided by 256 rounds to 10;
-                ' "/" here is floating division and CInt rounds, so this is not a plain high-byte
-                ' test.
-                If CInt(reply(0) / 256) = 10 Then
+                ' The device is accepted only when the high byte of the register is 10; "\" is
+                ' integer division.
+                If reply(0) \ 256 = 10 Then
                     Return True
                 End If
             End If

@@ -314,9 +314,9 @@ Partial Public Class Procedura_guidata
             Dim reg() As Integer = New Integer() {}
             reg = mRtu.Read_Holding_Registers(0, 1)
             If reg.Length = 1 Then
-                ' / is floating division and CInt rounds to nearest even, so any reg(0) from 3201
-                ' to 3455 passes, e.g. 3328 (0x0D00) gives 13.0.
-                If CInt(reg(0) / 256) = 13 Then
+                ' \ is integer division, so the high byte must be 13: 3328 (0x0D00) to 3583
+                ' (0x0DFF) pass.
+                If reg(0) \ 256 = 13 Then
                     Return True
                     'Se ho: 216 o 228 o 217 oppure 209, significa che la comunicazione è corretta, ma io voglio la 0x0D
                 Else

@@ -1,8 +1,8 @@
 ''' <summary>
 ''' The checks the jobs rest on, each error path tried once: a module that fails the firmware
-''' check, no module at the address, no module for an offline send or clone, no default file, a
-''' module that is gone, a file that is not a configuration, a lost live connection, and the
-''' answers a user can refuse.
+''' check, the identity in the high byte of register 0, no module at the address, no module for
+''' an offline send or clone, no default file, a module that is gone, a file that is not a
+''' configuration, a lost live connection, and the answers a user can refuse.
 ''' </summary>
 Public Class RegoleTests
     Private Const TTY As Integer = LavoriTests.TTY
@@ -45,6 +45,16 @@ Public Class RegoleTests
             Assert.Equal({R.NonConnessoaZ_10_D_IN}, g.dlg.Testi)
             Assert.Same(g.f.TabPage32, g.Pagina())
             Assert.Equal(R.StNonConnesso, g.f.txtStato.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConnessioneManuale_IdentitaConByteBassoAlto()
+        ' The identity is the high byte of register 0: 0x0AFF is a Z-10-D-IN.
+        Using linea As New LineaModulo("DIN", 1, TTY), g As New Guida()
+            Guida.ScriviModulo(linea.Porta, 0, &HAFF)
+            g.ConnettiManuale(linea.Porta)
+            Assert.True(g.Su(g.f.TabPage27))
         End Using
     End Sub
 

@@ -76,6 +76,17 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
+    Public Sub ConnessioneManuale_IdentitaConByteBassoAlto()
+        ' The identity is the high byte of register 0: 0x0D80 is a Z-10-D-OUT.
+        Using linea As New LineaModulo("DOUT", 1, TTY), b As New Banco()
+            b.Scrivi(linea.Porta, 0, &HD80)
+            b.ConnettiManuale(linea.Porta)
+            Assert.True(b.Su(7))
+            Assert.Contains(R.ConnessoaZ & " : " & linea.Porta, b.dlg.Testi.Last())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Offline_PoiInvioCheTrovaIlModulo()
         Using linea As New LineaModulo("DOUT", 1, TTY), b As New Banco()
             Dim file As String = IO.Path.Combine(b.cartella, "offline.z10dout")
