@@ -24,9 +24,11 @@ Partial Public Class Procedura_guidata
     Public Function visualizzaConfermaMsg(ByVal s As String) As Boolean
 
         Dim f As New frmVisualizzaMessaggio(2, s, Me.Location, Me.Size)
+        Dim risposta As DialogResult = f.ShowDialog()
+        f.Dispose()
 
         ' True only when the dialog closes with OK.
-        If f.ShowDialog() = DialogResult.OK Then
+        If risposta = DialogResult.OK Then
             Return True
         Else
             Return False
@@ -38,6 +40,7 @@ Partial Public Class Procedura_guidata
         Dim f As New frmVisualizzaMessaggio(1, s, Me.Location, Me.Size)
 
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Public Sub visualizzaMsgErrore(ByVal s As String, ByVal ex As Exception)
@@ -45,12 +48,14 @@ Partial Public Class Procedura_guidata
         Dim f As New frmVisualizzaMessaggio(1, s, Me.Location, Me.Size)
 
         f.ShowDialog()
+        f.Dispose()
 
         ' The full exception text is shown in a second dialog after the message.
         If ex IsNot Nothing Then
             Dim f2 As New frmVisualizzaMessaggio(1, ex.ToString(), Me.Location, Me.Size)
 
             f2.ShowDialog()
+            f2.Dispose()
         End If
     End Sub
 

@@ -458,6 +458,7 @@ Partial Public Class Procedura_guidata
                 btnAvanti.Enabled = False
                 btnIndietro.Enabled = False
                 nuovaTab()
+                Return
             End If
 
             pBarReading.Value = 0

@@ -156,9 +156,10 @@ Partial Public Class Procedura_guidata
     Private Sub checkVersione()
         Dim versione As System.Version = Nothing
         Dim url As String = ""
+        Dim reader As XmlTextReader = Nothing
         Try
             Dim update As String = INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
-            Dim reader As New XmlTextReader(update)
+            reader = New XmlTextReader(update)
             reader.DtdProcessing = DtdProcessing.Ignore
             reader.MoveToContent()
             Dim elementName As String = ""
@@ -202,6 +203,8 @@ Partial Public Class Procedura_guidata
         Catch ex As Exception
             Dim msgErr As String = My.Resources.Aggiornamento
             visualizzaMsgErrore(msgErr, ex)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 

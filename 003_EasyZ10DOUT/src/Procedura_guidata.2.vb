@@ -17,10 +17,12 @@ Partial Public Class Procedura_guidata
 
     Public Function visualizzaConfermaMsg(ByVal s As String) As Boolean
         Dim msg As New frmVisualizzaMessaggio(2, s, Location, Size)
+        Dim risposta As DialogResult = msg.ShowDialog
+        msg.Dispose()
 
         ' The result is True only when the dialog closes with OK; any other result counts as
         ' refusal.
-        If msg.ShowDialog = DialogResult.OK Then
+        If risposta = DialogResult.OK Then
             Return True
         End If
 
@@ -30,16 +32,19 @@ Partial Public Class Procedura_guidata
     Public Sub visualizzaMsg(ByVal s As String)
         Dim msg As New frmVisualizzaMessaggio(1, s, Location, Size)
         msg.ShowDialog()
+        msg.Dispose()
     End Sub
 
     Public Sub visualizzaMsgErrore(ByVal s As String, ByVal ex As Exception)
         Dim msg As New frmVisualizzaMessaggio(1, s, Location, Size)
         msg.ShowDialog()
+        msg.Dispose()
 
         If ex IsNot Nothing Then
             ' The full exception text is shown in a second dialog after the message.
             Dim msgEx As New frmVisualizzaMessaggio(1, ex.ToString, Location, Size)
             msgEx.ShowDialog()
+            msgEx.Dispose()
         End If
     End Sub
 
@@ -365,6 +370,8 @@ Partial Public Class Procedura_guidata
                     Return True
                 End If
             End If
+            mCom.Serial_Close()
+            Return False
         Catch ex As Exception
             If mCom.Serial_isOpen Then mCom.Serial_Close()
             Return False

@@ -453,9 +453,10 @@ Partial Public Class Procedura_guidata
     Private Sub checkVersione()
         Dim upVersion As System.Version = Nothing
         Dim upUrl As String = ""
+        Dim xmlrd As System.Xml.XmlTextReader = Nothing
         Try
             Dim upfilename As String = clsINI.INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
-            Dim xmlrd As System.Xml.XmlTextReader = New System.Xml.XmlTextReader(upfilename)
+            xmlrd = New System.Xml.XmlTextReader(upfilename)
             xmlrd.DtdProcessing = System.Xml.DtdProcessing.Ignore
             xmlrd.MoveToContent()
             Dim CurElement As String = ""
@@ -489,6 +490,8 @@ Partial Public Class Procedura_guidata
             End If
         Catch ex As Exception
             visualizzaMsgErrore(My.Resources.Aggiornamento, ex)
+        Finally
+            If xmlrd IsNot Nothing Then xmlrd.Close()
         End Try
     End Sub
     ''' <summary>
