@@ -17,10 +17,12 @@ Partial Public Class Procedura_guidata
 
     Public Function visualizzaConfermaMsg(ByVal s As String) As Boolean
         Dim msg As New frmVisualizzaMessaggio(2, s, Location, Size)
+        Dim risposta As DialogResult = msg.ShowDialog
+        msg.Dispose()
 
         ' The result is True only when the dialog closes with OK; any other result counts as
         ' refusal.
-        If msg.ShowDialog = DialogResult.OK Then
+        If risposta = DialogResult.OK Then
             Return True
         End If
 
@@ -30,16 +32,19 @@ Partial Public Class Procedura_guidata
     Public Sub visualizzaMsg(ByVal s As String)
         Dim msg As New frmVisualizzaMessaggio(1, s, Location, Size)
         msg.ShowDialog()
+        msg.Dispose()
     End Sub
 
     Public Sub visualizzaMsgErrore(ByVal s As String, ByVal ex As Exception)
         Dim msg As New frmVisualizzaMessaggio(1, s, Location, Size)
         msg.ShowDialog()
+        msg.Dispose()
 
         If ex IsNot Nothing Then
             ' The full exception text is shown in a second dialog after the message.
             Dim msgEx As New frmVisualizzaMessaggio(1, ex.ToString, Location, Size)
             msgEx.ShowDialog()
+            msgEx.Dispose()
         End If
     End Sub
 
@@ -314,9 +319,9 @@ Partial Public Class Procedura_guidata
             Dim reg() As Integer = New Integer() {}
             reg = mRtu.Read_Holding_Registers(0, 1)
             If reg.Length = 1 Then
-                ' / is floating division and CInt rounds to nearest even, so any reg(0) from 3201
-                ' to 3455 passes, e.g. 3328 (0x0D00) gives 13.0.
-                If CInt(reg(0) / 256) = 13 Then
+                ' \ is integer division, so the high byte must be 13: 3328 (0x0D00) to 3583
+                ' (0x0DFF) pass.
+                If reg(0) \ 256 = 13 Then
                     Return True
                     'Se ho: 216 o 228 o 217 oppure 209, significa che la comunicazione è corretta, ma io voglio la 0x0D
                 Else
@@ -365,6 +370,8 @@ Partial Public Class Procedura_guidata
                     Return True
                 End If
             End If
+            mCom.Serial_Close()
+            Return False
         Catch ex As Exception
             If mCom.Serial_isOpen Then mCom.Serial_Close()
             Return False
