@@ -421,8 +421,9 @@ Partial Public Class FormProceduraGuidata
                     visualizzaMsg(My.Resources.Resources.versioneAggiornata)
                 End If
             Catch ex As Exception
-                If reader IsNot Nothing Then reader.Close()
                 visualizzaMsgErrore(My.Resources.Resources.Aggiornamento)
+            Finally
+                If reader IsNot Nothing Then reader.Close()
             End Try
         End If
     End Sub
