@@ -208,8 +208,8 @@ Partial Public Class FormProceduraGuidata
                 lblValMis.Text = "mV"
                 ' For voltage and percent the limits are divided by 10. For the later families
                 ' they are shown as read.
-                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(temp(0) / 10)) + lblValMis.Text
-                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(temp(1) / 10)) + lblValMis.Text
+                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(temp(0)) / 10) + lblValMis.Text
+                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(temp(1)) / 10) + lblValMis.Text
                 txtCJC.Visible = False
                 lblCJCtest.Visible = False
                 lblCJCUnit.Visible = False
@@ -218,8 +218,8 @@ Partial Public Class FormProceduraGuidata
                 'percentuale
                 txtValMis.Text = String.Format("{0:0.0}", getFloat(holding, 0))
                 lblValMis.Text = "%"
-                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(temp(0) / 10)) + lblValMis.Text
-                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(temp(1) / 10)) + lblValMis.Text
+                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(temp(0)) / 10) + lblValMis.Text
+                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(temp(1)) / 10) + lblValMis.Text
                 txtCJC.Visible = False
                 lblCJCtest.Visible = False
                 lblCJCUnit.Visible = False

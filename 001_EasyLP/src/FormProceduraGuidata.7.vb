@@ -216,12 +216,11 @@ Partial Public Class FormProceduraGuidata
                     getFloat(localBuffI3, 0).ToString("0.0")
                 lblValMisK121.Text = "mV"
 
-                ' CInt rounds to a whole number before formatting, so the decimal always shows 0.
-                ' Register 1234 gives 123.4, then 123, shown as "123.0".
+                ' Scale registers are in tenths: 1234 shows as 123.4.
                 lblTestInizioScalaK121.Text =
-                    Label182.Text & " : " & ToInt(CInt(localBuffI4(0) / 10)).ToString("0.0 ") & lblValMisK121.Text
+                    Label182.Text & " : " & (ToInt(localBuffI4(0)) / 10).ToString("0.0 ") & lblValMisK121.Text
                 lblTestFondoScalaK121.Text =
-                    Label181.Text & " : " & ToInt(CInt(localBuffI4(1) / 10)).ToString("0.0 ") & lblValMisK121.Text
+                    Label181.Text & " : " & (ToInt(localBuffI4(1)) / 10).ToString("0.0 ") & lblValMisK121.Text
 
                 txtCJCK121.Visible = False
                 lblCJCtestK121.Visible = False
@@ -232,9 +231,9 @@ Partial Public Class FormProceduraGuidata
                     getFloat(localBuffI3, 0).ToString("0.0")
                 lblValMisK121.Text = "%"
                 lblTestInizioScalaK121.Text =
-                    Label182.Text & " : " & ToInt(CInt(localBuffI4(0) / 10)).ToString("0.0 ") & lblValMisK121.Text
+                    Label182.Text & " : " & (ToInt(localBuffI4(0)) / 10).ToString("0.0 ") & lblValMisK121.Text
                 lblTestFondoScalaK121.Text =
-                    Label181.Text & " : " & ToInt(CInt(localBuffI4(1) / 10)).ToString("0.0 ") & lblValMisK121.Text
+                    Label181.Text & " : " & (ToInt(localBuffI4(1)) / 10).ToString("0.0 ") & lblValMisK121.Text
                 txtCJCK121.Visible = False
                 lblCJCtestK121.Visible = False
                 lblCJCUnitK121.Visible = False

@@ -386,6 +386,41 @@ Public Class LavoriConModulo
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("T121")>
+    <InlineData("K121")>
+    Public Sub ProvaDalVivoMostraLaScalaInMillivoltConSegnoEDecimi(ByVal modello As String)
+        Using l As LineaModulo = Linea(modello), d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnNuovaCfg.PerformClick()
+                frm.btnAvanti.PerformClick()
+                c = Campi(frm, modello)
+                DirectCast(c(0), ComboBox).SelectedItem = "Voltage -150..150 mV"
+                c(4).Text = "-12.5"
+                c(5).Text = "100.5"
+                frm.btnAvanti.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.Btn_InviaCfg.PerformClick()
+                Assert.Equal({65536 - 125, 1005}, Leggi(l.Porta, 256, 2))
+                frm.btnTornaMenuCfg.PerformClick()
+                frm.btnTestCfg.PerformClick()
+                If modello = "T121" Then c = {frm.lblTestInizioScala, frm.lblTestFondoScala} Else c = {frm.lblTestInizioScalaK121, frm.lblTestFondoScalaK121}
+                Assert.True(Dialoghi.Attendi(AddressOf ScalaLetta))
+                Assert.EndsWith(" : -12.5 mV", c(0).Text)
+                Assert.EndsWith(" : 100.5 mV", c(1).Text)
+                frm.btnIndietro.PerformClick()
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    Private Function ScalaLetta() As Boolean
+        Return c(0).Text.EndsWith("mV") AndAlso c(1).Text.EndsWith("mV")
+    End Function
+
     ''' <summary>The live-test page of a model: measurement, output %, output mA, auto/manual label, its button.</summary>
     Private Function Prova(ByVal f As FormProceduraGuidata, ByVal modello As String) As Control()
         Select Case modello
