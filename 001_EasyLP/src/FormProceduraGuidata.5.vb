@@ -100,8 +100,6 @@ Partial Public Class FormProceduraGuidata
                 ' Scale ends go out in tenths, so 150.5 becomes 1505 before setInt.
                 values(1) = setInt(CInt(CDec(vmax * 10.0)))
             End If
-            values(0) = setInt(CInt(CDec(vmin * 10.0)))
-            values(1) = setInt(CInt(CDec(vmax * 10.0)))
             'configurazione 2 byte
             If newfw = 1 Then
                 ' Bit layout, matching the decode in rcvModbus: 0x800 J3 open test, 0x400 output
@@ -425,7 +423,7 @@ Partial Public Class FormProceduraGuidata
             'Divido in tre rcv diverse per avere una progresbar funzionale
             Dim rcv1() As Integer = {}
             ' Registers 0x100 to 0x106 follow the layout written by getDatiXmodbus: scale in
-            ' tenths, configuration, filter, float offset, CRC.
+            ' tenths (in units for voltage and current), configuration, filter, float offset, CRC.
             rcv1 = mRtu.Read_Holding_Registers(&H100, 7)
             If rcv1.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
@@ -483,7 +481,13 @@ Partial Public Class FormProceduraGuidata
             setStato11_new((rcv1(2) And &H800) \ &H800, (rcv1(2) And &H400) \ &H400, (rcv1(2) And &H80) \ &H80, (rcv1(2) And &H40) \ &H40, rcv1b(0), rcv1(3))
 
             'stato 10
-            setStato10(rcv2(0) Mod 256, 0, toInt(rcv1(0)) / 10, toInt(rcv1(1)) / 10, getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100, False)
+            If rcv2(0) \ 256 = 6 Or rcv2(0) \ 256 = 7 Then
+                ' Voltage and current scales go out unscaled (getDatiXmodbus), so they are kept
+                ' as received. All others divide the tenths by 10.
+                setStato10(rcv2(0) Mod 256, 0, toInt(rcv1(0)), toInt(rcv1(1)), getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100, False)
+            Else
+                setStato10(rcv2(0) Mod 256, 0, toInt(rcv1(0)) / 10, toInt(rcv1(1)) / 10, getFloat(rcv1, 4), (rcv1(2) And &H200) \ &H200, (rcv1(2) And &H100) \ &H100, False)
+            End If
             'fine operazioni
             pBar1.Value = 100
 

@@ -421,6 +421,33 @@ Public Class LavoriConModulo
         Return c(0).Text.EndsWith("mV") AndAlso c(1).Text.EndsWith("mV")
     End Function
 
+    <Fact>
+    Public Sub UnaCorrenteVaAlT121InMicroampereETorna()
+        Using l As LineaModulo = Linea("T121"), d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnNuovaCfg.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.Inpt_type.SelectedItem = "Current -2400..2400 uA"
+                frm.txtInizioScala.Text = "-1000.0"
+                frm.txtFondoScala.Text = "1500.0"
+                frm.btnAvanti.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.Btn_InviaCfg.PerformClick()
+                Assert.Equal(R.sendOk, d.Testi.Last())
+                Assert.Equal({65536 - 1000, 1500}, Leggi(l.Porta, 256, 2))
+                frm.btnTornaMenuCfg.PerformClick()
+                frm.btnModCfg.PerformClick()
+                frm.btnLoadS311A.PerformClick()
+                Assert.Equal(9, frm.stato)
+                Assert.Equal({"-1000.0", "1500.0"}, {frm.txtInizioScala.Text, frm.txtFondoScala.Text})
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>The live-test page of a model: measurement, output %, output mA, auto/manual label, its button.</summary>
     Private Function Prova(ByVal f As FormProceduraGuidata, ByVal modello As String) As Control()
         Select Case modello
