@@ -194,6 +194,12 @@ Partial Public Class FormProceduraGuidata
         min = toStrFloat(clsINI.INI_LEGGI(inifile, Inpt_type.SelectedItem, keyScaleMin, ""))
         max = toStrFloat(clsINI.INI_LEGGI(inifile, Inpt_type.SelectedItem, keyScaleMax, ""))
 
+        ' The catalogue limits are in °C, so they are converted when °F is shown.
+        If (cmbTempUnit.SelectedIndex = 1) Then
+            min = toF(min)
+            max = toF(max)
+        End If
+
         start = CDbl(txtInizioScala.Text)
         final = CDbl(txtFondoScala.Text)
 

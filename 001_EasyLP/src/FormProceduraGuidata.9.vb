@@ -543,6 +543,10 @@ Partial Public Class FormProceduraGuidata
 
         Dim ScMin As Double = toStrFloat((clsINI.INI_LEGGI(inifile, Inpt_typeK121.SelectedItem, keyScaleMin, "")))
         Dim ScMax As Double = toStrFloat((clsINI.INI_LEGGI(inifile, Inpt_typeK121.SelectedItem, keyScaleMax, "")))
+        If (cmbTempUnitK121.SelectedIndex = 1) Then
+            ScMin = toF(ScMin)
+            ScMax = toF(ScMax)
+        End If
         ' Implicit conversion from Text throws if the box is empty or non-numeric.
         Dim InScala As Double = txtInizioScalaK121.Text
         Dim FoScala As Double = txtFondoScalaK121.Text

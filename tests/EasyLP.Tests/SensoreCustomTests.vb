@@ -141,6 +141,44 @@ Public Class SensoreCustomTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("T121")>
+    <InlineData("K121")>
+    Public Sub SensoreCustom_ScalaInFahrenheitControllataDopoLaCurva(ByVal modello As String)
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                ' Beside the shipped point (0, 0): 150 and 300 °C, so the curve spans 0..300 °C.
+                For Each p As Single() In {New Single() {100, 150, 1}, New Single() {200, 300, 1}}
+                    punti.Enqueue(p)
+                Next
+                passi(GetType(frmSensorCustom)) = AddressOf DuePunti
+                d.Altro = AddressOf Rispondi
+                Offline(frm, modello)
+                frm.btnNuovaCfg.PerformClick()
+                frm.btnAvanti.PerformClick()
+                Dim c As Control() = Campi(frm, modello)
+                DirectCast(c(0), ComboBox).SelectedItem = "Custom RTD 400 ohm"
+                DirectCast(c(1), ComboBox).SelectedIndex = 1
+                If modello = "T121" Then frm.btnLinT121.PerformClick() Else frm.btnLinK121.PerformClick()
+                Assert.Equal("300", EasyLP.clsINI.INI_LEGGI(frm.inifile, "Custom RTD 400 ohm", "SCALEMAX", ""))
+                ' The scale on screen (-328..1562 °F) lies outside the new 0..300 °C, that is 32..572 °F.
+                Assert.Equal({"°F", "32.0", "572.0"}, {CStr(DirectCast(c(1), ComboBox).SelectedItem), c(4).Text, c(5).Text})
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Sub DuePunti(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.CheckBoxCustomSensoreAdvanced.Checked = True
+        s.btnAdd.PerformClick()
+        s.btnAdd.PerformClick()
+        s.btnAggiorna.PerformClick()
+        s.btnOK.PerformClick()
+    End Sub
+
     Private Shared Sub TrePuntiUnoCorretto(ByVal x As Form)
         Dim s As frmSensorCustom = x
         s.CheckBoxCustomSensoreAdvanced.Checked = True
