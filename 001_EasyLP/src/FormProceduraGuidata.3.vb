@@ -403,7 +403,7 @@ Partial Public Class FormProceduraGuidata
             ElseIf tipo = 6 Then
 
                 cmbTempUnit.Items.Clear()
-                cmbTempUnit.Items.Add("mV")
+                cmbTempUnit.Items.Add("uA")
                 cmbTempUnit.SelectedIndex = 0
 
 
@@ -430,7 +430,7 @@ Partial Public Class FormProceduraGuidata
             Else
 
                 cmbTempUnit.Items.Clear()
-                cmbTempUnit.Items.Add("uA")
+                cmbTempUnit.Items.Add("mV")
                 cmbTempUnit.SelectedIndex = 0
 
 

@@ -441,7 +441,7 @@ Public Class LavoriConModulo
                 frm.btnModCfg.PerformClick()
                 frm.btnLoadS311A.PerformClick()
                 Assert.Equal(9, frm.stato)
-                Assert.Equal({"-1000.0", "1500.0"}, {frm.txtInizioScala.Text, frm.txtFondoScala.Text})
+                Assert.Equal({"uA", "-1000.0", "1500.0"}, {frm.lblUnitInizioScala.Text, frm.txtInizioScala.Text, frm.txtFondoScala.Text})
             Finally
                 frm.Dispose()
             End Try
