@@ -194,6 +194,12 @@ Partial Public Class FormProceduraGuidata
         min = toStrFloat(clsINI.INI_LEGGI(inifile, Inpt_type.SelectedItem, keyScaleMin, ""))
         max = toStrFloat(clsINI.INI_LEGGI(inifile, Inpt_type.SelectedItem, keyScaleMax, ""))
 
+        ' The catalogue limits are in °C, so they are converted when °F is shown.
+        If (cmbTempUnit.SelectedIndex = 1) Then
+            min = toF(min)
+            max = toF(max)
+        End If
+
         start = CDbl(txtInizioScala.Text)
         final = CDbl(txtFondoScala.Text)
 
@@ -397,7 +403,7 @@ Partial Public Class FormProceduraGuidata
             ElseIf tipo = 6 Then
 
                 cmbTempUnit.Items.Clear()
-                cmbTempUnit.Items.Add("mV")
+                cmbTempUnit.Items.Add("uA")
                 cmbTempUnit.SelectedIndex = 0
 
 
@@ -424,7 +430,7 @@ Partial Public Class FormProceduraGuidata
             Else
 
                 cmbTempUnit.Items.Clear()
-                cmbTempUnit.Items.Add("uA")
+                cmbTempUnit.Items.Add("mV")
                 cmbTempUnit.SelectedIndex = 0
 
 
