@@ -242,8 +242,10 @@ Module ModuleSim
                     ' The measurement (22-23) sweeps the configured scale and 10% beyond it
                     ' (status 26: 100h below, 200h above), plus the configured offset; the output
                     ' (24, uA) follows it unless 27 bit 200h (manual output) holds the written one.
+                    ' Scales are in tenths, but in units for a T121/K121 input of type 6 or 7 (273 high byte).
                     Dim cfg As Integer = IIf(modello.EndsWith("120"), 37, 256)
-                    Dim min As Double = Segno(reg(cfg)) / 10, max As Double = Segno(reg(cfg + 1)) / 10
+                    Dim decimi As Double = IIf(cfg = 256 AndAlso (reg(273) \ 256 = 6 OrElse reg(273) \ 256 = 7), 1, 10)
+                    Dim min As Double = Segno(reg(cfg)) / decimi, max As Double = Segno(reg(cfg + 1)) / decimi
                     Dim frazione As Double = 0.5 + 0.6 * Math.Sin(passo * Math.PI / 80)
                     SetFloat(22, CSng(min + (max - min) * frazione + GetFloat(cfg + 4)))
                     reg(26) = IIf(frazione < 0, &H100, 0) Or IIf(frazione > 1, &H200, 0)
