@@ -131,8 +131,6 @@ Public Class frmSensorCustom
         oked = False
         checkOked()
 
-        cmbInterp.SelectedIndex = interpType
-
         UcPunti1.mostra()
         ridisegnaGrafico()
         btnDel.Enabled = False
@@ -142,6 +140,9 @@ Public Class frmSensorCustom
 
         CheckBoxCustomSensoreAdvanced.Checked = True
         CheckBoxCustomSensoreAdvanced.Checked = False
+        ' After the box, whose unchecking resets the interpolation: the curve's own, as a loaded file's.
+        cmbInterp.SelectedIndex = interpType
+        numGrado.Value = pgrado
 
     End Sub
 
@@ -258,9 +259,9 @@ Public Class frmSensorCustom
             oked = False
             loadCfgDaFile(f)
             checkOked()
-            ' Called directly so a loaded file is fitted at once. This also runs while btnAggiorna
-            ' is disabled for CJC.
-            btnAggiorna_Click(Nothing, Nothing)   'interpolazione...
+            ' Called directly so a loaded file is fitted at once, unless btnAggiorna is disabled
+            ' until the CJC curve is confirmed.
+            If btnAggiorna.Enabled Then btnAggiorna_Click(Nothing, Nothing) 'interpolazione...
         End If
     End Sub
 
@@ -598,7 +599,7 @@ Public Class frmSensorCustom
             If pt.y < y Then y = pt.y
         Next
         If ind = 107 Or ind = 108 Then ' sensoriMIo-OHM2
-            Return y / 1.0
+            Return y / 10.0
         Else
             Return y
         End If
@@ -614,7 +615,7 @@ Public Class frmSensorCustom
             If pt.y > y Then y = pt.y
         Next
         If ind = 107 Or ind = 108 Then ' sensoriMIo-OHM2
-            Return y / 1.0
+            Return y / 10.0
         Else
             Return y
         End If
@@ -676,8 +677,13 @@ Public Class frmSensorCustom
             Dim p As ucPunto = punti(i)
             ' PolyRegression arrays are 1-based, so point i goes to slot i + 1 and the
             ' coefficients are read from bVec(1) to bVec(g + 1).
-            r.xVec(1 + i) = p.x
-            r.yVec(1 + i) = p.y
+            If ind = 107 Or ind = 108 Then ' sensoriMIo-OHM2
+                r.xVec(1 + i) = p.x / 10.0
+                r.yVec(1 + i) = p.y / 10.0
+            Else
+                r.xVec(1 + i) = p.x
+                r.yVec(1 + i) = p.y
+            End If
         Next
         r.NumData = punti.Count
 

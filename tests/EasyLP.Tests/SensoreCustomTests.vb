@@ -272,6 +272,115 @@ Public Class SensoreCustomTests
         c.btnOK.PerformClick()
     End Sub
 
+    <Theory>
+    <InlineData(0, True)>
+    <InlineData(1, False)>
+    Public Sub SensoreCustomT121_FileCaricatoCalcolatoSoloSenzaCJCDaConfermare(ByVal cjc As Integer, ByVal okAtteso As Boolean)
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Dim caricato As String = Path.Combine(Path.GetDirectoryName(frm.inifile), "termocoppia.txt")
+            IO.File.WriteAllLines(caricato, {"1,1,0", "1", "0.00;0.00;1", "10.00;250.0;1"})
+            Try
+                file.Enqueue(caricato)
+                passi(GetType(frmSensorCustom)) = AddressOf CaricaFile
+                d.Altro = AddressOf Rispondi
+                ' The T121's own CJC choice: off, the loaded points are fitted at once; on, only
+                ' once the CJC curve is confirmed.
+                ApriSensore(frm, "T121", "Custom thermocouple", cjc)
+                Assert.Equal(okAtteso, ok)
+                Assert.Empty(d.Testi)
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    Private Sub CaricaFile(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.btnLoad.PerformClick()
+        ok = s.btnOK.Enabled
+        s.btnErr.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SensoreCustom107_RegressioneInUnitaDelSensoreERiaperta()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                n = New List(Of Integer)
+                ' In chart units, ten times the sensor's: (0, 100), (1000, 600) and (2000, 1100) mV.
+                For Each p As Single() In {New Single() {0, 1000, 1}, New Single() {10000, 6000, 1}, New Single() {20000, 11000, 1}}
+                    punti.Enqueue(p)
+                Next
+                passi(GetType(frmSensorCustom)) = AddressOf RegressioneDiGrado2
+                d.Altro = AddressOf Rispondi
+                ApriSensore(frm, "T121", "Custom mV 3000")
+                ' The fit, the x range, SCALEMIN and SCALEMAX all in the sensor's units.
+                Dim tab() As String = IO.File.ReadAllLines(Tabella(frm, "107.lin"))
+                Assert.Equal(2000.0F, Coeff(tab(3)))
+                Assert.InRange(Polinomio(tab, 5, 3, 1000), 599.9, 600.1)
+                Assert.Equal("100", EasyLP.clsINI.INI_LEGGI(frm.inifile, "Custom mV 3000", "SCALEMIN", ""))
+                Assert.Equal("1100", EasyLP.clsINI.INI_LEGGI(frm.inifile, "Custom mV 3000", "SCALEMAX", ""))
+                ' Opened again, the form keeps the curve's regression and degree.
+                passi(GetType(frmSensorCustom)) = AddressOf LeggiInterpolazione
+                frm.btnLinT121.PerformClick()
+                Assert.Equal({1, 2}, n)
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Sub RegressioneDiGrado2(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.CheckBoxCustomSensoreAdvanced.Checked = True
+        s.cmbInterp.SelectedIndex = 1
+        s.numGrado.Value = 2
+        For i As Integer = 1 To 3
+            s.btnAdd.PerformClick()
+        Next
+        s.btnAggiorna.PerformClick()
+        s.btnOK.PerformClick()
+    End Sub
+
+    Private Sub LeggiInterpolazione(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        n.Add(s.cmbInterp.SelectedIndex)
+        n.Add(CInt(s.numGrado.Value))
+        s.btnErr.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub CurvaCJC_SalvataggioNonRiuscitoDetto()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                ' A name longer than the file system takes: the write fails.
+                file.Enqueue(Path.Combine(Path.GetDirectoryName(frm.inifile), New String("c"c, 300) & ".txt"))
+                passi(GetType(frmSensorCustom)) = AddressOf ApriCJC
+                passi(GetType(frmCustomCJC)) = AddressOf SalvaCJC
+                d.Altro = AddressOf Rispondi
+                ApriSensore(frm, "K121", "Custom thermocouple", 1)
+                Assert.Equal({"frmSensorCustom", "frmCustomCJC", "DialogForm"}, visti)
+                Assert.Equal({R.ErrSaveFile}, d.Testi.ToArray())
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Sub ApriCJC(ByVal x As Form)
+        Dim s As frmSensorCustom = x
+        s.btnCJC.PerformClick()
+        s.btnErr.PerformClick()
+    End Sub
+
+    Private Shared Sub SalvaCJC(ByVal x As Form)
+        Dim c As frmCustomCJC = x
+        c.btnSave.PerformClick()
+        c.btnErr.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub SensoreCustom_PuntoFuoriSegmento()
         Using d As New Dialoghi
