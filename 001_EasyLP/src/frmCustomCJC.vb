@@ -293,8 +293,9 @@ Public Class frmCustomCJC
                 UcPunti1.addPunto(x, y, _ncifrex, _ncifrey, seg)
             Next
         Catch ex As Exception
-            ' Any unreadable line discards all points, not just the bad one.
+            ' Any unreadable line discards all points, not just the bad one, and says so.
             UcPunti1.delAll()
+            frmMain.visualizzaMsgErrore(My.Resources.ErrLoadFile)
         End Try
 
 
@@ -319,10 +320,9 @@ Public Class frmCustomCJC
                 Dim s As String = String.Format("{0};{1};{2}", mioPunto.x, mioPunto.y, mioPunto.seg)
                 linee(2 + i) = s
             Next
-            ' Write errors are swallowed, and the user gets no message.
             IO.File.WriteAllLines(f, linee)
         Catch ex As Exception
-
+            frmMain.visualizzaMsgErrore(My.Resources.ErrSaveFile)
         End Try
 
     End Sub
