@@ -65,8 +65,8 @@ Module Module1
         Public Sub BuildMat()
 
             Dim i, j, k As Integer
-            For i = 1 To n
-                For j = 1 To n
+            For i = 1 To 2
+                For j = 1 To 2
                     If (i + j) > 2 Then
                         For k = 1 To n
                             ' This builds the normal equations for powers of x: a(i,j) = sum of
@@ -189,19 +189,19 @@ Module Module1
                 Degree = value
             End Set
         End Property
-        Public ReadOnly Property ChiSquare() As Boolean
+        Public ReadOnly Property ChiSquare() As Double
             Get
-                Return Chisq <> 0
+                Return Chisq
             End Get
         End Property
-        Public ReadOnly Property StandardError() As Boolean
+        Public ReadOnly Property StandardError() As Double
             Get
-                Return StdErr <> 0
+                Return StdErr
             End Get
         End Property
-        Public ReadOnly Property Getr2() As Boolean
+        Public ReadOnly Property Getr2() As Double
             Get
-                Return r2 <> 0.0
+                Return r2
             End Get
         End Property
         Public Overrides Sub Regr()
@@ -602,6 +602,11 @@ Module Module1
             For i = 0 To n
                 au(i) = p(i)
             Next
+            ' A line has no quadratic factor to iterate on (h stays 0): its root is taken directly.
+            If n = 1 Then
+                check_quadratic(0.0, au(1), au(0))
+                Exit Sub
+            End If
 
             For j = 0 To nlim
                 For i = 0 To nn - 1
