@@ -18,6 +18,7 @@ Public Class ucPunti
             p = punti(i)
             punti.RemoveAt(i)
             Me.Controls.Remove(p)
+            p.Dispose()
         End If
         p = New ucPunto(x, y, ncx, ncy, ss)
         Me.Controls.Add(p)
@@ -63,6 +64,7 @@ Public Class ucPunti
             If p.get_selectPunto() = True Then
                 punti.RemoveAt(i)
                 Me.Controls.Remove(p)
+                p.Dispose()
                 ' Only one point is removed; leaving the loop also keeps it from reading past the
                 ' list after RemoveAt shortens it.
                 Exit For
@@ -154,6 +156,7 @@ Public Class ucPunti
         For i = a.Count - 1 To 0 Step -1
             p = punti(a(i))
             Me.Controls.Remove(p)
+            p.Dispose()
             punti.RemoveAt(a(i))
         Next
         punti.Sort()
@@ -163,6 +166,7 @@ Public Class ucPunti
         While punti.Count > 0
             Dim p As ucPunto = punti(punti.Count - 1)
             Me.Controls.Remove(p)
+            p.Dispose()
             punti.RemoveAt(punti.Count - 1)
         End While
     End Sub

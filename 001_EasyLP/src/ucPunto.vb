@@ -21,6 +21,7 @@ Public Class ucPunto
         ' Clicks on the labels would not reach the control's own MouseClick, so they are routed to
         ' the same handler.
         AddHandler lblY.MouseClick, AddressOf ucPunto_MouseClick
+        AddHandler lblseg.MouseClick, AddressOf ucPunto_MouseClick
         x = xx : y = yy
         ncifrex = ncx : ncifrey = ncy
         seg = ss
