@@ -282,10 +282,9 @@ Public Class frmCustomCJC
             For i As Integer = 0 To linee.Length - 3
                 Dim punti As String = linee.GetValue(2 + i)
                 Dim element() As String = punti.Split(";")
-                ' CSng uses the current culture, so the decimal separator must match the one used
-                ' when the file was saved.
-                Dim x As Single = CSng(element(0))
-                Dim y As Single = CSng(element(1))
+                ' Points files use ".", as the sensor's CJC file (saveCfgFileCJC), whatever the culture.
+                Dim x As Single = CSng(frmMain.toStrFloat(element(0)))
+                Dim y As Single = CSng(frmMain.toStrFloat(element(1)))
                 ' Only x and y are read. The saved segment field is ignored and every point goes
                 ' to segment 1.
                 Dim seg As Integer = 1
@@ -317,7 +316,7 @@ Public Class frmCustomCJC
             linee(1) = String.Format("{0}", 1) 'numero componenti (x,y)
             For i As Integer = 0 To UcPunti1.punti.Count - 1
                 Dim mioPunto As ucPunto = UcPunti1.punti(i)
-                Dim s As String = String.Format("{0};{1};{2}", mioPunto.x, mioPunto.y, mioPunto.seg)
+                Dim s As String = String.Format("{0};{1};{2}", frmMain.fromStrFloat(mioPunto.x, "{0}"), frmMain.fromStrFloat(mioPunto.y, "{0}"), mioPunto.seg)
                 linee(2 + i) = s
             Next
             IO.File.WriteAllLines(f, linee)

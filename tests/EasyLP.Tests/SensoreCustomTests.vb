@@ -369,6 +369,34 @@ Public Class SensoreCustomTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CurvaCJC_FileDelSensoreCaricatoInItaliano()
+        Using d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                righe = New List(Of String())
+                ' The sensor's own CJC points, written with "." (first point -40.000;-1.527).
+                file.Enqueue(Tabella(frm, "103cjc.pnt"))
+                passi(GetType(frmSensorCustom)) = AddressOf ApriCJC
+                passi(GetType(frmCustomCJC)) = AddressOf CaricaCJCInItaliano
+                d.Altro = AddressOf Rispondi
+                ApriSensore(frm, "K121", "Custom thermocouple", 1)
+                Assert.Equal({New String() {"-40", "-1.527"}}, righe)
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.CreateSpecificCulture("en")
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    Private Sub CaricaCJCInItaliano(ByVal x As Form)
+        Dim c As frmCustomCJC = x
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.CreateSpecificCulture("it")
+        c.btnLoad.PerformClick()
+        righe.Add({c.scalaxmin().ToString(Globalization.CultureInfo.InvariantCulture), c.scalaymin().ToString(Globalization.CultureInfo.InvariantCulture)})
+        c.btnErr.PerformClick()
+    End Sub
+
     Private Shared Sub ApriCJC(ByVal x As Form)
         Dim s As frmSensorCustom = x
         s.btnCJC.PerformClick()
