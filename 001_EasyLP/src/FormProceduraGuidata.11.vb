@@ -477,7 +477,7 @@ Partial Public Class FormProceduraGuidata
         ' Reverse of toStrFloat, so values written to the INI always use "." whatever the culture.
         r = String.Format(fmt, v)
 
-        cds = Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+        cds = Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator
 
         If Not cds = "." Then
             r = r.Replace(cds, ".")
@@ -496,7 +496,7 @@ Partial Public Class FormProceduraGuidata
         Dim cds As String
 
         r = s
-        cds = Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+        cds = Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator
         If Not cds = "." Then
             r = s.Replace(".", cds)
         End If
@@ -658,10 +658,11 @@ Partial Public Class FormProceduraGuidata
         If ofd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 ' Whatever format is picked, it is copied unconverted under the fixed name
-                ' mylogo.bmp next to the INI file, overwriting any earlier logo. Copy failures are
-                ' ignored.
+                ' mylogo.bmp next to the INI file, overwriting any earlier logo. A failed copy is
+                ' reported.
                 File.Copy(ofd.FileName, Path.Combine(Path.GetDirectoryName(inifile), "mylogo.bmp"), True)
             Catch ex As Exception
+                visualizzaMsgErrore(My.Resources.ErrSaveFile)
 
             End Try
         End If

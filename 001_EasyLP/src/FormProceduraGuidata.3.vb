@@ -470,7 +470,9 @@ Partial Public Class FormProceduraGuidata
 
 
         Catch ex As Exception
-
+            ' A setting the page cannot show, such as a sensor ID not in the catalogue, goes on to
+            ' the caller, which reports the read or load as failed.
+            Throw
         End Try
 
     End Sub

@@ -529,7 +529,7 @@ Partial Public Class FormProceduraGuidata
             Dim rcv2() As Integer = {}
             rcv2 = mRtu.Read_Holding_Registers(&H111, 1)
             pBar1.Value = 30
-            If rcv1.Length = 0 Then
+            If rcv2.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
                 Return False
             End If
@@ -537,7 +537,7 @@ Partial Public Class FormProceduraGuidata
             Dim rcv3() As Integer = {}
             rcv3 = mRtu.Read_Holding_Registers(&H23, 2)
             pBar1.Value = 40
-            If rcv1.Length = 0 Then
+            If rcv3.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
                 Return False
             End If
@@ -545,7 +545,7 @@ Partial Public Class FormProceduraGuidata
             Dim rcv4() As Integer = {}
             rcv4 = mRtu.Read_Holding_Registers(&H0, 1)
             pBar1.Value = 60
-            If rcv1.Length = 0 Then
+            If rcv4.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
                 Return False
             End If
@@ -646,7 +646,7 @@ Partial Public Class FormProceduraGuidata
             Dim rcv3() As Integer = {}
             rcv3 = mRtu.Read_Holding_Registers(&H23, 2)
             pBar1.Value = 40
-            If rcv1.Length = 0 Then
+            If rcv3.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
                 Return False
             End If
@@ -654,7 +654,7 @@ Partial Public Class FormProceduraGuidata
             Dim rcv4() As Integer = {}
             rcv4 = mRtu.Read_Holding_Registers(&H0, 1)
             pBar1.Value = 60
-            If rcv1.Length = 0 Then
+            If rcv4.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
                 Return False
             End If
@@ -706,7 +706,7 @@ Partial Public Class FormProceduraGuidata
             Dim rcv3() As Integer = {}
             rcv3 = mRtu.Read_Holding_Registers(&H23, 2)
             pBar1.Value = 40
-            If rcv1.Length = 0 Then
+            If rcv3.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
                 Return False
             End If
@@ -714,7 +714,7 @@ Partial Public Class FormProceduraGuidata
             Dim rcv4() As Integer = {}
             rcv4 = mRtu.Read_Holding_Registers(&H0, 1)
             pBar1.Value = 60
-            If rcv1.Length = 0 Then
+            If rcv4.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
                 Return False
             End If
@@ -722,7 +722,7 @@ Partial Public Class FormProceduraGuidata
             Dim rcv5() As Integer = {}
             rcv5 = mRtu.Read_Holding_Registers(&H1C, 1)
             pBar1.Value = 80
-            If rcv1.Length = 0 Then
+            If rcv5.Length = 0 Then
                 endRcvModbusErr(Nothing, sh)
                 Return False
             End If

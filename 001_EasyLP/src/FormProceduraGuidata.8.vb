@@ -643,14 +643,17 @@ Partial Public Class FormProceduraGuidata
 
         Dim logoImage As Image
         ' The logo is read from the INI file's directory. Image.FromFile keeps the file locked
-        ' until the Dispose after the dialog closes. A missing file throws out of this method
-        ' before the dialog opens.
+        ' until the Dispose after the dialog closes, or after it throws. A missing file throws out
+        ' of this method before the dialog opens.
         logoImage = Image.FromFile(IO.Path.Combine(IO.Path.GetDirectoryName(inifile), "mylogo.bmp"))
-        Dim f As frmReport
-        f = New frmReport(ds, wkdir, logoImage)
-        f.ShowDialog()
-
-        logoImage.Dispose()
+        Dim f As frmReport = Nothing
+        Try
+            f = New frmReport(ds, wkdir, logoImage)
+            f.ShowDialog()
+        Finally
+            If f IsNot Nothing Then f.Dispose()
+            logoImage.Dispose()
+        End Try
     End Sub
 
 

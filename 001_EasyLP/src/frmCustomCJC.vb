@@ -524,12 +524,14 @@ Public Class frmCustomCJC
     Private Sub btnReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReport.Click
 
         'creo immagine
-        Dim img = New Bitmap(100, 100)
+        Dim img As Image
         ' The image is the chart as currently drawn, including the fitted curve, since Report is
         ' enabled only after a fit.
         img = Me.zgc.GetImage
         Dim f As New frmReportSensor(img, Me.UcPunti1.punti, Me.UcPunti1.lblX.Text, Me.UcPunti1.lblY.Text.ToString, "S")
         f.ShowDialog()
+        f.Dispose()
+        img.Dispose()
 
 
     End Sub

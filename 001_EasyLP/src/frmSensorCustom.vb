@@ -290,7 +290,7 @@ Public Class frmSensorCustom
                 px = frmMain.toStrFloat(s(0))
                 py = frmMain.toStrFloat(s(1))
                 ' Implicit string-to-Integer conversion; any malformed line lands in the Catch,
-                ' which clears every point.
+                ' which clears every point and says so.
                 seg = s(2)
                 UcPunti1.addPunto(px, py, _ncifrex, _ncifrey, seg)
             Next
@@ -307,6 +307,7 @@ Public Class frmSensorCustom
 
         Catch ex As Exception
             UcPunti1.delAll()
+            frmMain.visualizzaMsgErrore(My.Resources.ErrLoadFile)
         End Try
 
         UcPunti1.mostra()
@@ -330,6 +331,7 @@ Public Class frmSensorCustom
             IO.File.WriteAllLines(f, lines)
 
         Catch ex As Exception
+            frmMain.visualizzaMsgErrore(My.Resources.ErrSaveFile)
         End Try
     End Sub
 
@@ -350,6 +352,7 @@ Public Class frmSensorCustom
             IO.File.WriteAllLines(f, lines)
 
         Catch ex As Exception
+            frmMain.visualizzaMsgErrore(My.Resources.ErrSaveFile)
         End Try
     End Sub
 
@@ -662,10 +665,12 @@ Public Class frmSensorCustom
     End Sub
 
     Private Sub btnReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReport.Click
-        Dim bm As New Bitmap(100, 100)
+        Dim bm As Image
         bm = zgc.GetImage
         Dim frm As New frmReportSensor(bm, UcPunti1.punti, UcPunti1.lblX.Text, UcPunti1.lblY.Text, "S")
         frm.ShowDialog()
+        frm.Dispose()
+        bm.Dispose()
     End Sub
 
     Private Function calcPoly2(ByRef punti As ArrayList, ByVal g As Integer) As ArrayList

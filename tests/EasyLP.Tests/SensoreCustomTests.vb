@@ -237,8 +237,8 @@ Public Class SensoreCustomTests
                 ApriSensore(frm, "T121", "Custom mV")
                 Assert.Equal({0, 2}, n)
                 Assert.Equal(4, IO.File.ReadAllLines(salvato).Length)
-                ' The erroneous file leaves no point to fit: the program says so.
-                Assert.Equal({R.errPoly}, d.Testi.ToArray())
+                ' The erroneous file is reported and leaves no point to fit: the program says both.
+                Assert.Equal({R.ErrLoadFile, R.errPoly}, d.Testi.ToArray())
             Finally
                 frm.Dispose()
             End Try
