@@ -34,7 +34,7 @@ Partial Public Class FormProceduraGuidata
                     cmbTempUnitK121.Items.Add("°F")
                 End If
                 ' unit must index the list just built: 0 or 1 for °C/°F, 0 for ohm. Any other
-                ' value throws and skips the rest of the setup.
+                ' value throws, and the load is reported as failed.
                 cmbTempUnitK121.SelectedIndex = unit
                 cmbNfiliK121.Items.Clear()
                 cmbNfiliK121.Items.Add(My.Resources.nfili2)
@@ -200,7 +200,8 @@ Partial Public Class FormProceduraGuidata
             End If
             checkScalaK121()
         Catch ex As Exception
-
+            ' As in setStato10: a file setting the page cannot show goes on to the loader's caller.
+            Throw
         End Try
     End Sub
     'IMPOSTAZIONI PARAMETRI K121
