@@ -130,7 +130,7 @@ Partial Public Class Procedura_guidata
     ''' All three timers are stopped before returning to step 1 so none of them ticks against a link
     ''' the home page no longer uses.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
+    Private Sub ButtonHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
         Timer4.Stop()
         Timer3.Stop()
         Timer2.Stop()
