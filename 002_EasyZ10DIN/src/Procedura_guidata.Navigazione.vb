@@ -23,7 +23,7 @@ Partial Public Class Procedura_guidata
 
     Public Function visualizzaConfermaMsg(ByVal s As String) As Boolean
 
-        Dim f As New frmVisualizzaMessaggio(2, s, Me.Location, Me.Size)
+        Dim f As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.NoYes, s, Me.Location, Me.Size)
         Dim risposta As DialogResult = f.ShowDialog()
         f.Dispose()
 
@@ -37,7 +37,7 @@ Partial Public Class Procedura_guidata
 
     Public Sub visualizzaMsg(ByVal s As String)
 
-        Dim f As New frmVisualizzaMessaggio(1, s, Me.Location, Me.Size)
+        Dim f As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.Info, s, Me.Location, Me.Size)
 
         f.ShowDialog()
         f.Dispose()
@@ -45,14 +45,14 @@ Partial Public Class Procedura_guidata
 
     Public Sub visualizzaMsgErrore(ByVal s As String, ByVal ex As Exception)
 
-        Dim f As New frmVisualizzaMessaggio(1, s, Me.Location, Me.Size)
+        Dim f As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.Info, s, Me.Location, Me.Size)
 
         f.ShowDialog()
         f.Dispose()
 
         ' The full exception text is shown in a second dialog after the message.
         If ex IsNot Nothing Then
-            Dim f2 As New frmVisualizzaMessaggio(1, ex.ToString(), Me.Location, Me.Size)
+            Dim f2 As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.Info, ex.ToString(), Me.Location, Me.Size)
 
             f2.ShowDialog()
             f2.Dispose()
