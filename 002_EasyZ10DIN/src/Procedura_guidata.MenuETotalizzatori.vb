@@ -188,8 +188,7 @@ Partial Public Class Procedura_guidata
             ' When no version was found, versione is Nothing, CompareTo returns a positive value,
             ' and the "already up to date" message is shown.
             If ([Assembly].GetExecutingAssembly.GetName().Version.CompareTo(versione) < 0) Then
-                Dim result = visualizzaConfermaMsg(My.Resources.nuovaVersione)
-                If result = True Then
+                If visualizzaConfermaMsg(My.Resources.nuovaVersione) = True Then
                     Dim link As Uri = Nothing
                     ' Only absolute http or https addresses are passed to Process.Start. Any other
                     ' url from the feed is ignored after the user confirms.
@@ -201,8 +200,7 @@ Partial Public Class Procedura_guidata
                 visualizzaMsg(My.Resources.versioneAggiornata)
             End If
         Catch ex As Exception
-            Dim msgErr As String = My.Resources.Aggiornamento
-            visualizzaMsgErrore(msgErr, ex)
+            visualizzaMsgErrore(My.Resources.Aggiornamento, ex)
         Finally
             If reader IsNot Nothing Then reader.Close()
         End Try
