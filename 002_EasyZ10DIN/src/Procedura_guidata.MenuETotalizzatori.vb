@@ -130,7 +130,7 @@ Partial Public Class Procedura_guidata
     ''' All three timers are stopped before returning to step 1 so none of them ticks against a link
     ''' the home page no longer uses.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
+    Private Sub ButtonHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
         Timer4.Stop()
         Timer3.Stop()
         Timer2.Stop()
@@ -188,8 +188,7 @@ Partial Public Class Procedura_guidata
             ' When no version was found, versione is Nothing, CompareTo returns a positive value,
             ' and the "already up to date" message is shown.
             If ([Assembly].GetExecutingAssembly.GetName().Version.CompareTo(versione) < 0) Then
-                Dim result = visualizzaConfermaMsg(My.Resources.nuovaVersione)
-                If result = True Then
+                If visualizzaConfermaMsg(My.Resources.nuovaVersione) = True Then
                     Dim link As Uri = Nothing
                     ' Only absolute http or https addresses are passed to Process.Start. Any other
                     ' url from the feed is ignored after the user confirms.
@@ -201,8 +200,7 @@ Partial Public Class Procedura_guidata
                 visualizzaMsg(My.Resources.versioneAggiornata)
             End If
         Catch ex As Exception
-            Dim msgErr As String = My.Resources.Aggiornamento
-            visualizzaMsgErrore(msgErr, ex)
+            visualizzaMsgErrore(My.Resources.Aggiornamento, ex)
         Finally
             If reader IsNot Nothing Then reader.Close()
         End Try
