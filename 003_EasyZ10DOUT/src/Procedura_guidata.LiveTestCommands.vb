@@ -429,7 +429,7 @@ Partial Public Class Procedura_guidata
     ''' Stops port refresh, automatic search and device polling together, so nothing keeps using the
     ''' serial port after going home.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
+    Private Sub ButtonHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHome.Click
         'Fermo i timer
         Timer4.Stop()
         Timer3.Stop()
