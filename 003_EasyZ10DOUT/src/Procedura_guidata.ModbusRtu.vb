@@ -56,7 +56,7 @@ Partial Public Class Procedura_guidata
     Public Function sendModbus(ByRef pBar1 As ProgressBar, Optional ByVal sh As Boolean = True) As Boolean
         Dim regs() As Integer
 
-        Dim tempayte() As Byte
+        Dim tempByte() As Byte
 
         Dim baud As String
         Dim p As Parity
@@ -89,7 +89,7 @@ Partial Public Class Procedura_guidata
 
             ReDim regs(-1)
             Dim reply() As Byte
-            ReDim tempayte(-1)
+            ReDim tempByte(-1)
             ReDim regs(0)
             regs(0) = 0
             ' Bit n-1 of register 4 is the safe state of output n, set when the combo index is 1.
