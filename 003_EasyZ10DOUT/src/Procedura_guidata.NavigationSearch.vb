@@ -16,7 +16,7 @@ Partial Public Class Procedura_guidata
     Public Shared default_ini As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "default.z10dout")
 
     Public Function visualizzaConfermaMsg(ByVal s As String) As Boolean
-        Dim msg As New frmVisualizzaMessaggio(2, s, Location, Size)
+        Dim msg As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.NoYes, s, Location, Size)
         Dim risposta As DialogResult = msg.ShowDialog
         msg.Dispose()
 
@@ -30,19 +30,19 @@ Partial Public Class Procedura_guidata
     End Function
 
     Public Sub visualizzaMsg(ByVal s As String)
-        Dim msg As New frmVisualizzaMessaggio(1, s, Location, Size)
+        Dim msg As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.Info, s, Location, Size)
         msg.ShowDialog()
         msg.Dispose()
     End Sub
 
     Public Sub visualizzaMsgErrore(ByVal s As String, ByVal ex As Exception)
-        Dim msg As New frmVisualizzaMessaggio(1, s, Location, Size)
+        Dim msg As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.Info, s, Location, Size)
         msg.ShowDialog()
         msg.Dispose()
 
         If ex IsNot Nothing Then
             ' The full exception text is shown in a second dialog after the message.
-            Dim msgEx As New frmVisualizzaMessaggio(1, ex.ToString, Location, Size)
+            Dim msgEx As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.Info, ex.ToString, Location, Size)
             msgEx.ShowDialog()
             msgEx.Dispose()
         End If
