@@ -1,7 +1,7 @@
 Partial Class Procedura_guidata
     Inherits System.Windows.Forms.Form
 
-    'NOTE: the form layout, written in the style of the Windows Forms designer.
+    'NOTE: the form layout: creates the controls, sets their properties and places them on the pages.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
