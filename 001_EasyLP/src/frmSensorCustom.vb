@@ -721,7 +721,7 @@ Public Class frmSensorCustom
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCustomSensoreAdvanced.CheckedChanged
+    Private Sub CheckBoxCustomSensoreAdvanced_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCustomSensoreAdvanced.CheckedChanged
 
 
         If (CheckBoxCustomSensoreAdvanced.Checked) = True Then
