@@ -54,7 +54,7 @@ Public Class frmOffset
     End Sub
 
     Public Sub visualizzaMsg(ByVal s As String)
-        Dim ff As New frmVisualizzaMessaggio(1, s, Location, Size)
+        Dim ff As New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.Info, s, Location, Size)
 
         ff.ShowDialog()
     End Sub

@@ -124,7 +124,7 @@ Public Class frmScala
         End If
     End Sub
     Public Sub visualizzaMsgErrore(ByVal s As String)
-        Dim frmErrore As frmVisualizzaMessaggio = New frmVisualizzaMessaggio(0, s, Me.Location, CType(Me.Size, System.Drawing.Point))
+        Dim frmErrore As frmVisualizzaMessaggio = New frmVisualizzaMessaggio(frmVisualizzaMessaggio.btn_bbox.Error_, s, Me.Location, Me.Size)
         frmErrore.ShowDialog()
         frmErrore.Dispose()
     End Sub
