@@ -398,8 +398,7 @@ Partial Public Class FormProceduraGuidata
             Next
         Next
         ' The expression equals s1, so the CRC low byte stays in the low eight bits of the result.
-        Dim crc1 As Integer = (s1 Mod 256) * 1 + (s1 \ 256) * 256
-        Return crc1
+        Return (s1 Mod 256) * 1 + (s1 \ 256) * 256
     End Function
 
     Public Function rcvModbus(ByRef pBar1 As System.Windows.Forms.ProgressBar, Optional ByVal sh As Boolean = True) As Boolean

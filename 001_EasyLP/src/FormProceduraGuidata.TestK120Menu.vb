@@ -366,12 +366,10 @@ Partial Public Class FormProceduraGuidata
     End Sub
 
     Private Function convertVersionDratefen(ByVal s As String) As Version
-        Dim versione As Version
         ' Only characters 1–3 are used, each as a single digit, and character 0 is skipped. For
         ' example, "V123" becomes 1.2.3.0. A shorter or non-digit string throws, and checkVersione
         ' reports it as an update error.
-        versione = New Version(CInt(s.Substring(1, 1)), CInt(s.Substring(2, 1)), CInt(s.Substring(3, 1)), 0)
-        Return versione
+        Return New Version(CInt(s.Substring(1, 1)), CInt(s.Substring(2, 1)), CInt(s.Substring(3, 1)), 0)
     End Function
 
     Private Sub checkVersione()

@@ -528,7 +528,7 @@ Public Class frmCustomCJC
         ' The image is the chart as currently drawn, including the fitted curve, since Report is
         ' enabled only after a fit.
         img = Me.zgc.GetImage
-        Dim f As New frmReportSensor(img, Me.UcPunti1.punti, Me.UcPunti1.lblX.Text, Me.UcPunti1.lblY.Text.ToString, "S")
+        Dim f As New frmReportSensor(img, Me.UcPunti1.punti, Me.UcPunti1.lblX.Text, Me.UcPunti1.lblY.Text, "S")
         f.ShowDialog()
         f.Dispose()
         img.Dispose()
