@@ -97,17 +97,17 @@ Partial Public Class FormProceduraGuidata
         ' The value from keyNfili goes as setStato13's last argument and the value from
         ' keyInputFilter as the one before it. saveCfgFileT120 fills these keys from cmbNfiliT120
         ' and cmbFiltroHzT120.
-        Dim filtroHz As Integer = INI_LEGGI(f, sezGenerale, keyNfili, "")
+        Dim nfili As Integer = INI_LEGGI(f, sezGenerale, keyNfili, "")
         Dim offset As Single = INI_LEGGI(f, sezGenerale, keyOffset, "")
         Dim inizioscala As Single = INI_LEGGI(f, sezGenerale, keyInizioScala, "")
         Dim fondoscala As Single = INI_LEGGI(f, sezGenerale, keyFondoScala, "")
-        Dim cjc As Integer = INI_LEGGI(f, sezGenerale, keyInputFilter, "")
+        Dim filtroHz As Integer = INI_LEGGI(f, sezGenerale, keyInputFilter, "")
         Dim outinv As Integer = INI_LEGGI(f, sezGenerale, keyOutInv, "")
         Dim outover As Integer = INI_LEGGI(f, sezGenerale, keyOutOver, "")
         Dim outFault As Integer = INI_LEGGI(f, sezGenerale, keyOutFault, "")
         Dim mFilter As Integer = INI_LEGGI(f, sezGenerale, keyFilter, "")
 
-        setStato13(s, u, inizioscala, fondoscala, offset, cjc, filtroHz)
+        setStato13(s, u, inizioscala, fondoscala, offset, filtroHz, nfili)
         setStato14(outinv, outover, outFault, mFilter)
         setStato9(0, New Integer() {0, 0}, "")
 
@@ -120,17 +120,17 @@ Partial Public Class FormProceduraGuidata
         s = INI_LEGGI(f, sezGenerale, keySensor, "")
         u = INI_LEGGI(f, sezGenerale, keyUnitSensor, "")
         ' Uses the same key-to-argument mapping as loadCfgDaFileT120.
-        Dim filtroHz As Integer = INI_LEGGI(f, sezGenerale, keyNfili, "")
+        Dim nfili As Integer = INI_LEGGI(f, sezGenerale, keyNfili, "")
         Dim offset As Single = INI_LEGGI(f, sezGenerale, keyOffset, "")
         Dim inizioscala As Single = INI_LEGGI(f, sezGenerale, keyInizioScala, "")
         Dim fondoscala As Single = INI_LEGGI(f, sezGenerale, keyFondoScala, "")
-        Dim cjc As Integer = INI_LEGGI(f, sezGenerale, keyInputFilter, "")
+        Dim filtroHz As Integer = INI_LEGGI(f, sezGenerale, keyInputFilter, "")
         Dim outinv As Integer = INI_LEGGI(f, sezGenerale, keyOutInv, "")
         Dim outover As Integer = INI_LEGGI(f, sezGenerale, keyOutOver, "")
         Dim outFault As Integer = INI_LEGGI(f, sezGenerale, keyOutFault, "")
         Dim mFilter As Integer = INI_LEGGI(f, sezGenerale, keyFilter, "")
 
-        setStato16(s, u, inizioscala, fondoscala, offset, cjc, filtroHz, 0)
+        setStato16(s, u, inizioscala, fondoscala, offset, filtroHz, nfili, 0)
         setStato17(outinv, outover, outFault, mFilter)
         setStato9(0, New Integer() {0, 0}, "")
 
