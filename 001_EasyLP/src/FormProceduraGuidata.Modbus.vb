@@ -127,13 +127,8 @@ Partial Public Class FormProceduraGuidata
                     'compensazione con RTD 2 fili
                     values(2) = values(2) Or &H100
                     'offset 4 byte
-                    If cmbTempUnit.SelectedIndex = 0 Then
-                        'se unità di misura è gradi C
-                        setFloat(values, 4, CSng(txtOffset.Text))
-                    Else
-                        'se unità di misura è gradi F
-                        setFloat(values, 4, toDC(CSng(txtOffset.Text)))
-                    End If
+                    ' The resistive offset stays in ohm, whatever the unit.
+                    setFloat(values, 4, CSng(txtOffset.Text))
                 ElseIf cmbNfili.SelectedIndex = 1 Then
                     'compensazione interna con TC
                     '2 fili
@@ -227,13 +222,8 @@ Partial Public Class FormProceduraGuidata
                         ' pick up.
                         txtOffsetK121.Text = String.Format("{0}", 0.001)
                     End If
-                    If cmbTempUnitK121.SelectedIndex = 0 Then
-                        'se unità di misura è gradi C
-                        setFloat(values, 4, CSng(txtOffsetK121.Text))
-                    Else
-                        'se unità di misura è gradi F
-                        setFloat(values, 4, toDC(CSng(txtOffsetK121.Text)))
-                    End If
+                    ' The resistive offset stays in ohm, whatever the unit.
+                    setFloat(values, 4, CSng(txtOffsetK121.Text))
                 ElseIf cmbNfiliK121.SelectedIndex = 1 Then
                     'compensazione interna con TC
                     '2 fili

@@ -417,6 +417,28 @@ Public Class LavoriConModulo
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DueFiliInFahrenheitSpedisceLOffsetInOhm()
+        Using l As LineaModulo = Linea("T121"), d As New Dialoghi
+            Dim frm As FormProceduraGuidata = NuovoForm()
+            Try
+                Connetti(frm)
+                frm.btnNuovaCfg.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.cmbNfili.SelectedIndex = 0
+                frm.cmbTempUnit.SelectedItem = "°F"
+                frm.txtOffset.Text = "1.8"
+                frm.btnAvanti.PerformClick()
+                frm.btnAvanti.PerformClick()
+                frm.Btn_InviaCfg.PerformClick()
+                Assert.Equal(R.sendOk, d.Testi.Last())
+                Assert.Equal(1.8F, Virgola(Leggi(l.Porta, 260, 2), 0))
+            Finally
+                frm.Dispose()
+            End Try
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("T121")>
     <InlineData("K121")>
